@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnAnKruskalMin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnKruskalMax As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAnPrimMin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnPrimMax As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnFordFulkersonMax As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnTransbordo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnTSP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnMTSP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnRutas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnMRutas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnRutasCVRP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnVRPXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnTablaSimetricaINF As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTablaTranspuesta As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnTablaSimetricaSUP As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTablaminArco As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTablamaxArco As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTablaCostArco As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents pgbstatus As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents btnTablaCopiarSel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTablaGuardarDatos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnTablaImportarDatos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTablaExportarDatos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuMostrarBHs As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuMostrarBH_Edicion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMostrarBH_Utilidades As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMostrarBH_FormaGrafo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMostrarBH_Analisis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMostrarBH_Tabla As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnModoMoverGrafo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnModoGirarGrafo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnModoGirarGrafoNodoSel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnModoZoomGrafo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnModoContraerGrafo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnModoContraerGrafoNodoSel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBorrarArcosSel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DGTabla As System.Windows.Forms.DataGridView
+    Friend WithEvents TabControlTabla As System.Windows.Forms.TabControl
+    Friend WithEvents TabValorNodos As System.Windows.Forms.TabPage
+End Class
