@@ -49,27 +49,15 @@ Partial Public Class Form1
     ''' <summary>
     ''' Each solver object is created once per form and reused by every run.
     ''' </summary>
-    Dim Dijkstra1 As New Dijkstra.Dijkstra
-    Dim BellmanFord1 As New BellmanFord.BellmanFord
-    Dim Kruskal1 As New Kruskal.Kruskal
-    Dim Prim1 As New Prim.Prim
-    Dim FordFulkerson1 As New FordFulkerson.FordFulkerson
-    Dim FloydWarshall1 As New FloydWarshall.FloydWarshall
 
     ''' <summary>
     ''' The dialog forms are likewise created once with this form, not each time they are shown.
     ''' </summary>
-    Dim CajaPropiedades As New frmFormato
 
-    Dim CajaImportar As New frmImportarDatos
-    Dim CajaDistancias As New frmDistanciaArcos
 
 
     Dim CajaExportar As New frmExportarDatos
-    Dim CajaNuevoAleatorio As New frmNuevoAleatorio
-    Dim CajaSolucion As New frmResultados
 
-    Dim CajaVRPXML As New frmVRPXML
 
 
     Dim EstructuraArbol As New ArrayList

@@ -1,19 +1,19 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim WithEvents Dijkstra1 As Dijkstra.Dijkstra
-    Dim WithEvents BellmanFord1 As BellmanFord.BellmanFord
-    Dim WithEvents Kruskal1 As Kruskal.Kruskal
-    Dim WithEvents Prim1 As Prim.Prim
-    Dim WithEvents FordFulkerson1 As FordFulkerson.FordFulkerson
-    Dim WithEvents FloydWarshall1 As FloydWarshall.FloydWarshall
+    Dim WithEvents Dijkstra1 As New Dijkstra.Dijkstra
+    Dim WithEvents BellmanFord1 As New BellmanFord.BellmanFord
+    Dim WithEvents Kruskal1 As New Kruskal.Kruskal
+    Dim WithEvents Prim1 As New Prim.Prim
+    Dim WithEvents FordFulkerson1 As New FordFulkerson.FordFulkerson
+    Dim WithEvents FloydWarshall1 As New FloydWarshall.FloydWarshall
 
-    Dim WithEvents CajaPropiedades As frmFormato
-    Dim WithEvents CajaImportar As frmImportarDatos
-    Dim WithEvents CajaDistancias As frmDistanciaArcos
-    Dim WithEvents CajaNuevoAleatorio As frmNuevoAleatorio
-    Public WithEvents CajaSolucion As frmResultados
-    Dim WithEvents CajaVRPXML As frmVRPXML
+    Dim WithEvents CajaPropiedades As New frmFormato
+    Dim WithEvents CajaImportar As New frmImportarDatos
+    Dim WithEvents CajaDistancias As New frmDistanciaArcos
+    Dim WithEvents CajaNuevoAleatorio As New frmNuevoAleatorio
+    Public WithEvents CajaSolucion As New frmResultados
+    Dim WithEvents CajaVRPXML As New frmVRPXML
 
     ''' <summary>
     ''' Guarda la actual situación del grafo, sobrescribiendo los datos si excede de seis registros
