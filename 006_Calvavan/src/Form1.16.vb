@@ -16,6 +16,7 @@ Partial Public Class Form1
         Dim Fecha As Date
         Dim ResultadoFecha As TimeSpan
         Dim SumatorioNodos As Long
+        Dim ClaveColores As Long
         '------------------------------------------------------------------------------------------
         Me.Cursor = Cursors.WaitCursor
         '------------------------------------------------------------------------------------------

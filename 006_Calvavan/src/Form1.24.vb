@@ -9,6 +9,10 @@ Partial Public Class Form1
     '*****************************************
     '                del grafo
     '*****************************************
+    'Estilos de punta de flecha de los arcos (1 es el estilo por defecto)
+    Public Enum TipoEstiloFlechaArco
+        Estandard = 1
+    End Enum
     'Rutina de estructura de nodos
     Public Structure Nodo
         Public Texto As String 'Texto del nodo
