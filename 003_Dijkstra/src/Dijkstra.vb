@@ -33,8 +33,8 @@ Public Class Dijkstra
     Public Event Fin(ByVal TextoRespuesta As String, ByVal MatrizArcosMinimos As Array)
     Public Event Fallo(ByVal TextoError As String)
     ''' <summary>
-    ''' Only ever set to True in this class. Once set, Inicio does nothing until the caller puts it
-    ''' back to False.
+    ''' Cleared when MatrizNodos is set and set by either setter on bad input; while set, Inicio
+    ''' does nothing.
     ''' </summary>
     Public DatosIncorrectos As Boolean = False 'True significa que el programador ha aportado datos incorrectos
 
@@ -181,6 +181,7 @@ Public Class Dijkstra
     Public WriteOnly Property MatrizNodos() As Array
         Set(ByVal value As Array)
             Dim FinMatrizNodos As Long = UBound(value, 1)
+            DatosIncorrectos = False
             ' UBound > 0 means at least two names.
             If FinMatrizNodos > 0 Then
                 'Habrá más de un nodo y por tanto podremos definir un grafo, 
