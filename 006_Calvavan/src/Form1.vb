@@ -173,6 +173,6 @@ Partial Public Class Form1
 
     '------Shared------------------------------------
     Public Const Total_Undos = 6
-    Public Shared lp1_worker As Long
+    Public Shared lp1_worker As IntPtr     ' lprec* de lp_solve (puntero nativo: 64 bits en x86-64).
     Public Shared optimo_worker As Long
 End Class

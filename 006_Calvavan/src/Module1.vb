@@ -457,7 +457,7 @@ Module Module1
     '                   On the API level: Returned by solve or presolve, if a valid cut-off (upper bound or lower bound) is given for the objective function.
     '           
     ' =========================================================================================================================
-    Private Sub Solver_lpsolve_logfunc(ByVal lp As Integer, ByVal userhandle As Integer, ByVal Buf As String)
+    Private Sub Solver_lpsolve_logfunc(ByVal lp As IntPtr, ByVal userhandle As IntPtr, ByVal Buf As String)
 
         ' Versión 1 => Sustituimos en la nueva cadena de caracteres los retornos de carro; por espacios.
         Dim TextoRevisado As String = Buf
@@ -476,7 +476,7 @@ Module Module1
     ''' StopSolving stops solve at its next check. The buffer is cleared first so it holds only the
     ''' latest status snapshot.
     ''' </summary>
-    Private Function Solver_lpsolve_ctrlcfunc(ByVal lp As Integer, ByVal userhandle As Integer) As Integer
+    Private Function Solver_lpsolve_ctrlcfunc(ByVal lp As IntPtr, ByVal userhandle As IntPtr) As Integer
 
         ' Anular el Texto del Buffer de salida del Log del Solver.
         Form1.TextoLogSolving = ""
@@ -499,7 +499,7 @@ Module Module1
     ''' Rebuilds the same status snapshot as the abort callback and shows it in the log box,
     ''' replacing what was there.
     ''' </summary>
-    Private Sub Solver_lpsolve_msgfunc(ByVal lp As Integer, ByVal userhandle As Integer, ByVal message As lpsolve55.lpsolve_msgmask)
+    Private Sub Solver_lpsolve_msgfunc(ByVal lp As IntPtr, ByVal userhandle As IntPtr, ByVal message As lpsolve55.lpsolve_msgmask)
 
         ' Anular el Texto del Buffer de salida del Log del Solver.
         Form1.TextoLogSolving = ""

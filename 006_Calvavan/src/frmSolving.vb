@@ -16,7 +16,7 @@ Public Class frmSolving
         If Asc(e.KeyChar) = 27 And Form1.VentanaSolving.Visible And Form1.StopSolving = False Then
             ' Stops the run by setting its timeout to the elapsed seconds plus 3, so 12.4 s
             ' elapsed gives a timeout of 15.
-            lpsolve55.set_timeout(CInt(Form1.lp1_worker), CInt(lpsolve55.time_elapsed(CInt(Form1.lp1_worker)) + 3))
+            lpsolve55.set_timeout(Form1.lp1_worker, CInt(lpsolve55.time_elapsed(Form1.lp1_worker) + 3))
             btnSolving.Checked = False
             btnSolving.Enabled = False
             btnStopSolving.Enabled = False
@@ -27,7 +27,7 @@ Public Class frmSolving
 
     Private Sub btnStopSolving_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStopSolving.Click
         ' This is the same stop as the Escape key, so keep both in step.
-        lpsolve55.set_timeout(CInt(Form1.lp1_worker), CInt(lpsolve55.time_elapsed(CInt(Form1.lp1_worker)) + 3))
+        lpsolve55.set_timeout(Form1.lp1_worker, CInt(lpsolve55.time_elapsed(Form1.lp1_worker) + 3))
         btnSolving.Checked = False
         btnSolving.Enabled = False
         btnStopSolving.Enabled = False
