@@ -69,4 +69,175 @@ Public Class EdicionTests
         End Try
     End Sub
 
+    <Fact> Sub MenuContextual_AñadeEditaBorraNodoYArco_DobleClic()
+        Dim f = Arranca()
+        Try
+            ' Derecho en vacío (520,410): Añadir Nodo pone el nodo "3" allí.
+            Raton(f, "MouseDown", MouseButtons.Right, 520, 410)
+            f.mnuAñadirNodo.PerformClick()
+            Assert.Equal(4L, Form1.TotalNodos) : Assert.Equal("3", Form1.Nodos(3).Texto) : Assert.Equal("520,410", XY(3))
+            ' Izquierdo en A, derecho en C: Añadir Arco A->C.
+            Raton(f, "MouseDown", MouseButtons.Left, 100, 100) : Raton(f, "MouseUp", MouseButtons.Left, 100, 100)
+            Raton(f, "MouseDown", MouseButtons.Right, 200, 300)
+            f.mnuAñadirArco.PerformClick()
+            Assert.Equal(3L, Form1.TotalArcos) : Assert.Equal(2L, Form1.Arcos(2).Nd2)
+            ' Editar Arco: coste 7, trazo 3, flecha 2.
+            Programa.AlDialogo = Sub(d)
+                                     Dim a = DirectCast(d, frmPropArco)
+                                     a.txtcostArco.Text = "7" : a.udTrazoArco.Value = 3 : a.rbEstiloPF2.Checked = True
+                                     a.btnAceptar.PerformClick()
+                                 End Sub
+            Raton(f, "MouseDown", MouseButtons.Right, 200, 300)
+            f.mnuEditarArco.PerformClick()
+            Assert.Equal(7.0F, Form1.Arcos(2).Coste) : Assert.Equal(3.0F, Form1.Arcos(2).Grosor) : Assert.Equal(2, Form1.Arcos(2).EstiloFlechaArco)
+            ' Borrar Arco A->C.
+            Raton(f, "MouseDown", MouseButtons.Right, 200, 300)
+            f.mnuBorrarArco.PerformClick()
+            Assert.Equal(2L, Form1.TotalArcos)
+            ' Doble clic sobre C: propiedades del nodo (etiqueta Z, valor 5).
+            Programa.AlDialogo = Sub(d)
+                                     Dim n = DirectCast(d, frmPropNodo)
+                                     n.txtEtiquetaNodo.Text = "Z" : n.txtCosteNodo.Text = "5" : n.btnAceptar.PerformClick()
+                                 End Sub
+            Raton(f, "MouseMove", MouseButtons.None, 202, 298)
+            Llama(f, "PictureBox1_DoubleClick", f.PictureBox1, EventArgs.Empty)
+            Assert.Equal("Z", Form1.Nodos(2).Texto) : Assert.Equal(5.0F, Form1.Nodos(2).Valor)
+            ' Borrar Nodo B (destino): se van sus dos arcos y C, D bajan un índice.
+            Raton(f, "MouseDown", MouseButtons.Right, 300, 100)
+            f.mnuBorrarNodo.PerformClick()
+            Assert.Equal(3L, Form1.TotalNodos) : Assert.Equal(0L, Form1.TotalArcos)
+            Assert.Equal({"A", "Z", "3"}, Form1.Nodos.Select(Function(n) n.Texto).ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Alinear_e_Imantar()
+        Dim f = Arranca()
+        Try
+            ' A y C seleccionados; sin imán: Y media (100+300)/2 = 200.
+            Form1.Nodos(0).Sel = True : Form1.Nodos(2).Sel = True : f.TotalNodosSel = 2
+            f.btnAlinearSelH.PerformClick()
+            Assert.Equal("100,200", XY(0)) : Assert.Equal("200,200", XY(2)) : Assert.Equal("300,100", XY(1))
+            ' Con imán (rejilla 40): X media 150 -> Int(3.75)*40 = 120.
+            f.btnModoImantar.Checked = False : f.btnModoImantar.PerformClick()
+            Assert.True(Form1.Grafico.Iman)
+            f.btnAlinearSelV.PerformClick()
+            Assert.Equal("120,200", XY(0)) : Assert.Equal("120,200", XY(2))
+            ' Imantar selección: B sin tocar; A (130+15)/40 = 3.625 -> 160, (200+15)/40 = 5.375 -> 200.
+            Form1.Nodos(0).X = 130 : f.btnImantarSel.PerformClick()
+            Assert.Equal("160,200", XY(0)) : Assert.Equal("300,100", XY(1))
+            ' Imantar todo: B (315/40 = 7.875 -> 320, 115/40 = 2.875 -> 120).
+            f.btnImantar.PerformClick()
+            Assert.Equal("320,120", XY(1))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub SeleccionarTodoNada_BorrarNodosYArcosSeleccionados()
+        Dim f = Arranca()
+        Try
+            f.btnSeleccionarTodo.PerformClick()
+            Assert.Equal(3L, f.TotalNodosSel) : Assert.Equal(2L, f.TotalArcosSel)
+            Assert.True(Form1.Arcos.All(Function(a) a.Sel))
+            f.btnBorrarArcosSel.PerformClick()
+            Assert.Equal(0L, Form1.TotalArcos) : Assert.Equal(3L, Form1.TotalNodos)
+            f.btnSeleccionarNada.PerformClick()
+            Assert.Equal(0L, f.TotalNodosSel) : Assert.False(Form1.Nodos.Any(Function(n) n.Sel))
+            ' Sólo B seleccionado: se borra B.
+            Raton(f, "MouseDown", MouseButtons.Left, 250, 50) : Raton(f, "MouseUp", MouseButtons.Left, 350, 150)
+            Assert.Equal(1L, f.TotalNodosSel)
+            f.btnBorrarSel.PerformClick()
+            Assert.Equal({"A", "C"}, Form1.Nodos.Select(Function(n) n.Texto).ToArray())
+            Assert.Equal(0L, f.TotalNodosSel)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub DeshacerRehacer()
+        Dim f = Arranca()
+        Try
+            Raton(f, "MouseDown", MouseButtons.Left, 100, 100)
+            Raton(f, "MouseMove", MouseButtons.Left, 150, 150)
+            Raton(f, "MouseUp", MouseButtons.Left, 150, 150)
+            Raton(f, "MouseDown", MouseButtons.Right, 520, 410)
+            f.mnuAñadirNodo.PerformClick()
+            Assert.True(f.btnDeshacer.Enabled)
+            f.btnDeshacer.PerformClick()
+            Assert.Equal(3L, Form1.TotalNodos) : Assert.Equal("150,150", XY(0))
+            f.btnDeshacer.PerformClick()
+            Assert.Equal("100,100", XY(0)) : Assert.False(f.btnDeshacer.Enabled)
+            Assert.True(f.btnRehacer.Enabled)
+            f.btnRehacer.PerformClick()
+            Assert.Equal("150,150", XY(0))
+            f.btnRehacer.PerformClick()
+            Assert.Equal(4L, Form1.TotalNodos) : Assert.False(f.btnRehacer.Enabled)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Zoom_MasMenos100YAjustado()
+        Dim f = Arranca()
+        Try
+            f.btnZoomMas.PerformClick() : Assert.Equal(1.2F, Form1.Grafico.Zoom, 4)
+            f.btnZoomMenos.PerformClick() : f.btnZoomMenos.PerformClick() : Assert.Equal(0.8F, Form1.Grafico.Zoom, 4)
+            f.btnZoom100.PerformClick() : Assert.Equal(1.0F, Form1.Grafico.Zoom)
+            For i = 1 To 30 : f.btnZoomMas.PerformClick() : Next
+            Assert.Equal(4.0F, Form1.Grafico.Zoom)
+            ' Ajustado: caja 85..315 en ambos ejes (230), margen 20 px.
+            f.btnZoomAjustado.PerformClick()
+            Dim z = Math.Min(Math.Min((f.Panel1.Width - 20) / 230.0F, (f.Panel1.Height - 20) / 230.0F), 4)
+            Assert.Equal(CSng(z), Form1.Grafico.Zoom, 3)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Modos_MoverGirarContraer_YAjustarCentrar()
+        Dim f = Arranca()
+        Try
+            ' Mover: sólo A seleccionado, arrastre (+10,+20) desde cualquier punto.
+            Form1.Nodos(0).Sel = True : f.TotalNodosSel = 1
+            f.btnModoMoverGrafo.PerformClick()
+            Raton(f, "MouseDown", MouseButtons.Left, 600, 600)
+            Raton(f, "MouseMove", MouseButtons.Left, 610, 620)
+            Raton(f, "MouseUp", MouseButtons.Left, 610, 620)
+            Assert.Equal("110,120", XY(0)) : Assert.Equal("300,100", XY(1))
+            f.btnModoMoverGrafo.PerformClick()
+            ' Girar sobre el centro (400,400) un cuarto de vuelta: B(300,100) -> (700,300).
+            Form1.Nodos(0).Sel = False : Form1.Nodos(1).Sel = True
+            f.btnModoGirarGrafo.PerformClick()
+            Raton(f, "MouseWheel", MouseButtons.None, 0, 0, -CInt(9000 * Math.PI / 2))
+            Assert.Equal(700.0F, Form1.Nodos(1).X, 0) : Assert.Equal(300.0F, Form1.Nodos(1).Y, 0)
+            ' Girar sobre el nodo origen C(200,300): B(700,300) -> (200,800).
+            Form1.Nd1S = 2
+            f.btnModoGirarGrafoNodoSel.PerformClick()
+            Raton(f, "MouseWheel", MouseButtons.None, 0, 0, -CInt(9000 * Math.PI / 2))
+            Assert.Equal(200.0F, Form1.Nodos(1).X, 0) : Assert.Equal(800.0F, Form1.Nodos(1).Y, 0)
+            ' Contraer hacia C: 500/100 = 5 unidades -> (200,795).
+            f.btnModoContraerGrafoNodoSel.PerformClick()
+            Raton(f, "MouseWheel", MouseButtons.None, 0, 0, -500)
+            Assert.Equal(795.0F, Form1.Nodos(1).Y, 1)
+            ' Contraer hacia el centro (400,400): (200,795) avanza 5 por la recta.
+            f.btnModoContraerGrafo.PerformClick()
+            Raton(f, "MouseWheel", MouseButtons.None, 0, 0, -500)
+            Dim d = Math.Sqrt(200 ^ 2 + 395 ^ 2)
+            Assert.Equal(CSng(200 + 5 * 200 / d), Form1.Nodos(1).X, 1)
+            ' Ajustar tapiz: A(110,120) B(...) C(200,300) -> caja con margen 50, tapiz = caja + 100.
+            Form1.Nodos(1).X = 300 : Form1.Nodos(1).Y = 100
+            f.btnAjustarTapiz.PerformClick()
+            ' caja x 95..315, y 85..315 -> desplaza (45,35); tapiz 320 x 330
+            Assert.Equal("65,85", XY(0)) : Assert.Equal(320.0F, Form1.Grafico.TapizX) : Assert.Equal(330.0F, Form1.Grafico.TapizY)
+            ' Centrar con tapiz 800: sobran (800-320)/2 = 240 y (800-330)/2 = 235.
+            Form1.Grafico.TapizX = 800 : Form1.Grafico.TapizY = 800
+            f.btnCentrarGrafo.PerformClick()
+            Assert.Equal("305,320", XY(0))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
 End Class
