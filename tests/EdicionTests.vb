@@ -240,4 +240,50 @@ Public Class EdicionTests
         End Try
     End Sub
 
+    ' Celda (fila, columna) de la tabla visible como texto; vacía si no tiene valor.
+    Private Shared Function Celda(f As Form1, fila As Integer, col As Integer) As String
+        Return If(f.DGTabla.Rows(fila).Cells(col).Value, "").ToString()
+    End Function
+
+    ' Edita una celda como la valida la tabla (CellValidating con el texto tecleado).
+    Private Shared Sub Edita(f As Form1, fila As Integer, col As Integer, texto As String)
+        f.DGTabla.CurrentCell = f.DGTabla.Rows(fila).Cells(col)
+        If f.DGTabla.EditingControl IsNot Nothing Then f.DGTabla.EditingControl.Text = texto
+        Dim e = Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs),
+            Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, New Object() {col, fila, texto}, Nothing)
+        Llama(f, "DGTabla_CellValidating", f.DGTabla, e)
+    End Sub
+
+    Private Shared Sub Pestaña(f As Form1, nombre As String)
+        f.TabControlTabla.SelectedTab = f.TabControlTabla.TabPages(nombre)
+        f.DibujaTabla()
+    End Sub
+
+    <Fact> Sub Tabla_GrafoAMatricesEditarYVolverAGrafica()
+        Dim f = Arranca()
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            Assert.True(f.DGTabla.Visible) : Assert.False(f.PictureBox1.Visible)
+            Assert.Contains("pérdida de los estilos", Programa.Mensajes.Last())
+            Pestaña(f, "TabCosteArcos")
+            ' Filas origen, columnas destino (columna 1 = A).
+            Assert.Equal("2", Celda(f, 0, 2)) : Assert.Equal("6", Celda(f, 1, 3)) : Assert.Equal("", Celda(f, 1, 1))
+            Pestaña(f, "TabValorNodos")
+            Assert.Equal("B", Celda(f, 1, 0)) : Assert.Equal("20", Celda(f, 1, 1))
+            ' Ediciones: valor de C = 7, nombre de A = "Q", coste C->A = 4, coste A->B borrado.
+            Edita(f, 2, 1, "7") : Edita(f, 1, 0, "Q")
+            Pestaña(f, "TabCosteArcos")
+            Edita(f, 2, 1, "4") : Edita(f, 0, 2, "")
+            f.mnuEdicionGrafica.PerformClick()
+            Assert.True(f.PictureBox1.Visible)
+            Assert.Equal({"Q", "C"}, Form1.Nodos.Skip(1).Select(Function(n) n.Texto).ToArray())
+            Assert.Equal(7.0F, Form1.Nodos(2).Valor)
+            ' A->B sigue (mínimo y máximo 0 siguen siendo valores); B->C 6; C->A 4.
+            Dim arcos = Form1.Arcos.Take(CInt(Form1.TotalArcos)).Select(Function(a) a.Nd1 & ">" & a.Nd2 & ":" & a.Coste).OrderBy(Function(t) t)
+            Assert.Equal({"0>1:0", "1>2:6", "2>0:4"}, arcos.ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
 End Class
