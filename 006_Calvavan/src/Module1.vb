@@ -66,7 +66,7 @@ Module Module1
         Form1.VentanaSolving.btnStopSolving.Checked = False               ' NO Stop Solving
         Form1.VentanaSolving.btnSolving.Enabled = True                    ' Solving
         Form1.VentanaSolving.btnStopSolving.Enabled = True                ' Stop Solving
-        frmSolving.tbPrioridadHiloSolver.Value = 2                        ' Prioridad L/M/H
+        Form1.VentanaSolving.tbPrioridadHiloSolver.Value = 2              ' Prioridad L/M/H
         Form1.VentanaSolving.Cursor = Cursors.AppStarting                 ' Puntero de Trabajo
         Form1.VentanaSolving.StartPosition = FormStartPosition.CenterScreen
         ' Lets the window and button states repaint before the caller goes on to the blocking read
@@ -124,6 +124,7 @@ Module Module1
         ' < 0 and (-TIME)isinterrupt(0) -> timeout at -TIME and return -1
         ' if timeout == 0 then no timeout
         lpsolve55.set_timeout(Form1.lp1_worker, Form1.CFGSolver_lpsolve_timeout)
+        Call IniciaLogSolver()
 
         ' Dumping the model out to mps and lp formats
         lpsolve55.write_mps(Form1.lp1_worker, CurDir() & "\CalvavanLP~.mps")
@@ -138,7 +139,7 @@ Module Module1
         Form1.VentanaSolving.txtLogSolving.Text = ""
         Form1.VentanaSolving.StatusBar1.Items.Item(0).Text = "lp_solve 5.5.2.0"
 
-        frmSolving.btn1aFactible.Checked = False
+        Form1.VentanaSolving.btn1aFactible.Checked = False
 
         ' frmSolving gets the same start time that is later used to compute the process time
         ' written to the report.
@@ -178,7 +179,7 @@ Module Module1
         ' within 1e-7 of the bound.
         lpsolve55.set_mip_gap(Form1.lp1_worker, True, 0.0000001)
 
-        If frmSolving.btn1aFactible.Checked Then
+        If Form1.VentanaSolving.btn1aFactible.Checked Then
             lpsolve55.set_break_at_first(Form1.lp1_worker, True)
         End If
 
@@ -189,8 +190,8 @@ Module Module1
         Form1.VentanaSolving.pgbTiempo.Minimum = 0
         Form1.VentanaSolving.pgbTiempo.Value = 0
 
-        frmSolving.tbPrioridadHiloSolver.Value = 2
-        frmSolving.Refresh()
+        Form1.VentanaSolving.tbPrioridadHiloSolver.Value = 2
+        Form1.VentanaSolving.Refresh()
         Application.DoEvents()
 
         ' =============================================================
@@ -255,6 +256,11 @@ Module Module1
             If Not HiloSolver.IsAlive Then
                 Form1.StopSolving = True
             End If
+
+            ' La elección de parar en la primera solución factible llega al Solver mientras resuelve.
+            lpsolve55.set_break_at_first(Form1.lp1_worker, Form1.VentanaSolving.btn1aFactible.Checked)
+            ' El Log del Solver se escribe en el hilo del Solver; aquí se muestra en la Ventana.
+            If Form1.VentanaSolving.txtLogSolving.Text <> Form1.TextoLogSolving Then Form1.VentanaSolving.txtLogSolving.Text = Form1.TextoLogSolving
 
             ' The loop runs on the UI thread, so without this the window would not repaint or
             ' respond to its buttons.
@@ -421,7 +427,6 @@ Module Module1
 
     ' =========================================================================================================================
     ' ####### Progreso del Proceso de Resolución del Modelo Matemático => Solver_lpsolve_logfunc => lp_solve.
-    ' Nota: La función principal del log no ha podido ser aprovechada para el Solver y parece no funcionar.
     ' =========================================================================================================================
     ' 
     ' Resumen:  http://lpsolve.sourceforge.net/5.1/solve.htm
@@ -464,11 +469,8 @@ Module Module1
         ' Only Lf is replaced, so each message becomes one line. A CR inside Buf is kept.
         TextoRevisado = TextoRevisado.Replace(ControlChars.Lf, " ")
 
-        ' Pegar el ultimo Texto al buffer.
+        ' Pegar el ultimo Texto al buffer, que el bucle de progreso muestra en la Ventana del Log de Solving.
         Form1.TextoLogSolving = Form1.TextoLogSolving & TextoRevisado & ControlChars.NewLine
-
-        ' Pegar el ultimo Texto al TextBox de la Ventana del Log de Solving.
-        Form1.VentanaSolving.txtLogSolving.Text &= TextoRevisado & ControlChars.NewLine
 
     End Sub
     ''' <summary>

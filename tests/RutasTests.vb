@@ -1,0 +1,123 @@
+Imports Xunit
+Imports Calvavan
+
+' Trabajos de rutas y MILP (issue 7): modelo LP escrito, resuelto por lp_solve, arcos de la
+' solución y informe; y las comprobaciones de los manejadores.
+Public Class RutasTests
+
+    ' Grafo pequeño en las estructuras del programa: valores de los nodos y arcos (Nd1, Nd2, Coste).
+    Private Sub Grafo(f As Form1, valores As Single(), ParamArray arcos As Single()())
+        Form1.TotalNodos = valores.Length
+        ReDim Form1.Nodos(valores.Length - 1)
+        For i = 0 To valores.Length - 1
+            Form1.Nodos(i).Texto = ChrW(65 + i) : Form1.Nodos(i).Valor = valores(i)
+            Form1.Nodos(i).X = 60 + 80 * i : Form1.Nodos(i).Y = 60 + 40 * (i Mod 2)
+            Form1.Nodos(i).Radio = 10 : Form1.Nodos(i).Grosor = 1 : Form1.Nodos(i).Col = Color.White
+        Next
+        Form1.TotalArcos = arcos.Length
+        ReDim Form1.Arcos(arcos.Length - 1)
+        For k = 0 To arcos.Length - 1
+            Form1.Arcos(k).Nd1 = CLng(arcos(k)(0)) : Form1.Arcos(k).Nd2 = CLng(arcos(k)(1))
+            Form1.Arcos(k).Coste = arcos(k)(2) : Form1.Arcos(k).Min = 0 : Form1.Arcos(k).Max = 100
+            Form1.Arcos(k).Col = Color.Black : Form1.Arcos(k).Grosor = 1 : Form1.Arcos(k).Texto = ""
+            Form1.Arcos(k).EstiloFlechaArco = 1
+        Next
+        Form1.Grafico.costArco = True : Form1.Grafico.costNodo = True
+        Form1.Grafico.minArco = True : Form1.Grafico.maxArco = True
+        f.ActivarMenusAnalisis()
+    End Sub
+
+    Private Function A(ParamArray v As Single()) As Single()
+        Return v
+    End Function
+
+    ' Índices de los arcos dibujados con el color dado.
+    Private Function Marcados(c As Color) As String
+        Return String.Join(",", Enumerable.Range(0, CInt(Form1.TotalArcos)).Where(Function(k) Form1.Arcos(k).Col.ToArgb() = c.ToArgb()))
+    End Function
+
+    <Fact>
+    Public Sub Transbordo_EnviaLaOfertaPorElCaminoMasBarato()
+        Dim f = Programa.Principal()
+        Try
+            ' A ofrece 5, C pide 5; A→B→C cuesta 2 por unidad, A→C 3: óptimo 10 por A→B→C.
+            Grafo(f, A(-5, 0, 5), A(0, 1, 1), A(1, 2, 1), A(0, 2, 3))
+            f.btnAnTransbordo.PerformClick()
+            Assert.Equal("0,1", Marcados(Form1.CFGColorFlujos))
+            Assert.Contains("x_0_1:: A --> B = ", Form1.txtResultadosAlgoritmo)
+            Assert.Contains("10", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TSP_RecorreElCicloMasBarato()
+        Dim f = Programa.Principal()
+        Try
+            ' A→B→C→A cuesta 3; el ciclo inverso, 15.
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(2, 0, 1), A(1, 0, 5), A(2, 1, 5), A(0, 2, 5))
+            f.btnAnTSP.PerformClick()
+            Assert.Equal("0,1,2", Marcados(Form1.CFGColorRutas(1)))
+            Assert.Contains("función objetivo = 3", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MTSP_DosViajantesUnClienteCadaUno()
+        Dim f = Programa.Principal()
+        Try
+            ' Origen A; con 2 viajantes y 1 cliente como máximo: A→B→A (2) y A→C→A (4), total 6.
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2), A(1, 2, 1), A(2, 1, 1))
+            Form1.Nd1S = 0 : f.ActivarMenusAnalisis()
+            Programa.AlDialogo = Sub(d)
+                                     Dim m = DirectCast(d, frmMTSP)
+                                     m.udNumViajantes.Value = 2 : m.udMaxClientes.Value = 1
+                                     m.btnAceptar.PerformClick()
+                                 End Sub
+            f.btnAnMTSP.PerformClick()
+            Assert.Equal("0,1,2,3", String.Join(",", Enumerable.Range(0, 6).Where(Function(k) Form1.Arcos(k).Grosor = Form1.CFGTrazoRutas)))
+            Assert.Contains("Distancia total = 6", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RutaSeleccion_VaPorLosCaminosMinimosEntreLosNodosElegidos()
+        Dim f = Programa.Principal()
+        Try
+            ' Elegidos A y C: A→B→C (2) y C→D→A (2) mejor que C→A (5); ruta de 4.
+            Grafo(f, A(0, 0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(2, 0, 5), A(2, 3, 1), A(3, 0, 1))
+            Form1.Nodos(0).Sel = True : Form1.Nodos(2).Sel = True : f.TotalNodosSel = 2 : f.ActivarMenusAnalisis()
+            f.btnAnRutas.PerformClick()
+            Assert.Equal("0,1,3,4", String.Join(",", Enumerable.Range(0, 5).Where(Function(k) Form1.Arcos(k).Grosor > Form1.Grafico.TrazoArco)))
+            Assert.Contains("Distancia total = 4 unidades", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MRutas_DosRutasDesdeElOrigen()
+        Dim f = Programa.Principal()
+        Try
+            ' Origen A, clientes B y C (C por D): A→B→A (2) y A→D→C→A (4); B→C no se usa.
+            Grafo(f, A(0, 0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 3, 1), A(3, 2, 1), A(2, 0, 2), A(1, 2, 10))
+            Form1.Nd1S = 0 : Form1.Nodos(1).Sel = True : Form1.Nodos(2).Sel = True : f.TotalNodosSel = 2 : f.ActivarMenusAnalisis()
+            Programa.AlDialogo = Sub(d)
+                                     Dim m = DirectCast(d, frmMTSP)
+                                     m.udNumViajantes.Value = 2 : m.udMaxClientes.Value = 1
+                                     m.btnAceptar.PerformClick()
+                                 End Sub
+            f.btnAnMRutas.PerformClick()
+            Assert.Equal("0,1,2,3,4", String.Join(",", Enumerable.Range(0, 6).Where(Function(k) Form1.Arcos(k).Grosor > Form1.Grafico.TrazoArco)))
+            Assert.Contains("Distancia total = 6 unidades", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+End Class
