@@ -120,4 +120,74 @@ Public Class RutasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub VentanaSolving_MuestraProgresoYLogYElInformeSusVistasLPyMPS()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(2, 0, 1), A(1, 0, 5), A(2, 1, 5), A(0, 2, 5))
+            Form1.VentanaSolving.tbPrioridadHiloSolver.Value = 4
+            f.btnAnTSP.PerformClick()
+            Dim v = Form1.VentanaSolving
+            Assert.False(v.Visible)
+            Assert.False(v.btn1aFactible.Checked)
+            Assert.Equal(2, v.tbPrioridadHiloSolver.Value)
+            Assert.StartsWith("Iteraciones = ", v.lblIteraciones.Text)
+            Assert.Contains("Optimal solution", v.txtLogSolving.Text)
+            f.CajaSolucion.btnVerLP.PerformClick()
+            Assert.Contains("min: +x_0_1 +x_1_2 +x_2_0 +5 x_1_0", f.CajaSolucion.txtResultados.Text)
+            f.CajaSolucion.btnVerMPS.PerformClick()
+            Assert.Contains("ROWS", f.CajaSolucion.txtResultados.Text)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Comprobaciones_OfertaMenorQueDemanda()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(-3, 0, 5), A(0, 1, 1), A(1, 2, 1))
+            f.btnAnTransbordo.PerformClick()
+            Assert.Contains("no está equilibrado", Programa.Mensajes.Single())
+            Assert.Equal("", Marcados(Form1.CFGColorFlujos))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Comprobaciones_NodoSinArcoDeEntradaOSalida()
+        Dim f = Programa.Principal()
+        Try
+            ' D sin arcos (transbordo); C sin arco de salida (TSP, m-TSP).
+            Grafo(f, A(-1, 0, 1, 0), A(0, 1, 1), A(1, 2, 1))
+            f.btnAnTransbordo.PerformClick()
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(1, 0, 1))
+            f.btnAnTSP.PerformClick()
+            Llama(f, "MTSP", 1L, 0L, 2L)
+            Assert.Equal({"nodos no conectados.", "nodos no conectados completamente.", "nodos no conectados completamente."},
+                         Programa.Mensajes.Select(Function(m) m.Split(vbCr(0), vbLf(0))(0).Substring(m.IndexOf("nodos"))).ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Comprobaciones_SinSeleccion()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(2, 0, 1))
+            Assert.False(f.btnAnRutas.Enabled Or f.btnAnMRutas.Enabled Or f.btnAnMTSP.Enabled)
+            Form1.Nodos(1).Sel = True : f.TotalNodosSel = 1 : f.ActivarMenusAnalisis()
+            f.btnAnRutas.PerformClick()
+            Form1.Nd1S = 0 : f.ActivarMenusAnalisis()
+            f.btnAnMRutas.PerformClick()
+            Llama(f, "MTSP", 1L, -1L, 2L)
+            Assert.Equal({"Debe seleccionar al menos dos Nodos para definir una ruta.", "Debe seleccionar al menos dos Nodos para definir las ruta.",
+                          "Nodo Origen incorrecto." & vbCrLf & "Seleccione un nodo origen del grafo y vuelva a intentarlo."}, Programa.Mensajes.ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
 End Class
