@@ -190,4 +190,110 @@ Public Class RutasTests
         End Try
     End Sub
 
+    ' Contesta al diálogo de fichero (abrir o guardar) con la ruta dada.
+    Private Sub Fichero(ruta As String)
+        Programa.AlDialogo = Sub(d)
+                                 Dim cs = d.Controls.Cast(Of Control)()
+                                 cs.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = ruta
+                                 DirectCast(cs.First(Function(c) TypeOf c Is Button AndAlso (c.Text = "Open" OrElse c.Text = "Save")), Button).PerformClick()
+                             End Sub
+    End Sub
+
+    ' Fichero VRP-XML con el depósito en A, clientes (nodo, demanda) y vehículos de las capacidades dadas.
+    Private Function FicheroVRPXML(capacidades As Decimal(), ParamArray clientes As Integer()()) As String
+        Dim ds As DataSet = New dsVRP_XML, ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_cvrp.vrpxml")
+        Dim Fila = Function(tabla As String, padre As DataRow, valores As Object()) As DataRow
+                       Dim t = ds.Tables(tabla), r = t.NewRow()
+                       For c = 0 To valores.Length - 1 Step 2 : r(CStr(valores(c))) = valores(c + 1) : Next
+                       t.Rows.Add(r)
+                       If padre IsNot Nothing Then r.SetParentRow(padre)
+                       Return r
+                   End Function
+        Dim e = Fila("Escenario", Nothing, {"Titulo", "CVRP"})
+        Fila("Deposito", e, {"IdNodo", 0, "EtiquetaNodo", "A"})
+        For v = 0 To capacidades.Length - 1
+            Fila("Vehiculos", e, {"IdVehiculo", v + 1, "Descripcion", "camión " & (v + 1), "Capacidad", capacidades(v)})
+        Next
+        For c = 0 To clientes.Length - 1
+            Fila("Clientes", e, {"IdCliente", c + 1, "Descripcion", "cliente " & (c + 1), "IdNodo", clientes(c)(0), "EtiquetaNodo", ChrW(65 + clientes(c)(0)), "Demanda", clientes(c)(1)})
+        Next
+        ds.WriteXml(ruta)
+        Return ruta
+    End Function
+
+    ' Abre un fichero VRP-XML en la ventana de datos como el usuario (menú, Leer, diálogo).
+    Private Function AbreVRPXML(f As Form1, ruta As String) As frmVRPXML
+        Dim x = DirectCast(Programa.Campo(f, "_CajaVRPXML"), frmVRPXML)
+        f.btnAnVRPXML.PerformClick()
+        Fichero(ruta)
+        x.btnLeer.PerformClick()
+        Return x
+    End Function
+
+    <Fact>
+    Public Sub DatosVRPXML_AbrirGuardarComoNuevoYEnlazar()
+        Dim f = Programa.Principal()
+        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_datos.xml")
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            Dim x = AbreVRPXML(f, FicheroVRPXML({4D, 5D}, {2, 3}))
+            Assert.True(x.TabControl1.TabPages.Cast(Of TabPage).All(Function(t) t.Enabled))
+            Assert.Equal({"2", "9", "1", "3"}, {x.lblTamFlota.Text, x.lblCapFlota.Text, x.lblNumClientes.Text, x.lblDemandaClientes.Text})
+            Fichero(ruta)
+            x.btnGrabarComo.PerformClick()
+            Assert.Equal(ruta, x.StatusBar1.Items(0).Text)
+            Dim xml = IO.File.ReadAllText(ruta)
+            Assert.Contains("<Capacidad>5</Capacidad>", xml) : Assert.Contains("<EtiquetaNodo>C</EtiquetaNodo>", xml)
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            x.btnNuevo.PerformClick()
+            Assert.Equal({0, 0}, {x.dsVRP_XML.Tables("Vehiculos").Rows.Count, x.dsVRP_XML.Tables("Clientes").Rows.Count})
+            Assert.Equal("", x.StatusBar1.Items(0).Text)
+            Grafo(f, A(0, 0, 0, 0), A(0, 1, 1))
+            x.btnEnlazar.PerformClick()
+            Assert.Equal("A,B,C,D", String.Join(",", x.cbNodosClientes.Items.Cast(Of String)))
+        Finally
+            Programa.Cierra()
+            IO.File.Delete(ruta)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CVRP_DosVehiculosDeCapacidad4ParaDosClientesDe3()
+        Dim f = Programa.Principal()
+        Try
+            ' Depósito A; B y C piden 3; con capacidad 4 cada uno va en su vehículo: A→B→A (2) + A→C→A (4) = 6.
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2), A(1, 2, 1), A(2, 1, 1))
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            AbreVRPXML(f, FicheroVRPXML({4D, 4D}, {1, 3}, {2, 3}))
+            Programa.AlDialogo = Sub(d)
+                                     Dim c = DirectCast(d, frmCVRP)
+                                     c.rbMinDistancia.Checked = True : c.rbSoloNecesarios.Checked = True
+                                     c.btnAceptar.PerformClick()
+                                 End Sub
+            f.btnAnRutasCVRP.PerformClick()
+            Assert.Equal("0,1,2,3", String.Join(",", Enumerable.Range(0, 6).Where(Function(k) Form1.Arcos(k).Grosor > Form1.Grafico.TrazoArco)))
+            Assert.StartsWith("DISTANCIA TOTAL MÍNIMA (COSTE O TIEMPO) - PROBLEMA DE RUTAS CON VEHÍCULOS CAPACITADOS (CVRP)", Form1.txtResultadosAlgoritmo)
+            Assert.Contains("Distancia total = 6 unidades", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Comprobaciones_DatosVRPIncorrectos()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2))
+            f.btnAnRutasCVRP.PerformClick()
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            AbreVRPXML(f, FicheroVRPXML({4D}, {1, 3}, {2, 3}))
+            f.btnAnRutasCVRP.PerformClick()
+            Assert.StartsWith("Debe existir una estructura de datos VRP-XML.", Programa.Mensajes(0))
+            Assert.StartsWith("La capacidad total de los vehículos = 4 de la estructura de datos VRP-XML es insuficiente para atender la demanda total = 6", Programa.Mensajes(2))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
 End Class
