@@ -1,0 +1,299 @@
+Imports Xunit
+Imports Calvavan
+
+' Trabajos de rutas y MILP (issue 7): modelo LP escrito, resuelto por lp_solve, arcos de la
+' solución y informe; y las comprobaciones de los manejadores.
+Public Class RutasTests
+
+    ' Grafo pequeño en las estructuras del programa: valores de los nodos y arcos (Nd1, Nd2, Coste).
+    Private Sub Grafo(f As Form1, valores As Single(), ParamArray arcos As Single()())
+        Form1.TotalNodos = valores.Length
+        ReDim Form1.Nodos(valores.Length - 1)
+        For i = 0 To valores.Length - 1
+            Form1.Nodos(i).Texto = ChrW(65 + i) : Form1.Nodos(i).Valor = valores(i)
+            Form1.Nodos(i).X = 60 + 80 * i : Form1.Nodos(i).Y = 60 + 40 * (i Mod 2)
+            Form1.Nodos(i).Radio = 10 : Form1.Nodos(i).Grosor = 1 : Form1.Nodos(i).Col = Color.White
+        Next
+        Form1.TotalArcos = arcos.Length
+        ReDim Form1.Arcos(arcos.Length - 1)
+        For k = 0 To arcos.Length - 1
+            Form1.Arcos(k).Nd1 = CLng(arcos(k)(0)) : Form1.Arcos(k).Nd2 = CLng(arcos(k)(1))
+            Form1.Arcos(k).Coste = arcos(k)(2) : Form1.Arcos(k).Min = 0 : Form1.Arcos(k).Max = 100
+            Form1.Arcos(k).Col = Color.Black : Form1.Arcos(k).Grosor = 1 : Form1.Arcos(k).Texto = ""
+            Form1.Arcos(k).EstiloFlechaArco = 1
+        Next
+        Form1.Grafico.costArco = True : Form1.Grafico.costNodo = True
+        Form1.Grafico.minArco = True : Form1.Grafico.maxArco = True
+        f.ActivarMenusAnalisis()
+    End Sub
+
+    Private Function A(ParamArray v As Single()) As Single()
+        Return v
+    End Function
+
+    ' Índices de los arcos dibujados con el color dado.
+    Private Function Marcados(c As Color) As String
+        Return String.Join(",", Enumerable.Range(0, CInt(Form1.TotalArcos)).Where(Function(k) Form1.Arcos(k).Col.ToArgb() = c.ToArgb()))
+    End Function
+
+    <Fact>
+    Public Sub Transbordo_EnviaLaOfertaPorElCaminoMasBarato()
+        Dim f = Programa.Principal()
+        Try
+            ' A ofrece 5, C pide 5; A→B→C cuesta 2 por unidad, A→C 3: óptimo 10 por A→B→C.
+            Grafo(f, A(-5, 0, 5), A(0, 1, 1), A(1, 2, 1), A(0, 2, 3))
+            f.btnAnTransbordo.PerformClick()
+            Assert.Equal("0,1", Marcados(Form1.CFGColorFlujos))
+            Assert.Contains("x_0_1:: A --> B = ", Form1.txtResultadosAlgoritmo)
+            Assert.Contains("10", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TSP_RecorreElCicloMasBarato()
+        Dim f = Programa.Principal()
+        Try
+            ' A→B→C→A cuesta 3; el ciclo inverso, 15.
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(2, 0, 1), A(1, 0, 5), A(2, 1, 5), A(0, 2, 5))
+            f.btnAnTSP.PerformClick()
+            Assert.Equal("0,1,2", Marcados(Form1.CFGColorRutas(1)))
+            Assert.Contains("función objetivo = 3", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MTSP_DosViajantesUnClienteCadaUno()
+        Dim f = Programa.Principal()
+        Try
+            ' Origen A; con 2 viajantes y 1 cliente como máximo: A→B→A (2) y A→C→A (4), total 6.
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2), A(1, 2, 1), A(2, 1, 1))
+            Form1.Nd1S = 0 : f.ActivarMenusAnalisis()
+            Programa.AlDialogo = Sub(d)
+                                     Dim m = DirectCast(d, frmMTSP)
+                                     m.udNumViajantes.Value = 2 : m.udMaxClientes.Value = 1
+                                     m.btnAceptar.PerformClick()
+                                 End Sub
+            f.btnAnMTSP.PerformClick()
+            Assert.Equal("0,1,2,3", String.Join(",", Enumerable.Range(0, 6).Where(Function(k) Form1.Arcos(k).Grosor = Form1.CFGTrazoRutas)))
+            Assert.Contains("Distancia total = 6", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RutaSeleccion_VaPorLosCaminosMinimosEntreLosNodosElegidos()
+        Dim f = Programa.Principal()
+        Try
+            ' Elegidos A y C: A→B→C (2) y C→D→A (2) mejor que C→A (5); ruta de 4.
+            Grafo(f, A(0, 0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(2, 0, 5), A(2, 3, 1), A(3, 0, 1))
+            Form1.Nodos(0).Sel = True : Form1.Nodos(2).Sel = True : f.TotalNodosSel = 2 : f.ActivarMenusAnalisis()
+            f.btnAnRutas.PerformClick()
+            Assert.Equal("0,1,3,4", String.Join(",", Enumerable.Range(0, 5).Where(Function(k) Form1.Arcos(k).Grosor > Form1.Grafico.TrazoArco)))
+            Assert.Contains("Distancia total = 4 unidades", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MRutas_DosRutasDesdeElOrigen()
+        Dim f = Programa.Principal()
+        Try
+            ' Origen A, clientes B y C (C por D): A→B→A (2) y A→D→C→A (4); B→C no se usa.
+            Grafo(f, A(0, 0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 3, 1), A(3, 2, 1), A(2, 0, 2), A(1, 2, 10))
+            Form1.Nd1S = 0 : Form1.Nodos(1).Sel = True : Form1.Nodos(2).Sel = True : f.TotalNodosSel = 2 : f.ActivarMenusAnalisis()
+            Programa.AlDialogo = Sub(d)
+                                     Dim m = DirectCast(d, frmMTSP)
+                                     m.udNumViajantes.Value = 2 : m.udMaxClientes.Value = 1
+                                     m.btnAceptar.PerformClick()
+                                 End Sub
+            f.btnAnMRutas.PerformClick()
+            Assert.Equal("0,1,2,3,4", String.Join(",", Enumerable.Range(0, 6).Where(Function(k) Form1.Arcos(k).Grosor > Form1.Grafico.TrazoArco)))
+            Assert.Contains("Distancia total = 6 unidades", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VentanaSolving_MuestraProgresoYLogYElInformeSusVistasLPyMPS()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(2, 0, 1), A(1, 0, 5), A(2, 1, 5), A(0, 2, 5))
+            Form1.VentanaSolving.tbPrioridadHiloSolver.Value = 4
+            f.btnAnTSP.PerformClick()
+            Dim v = Form1.VentanaSolving
+            Assert.False(v.Visible)
+            Assert.False(v.btn1aFactible.Checked)
+            Assert.Equal(2, v.tbPrioridadHiloSolver.Value)
+            Assert.StartsWith("Iteraciones = ", v.lblIteraciones.Text)
+            Assert.Contains("Optimal solution", v.txtLogSolving.Text)
+            f.CajaSolucion.btnVerLP.PerformClick()
+            Assert.Contains("min: +x_0_1 +x_1_2 +x_2_0 +5 x_1_0", f.CajaSolucion.txtResultados.Text)
+            f.CajaSolucion.btnVerMPS.PerformClick()
+            Assert.Contains("ROWS", f.CajaSolucion.txtResultados.Text)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Comprobaciones_OfertaMenorQueDemanda()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(-3, 0, 5), A(0, 1, 1), A(1, 2, 1))
+            f.btnAnTransbordo.PerformClick()
+            Assert.Contains("no está equilibrado", Programa.Mensajes.Single())
+            Assert.Equal("", Marcados(Form1.CFGColorFlujos))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Comprobaciones_NodoSinArcoDeEntradaOSalida()
+        Dim f = Programa.Principal()
+        Try
+            ' D sin arcos (transbordo); C sin arco de salida (TSP, m-TSP).
+            Grafo(f, A(-1, 0, 1, 0), A(0, 1, 1), A(1, 2, 1))
+            f.btnAnTransbordo.PerformClick()
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(1, 0, 1))
+            f.btnAnTSP.PerformClick()
+            Llama(f, "MTSP", 1L, 0L, 2L)
+            Assert.Equal({"nodos no conectados.", "nodos no conectados completamente.", "nodos no conectados completamente."},
+                         Programa.Mensajes.Select(Function(m) m.Split(vbCr(0), vbLf(0))(0).Substring(m.IndexOf("nodos"))).ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Comprobaciones_SinSeleccion()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1), A(2, 0, 1))
+            Assert.False(f.btnAnRutas.Enabled Or f.btnAnMRutas.Enabled Or f.btnAnMTSP.Enabled)
+            Form1.Nodos(1).Sel = True : f.TotalNodosSel = 1 : f.ActivarMenusAnalisis()
+            f.btnAnRutas.PerformClick()
+            Form1.Nd1S = 0 : f.ActivarMenusAnalisis()
+            f.btnAnMRutas.PerformClick()
+            Llama(f, "MTSP", 1L, -1L, 2L)
+            Assert.Equal({"Debe seleccionar al menos dos Nodos para definir una ruta.", "Debe seleccionar al menos dos Nodos para definir las ruta.",
+                          "Nodo Origen incorrecto." & vbCrLf & "Seleccione un nodo origen del grafo y vuelva a intentarlo."}, Programa.Mensajes.ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    ' Contesta al diálogo de fichero (abrir o guardar) con la ruta dada.
+    Private Sub Fichero(ruta As String)
+        Programa.AlDialogo = Sub(d)
+                                 Dim cs = d.Controls.Cast(Of Control)()
+                                 cs.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = ruta
+                                 DirectCast(cs.First(Function(c) TypeOf c Is Button AndAlso (c.Text = "Open" OrElse c.Text = "Save")), Button).PerformClick()
+                             End Sub
+    End Sub
+
+    ' Fichero VRP-XML con el depósito en A, clientes (nodo, demanda) y vehículos de las capacidades dadas.
+    Private Function FicheroVRPXML(capacidades As Decimal(), ParamArray clientes As Integer()()) As String
+        Dim ds As DataSet = New dsVRP_XML, ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_cvrp.vrpxml")
+        Dim Fila = Function(tabla As String, padre As DataRow, valores As Object()) As DataRow
+                       Dim t = ds.Tables(tabla), r = t.NewRow()
+                       For c = 0 To valores.Length - 1 Step 2 : r(CStr(valores(c))) = valores(c + 1) : Next
+                       t.Rows.Add(r)
+                       If padre IsNot Nothing Then r.SetParentRow(padre)
+                       Return r
+                   End Function
+        Dim e = Fila("Escenario", Nothing, {"Titulo", "CVRP"})
+        Fila("Deposito", e, {"IdNodo", 0, "EtiquetaNodo", "A"})
+        For v = 0 To capacidades.Length - 1
+            Fila("Vehiculos", e, {"IdVehiculo", v + 1, "Descripcion", "camión " & (v + 1), "Capacidad", capacidades(v)})
+        Next
+        For c = 0 To clientes.Length - 1
+            Fila("Clientes", e, {"IdCliente", c + 1, "Descripcion", "cliente " & (c + 1), "IdNodo", clientes(c)(0), "EtiquetaNodo", ChrW(65 + clientes(c)(0)), "Demanda", clientes(c)(1)})
+        Next
+        ds.WriteXml(ruta)
+        Return ruta
+    End Function
+
+    ' Abre un fichero VRP-XML en la ventana de datos como el usuario (menú, Leer, diálogo).
+    Private Function AbreVRPXML(f As Form1, ruta As String) As frmVRPXML
+        Dim x = DirectCast(Programa.Campo(f, "_CajaVRPXML"), frmVRPXML)
+        f.btnAnVRPXML.PerformClick()
+        Fichero(ruta)
+        x.btnLeer.PerformClick()
+        Return x
+    End Function
+
+    <Fact>
+    Public Sub DatosVRPXML_AbrirGuardarComoNuevoYEnlazar()
+        Dim f = Programa.Principal()
+        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_datos.xml")
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            Dim x = AbreVRPXML(f, FicheroVRPXML({4D, 5D}, {2, 3}))
+            Assert.True(x.TabControl1.TabPages.Cast(Of TabPage).All(Function(t) t.Enabled))
+            Assert.Equal({"2", "9", "1", "3"}, {x.lblTamFlota.Text, x.lblCapFlota.Text, x.lblNumClientes.Text, x.lblDemandaClientes.Text})
+            Fichero(ruta)
+            x.btnGrabarComo.PerformClick()
+            Assert.Equal(ruta, x.StatusBar1.Items(0).Text)
+            Dim xml = IO.File.ReadAllText(ruta)
+            Assert.Contains("<Capacidad>5</Capacidad>", xml) : Assert.Contains("<EtiquetaNodo>C</EtiquetaNodo>", xml)
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            x.btnNuevo.PerformClick()
+            Assert.Equal({0, 0}, {x.dsVRP_XML.Tables("Vehiculos").Rows.Count, x.dsVRP_XML.Tables("Clientes").Rows.Count})
+            Assert.Equal("", x.StatusBar1.Items(0).Text)
+            Grafo(f, A(0, 0, 0, 0), A(0, 1, 1))
+            x.btnEnlazar.PerformClick()
+            Assert.Equal("A,B,C,D", String.Join(",", x.cbNodosClientes.Items.Cast(Of String)))
+        Finally
+            Programa.Cierra()
+            IO.File.Delete(ruta)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CVRP_DosVehiculosDeCapacidad4ParaDosClientesDe3()
+        Dim f = Programa.Principal()
+        Try
+            ' Depósito A; B y C piden 3; con capacidad 4 cada uno va en su vehículo: A→B→A (2) + A→C→A (4) = 6.
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2), A(1, 2, 1), A(2, 1, 1))
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            AbreVRPXML(f, FicheroVRPXML({4D, 4D}, {1, 3}, {2, 3}))
+            Programa.AlDialogo = Sub(d)
+                                     Dim c = DirectCast(d, frmCVRP)
+                                     c.rbMinDistancia.Checked = True : c.rbSoloNecesarios.Checked = True
+                                     c.btnAceptar.PerformClick()
+                                 End Sub
+            f.btnAnRutasCVRP.PerformClick()
+            Assert.Equal("0,1,2,3", String.Join(",", Enumerable.Range(0, 6).Where(Function(k) Form1.Arcos(k).Grosor > Form1.Grafico.TrazoArco)))
+            Assert.StartsWith("DISTANCIA TOTAL MÍNIMA (COSTE O TIEMPO) - PROBLEMA DE RUTAS CON VEHÍCULOS CAPACITADOS (CVRP)", Form1.txtResultadosAlgoritmo)
+            Assert.Contains("Distancia total = 6 unidades", Form1.txtResultadosAlgoritmo)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Comprobaciones_DatosVRPIncorrectos()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2))
+            f.btnAnRutasCVRP.PerformClick()
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            AbreVRPXML(f, FicheroVRPXML({4D}, {1, 3}, {2, 3}))
+            f.btnAnRutasCVRP.PerformClick()
+            Assert.StartsWith("Debe existir una estructura de datos VRP-XML.", Programa.Mensajes(0))
+            Assert.StartsWith("La capacidad total de los vehículos = 4 de la estructura de datos VRP-XML es insuficiente para atender la demanda total = 6", Programa.Mensajes(2))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+End Class
