@@ -177,12 +177,12 @@ Partial Public Class Form1
                             If atrKey = "GaB" Then Grafico.BArco = reader.Value
                             If atrKey = "GaG" Then Grafico.TrazoArco = reader.Value
                             If atrKey = "GaEPF" Then Grafico.EstiloFlechaArco = reader.Value
-                            If atrKey = "GnCA" Then Tmp1 = reader.Value
-                            If atrKey = "GnCR" Then Tmp2 = reader.Value
-                            If atrKey = "GnCG" Then Tmp3 = reader.Value
-                            If atrKey = "GnCB" Then
+                            If atrKey = "GaCA" Then Tmp1 = reader.Value
+                            If atrKey = "GaCR" Then Tmp2 = reader.Value
+                            If atrKey = "GaCG" Then Tmp3 = reader.Value
+                            If atrKey = "GaCB" Then
                                 Tmp4 = reader.Value
-                                Grafico.ColNodo = Color.FromArgb(Tmp1, Tmp2, Tmp3, Tmp4)
+                                Grafico.ColArco = Color.FromArgb(Tmp1, Tmp2, Tmp3, Tmp4)
                             End If
                         End If
 
