@@ -73,6 +73,231 @@ Public Class ArchivoTests
         Return Path.Combine(d, nombre)
     End Function
 
+    ' Un diálogo no modal de Form1 (campo WithEvents o no).
+    Private Shared Function Caja(Of T)(f As G, nombre As String) As T
+        Dim c = GetType(G).GetField("_" & nombre, Priv)
+        If c Is Nothing Then c = GetType(G).GetField(nombre, Priv)
+        Return CType(c.GetValue(f), T)
+    End Function
+
+    ' Importar datos con la opción, el modo y el separador dados ("" = tabulador).
+    Private Shared Sub Importa(f As G, texto As String, opcion As String, sustituir As Boolean, Optional separador As String = "")
+        Dim ruta = Temporal("i.txt")
+        Try
+            File.WriteAllText(ruta, texto)
+            f.mnuArchivoImportarDatos.PerformClick()
+            Dim c = Caja(Of Calvavan.frmImportarDatos)(f, "CajaImportar")
+            Assert.True(c.Visible)
+            CType(c.GetType().GetProperty(opcion, Priv Or BindingFlags.Public).GetValue(c), RadioButton).Checked = True
+            c.opSustituir.Checked = sustituir : c.opActualizar.Checked = Not sustituir
+            c.chkSPTab.Checked = (separador = "")
+            If separador <> "" Then c.txtSP.Text = separador
+            Contesta(ruta)
+            c.btnImportar.PerformClick()
+        Finally
+            Directory.Delete(Path.GetDirectoryName(ruta), True)
+        End Try
+    End Sub
+
+    Private Shared Function Arcos() As String
+        Return String.Join("|", G.Arcos.Take(CInt(G.TotalArcos)).Select(Function(x) $"{x.Nd1}>{x.Nd2} {x.Min},{x.Max},{x.Coste}"))
+    End Function
+
+    Private Shared Function Nodos() As String
+        Return String.Join("|", G.Nodos.Take(CInt(G.TotalNodos)).Select(Function(x) $"{x.Texto} {x.Valor}"))
+    End Function
+
+    <Fact>
+    Public Sub Nuevo_PideConfirmacion_YDejaElGrafoVacioConLosValoresPorDefecto()
+        Dim f = Programa.Principal()
+        Try
+            Grafo3(f)
+            G.Grafico.Zoom = 2 : G.Grafico.ColNodo = Color.Red : G.Grafico.Fichero = "x.grf"
+            Programa.Respuestas.Enqueue(DialogResult.Cancel)
+            f.mnuArchivoNuevo.PerformClick()
+            Assert.Equal(3, G.TotalNodos)
+            f.mnuArchivoNuevo.PerformClick()
+            Assert.Equal(2, Programa.Mensajes.Count)
+            Assert.Contains("¿Desea realmente crear un nuevo grafo?", Programa.Mensajes(1))
+            Assert.Equal(0, G.TotalNodos) : Assert.Equal(0, G.TotalArcos)
+            Assert.Equal(1.0F, G.Grafico.Zoom) : Assert.Equal(Color.LightSteelBlue, G.Grafico.ColNodo)
+            Assert.Equal(800.0F, G.Grafico.TapizX)
+            Assert.Equal("", G.Grafico.Fichero) : Assert.Equal(".graphML", G.Grafico.Extension)
+            Assert.True(f.mnuEdicionGrafica.Checked)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CrearAleatorio_DaNNodosYLaDensidadPedida()
+        Dim f = Programa.Principal()
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            f.mnuArchivoNuevoAleatorio.PerformClick()
+            Dim c = Caja(Of Calvavan.frmNuevoAleatorio)(f, "CajaNuevoAleatorio")
+            Assert.True(c.Visible)
+            ' Densidad 100 %: cada par ordenado i <> j tiene arco; sin arcos sobre un mismo nodo.
+            c.udTNodos.Value = 6 : c.udTArcos.Value = 100 : c.chkArcosMismoNodo.Checked = False
+            c.btnCrear.PerformClick()
+            Assert.False(c.Visible)
+            Assert.Equal(6, G.TotalNodos) : Assert.Equal(30, G.TotalArcos)
+            Assert.DoesNotContain(G.Arcos.Take(30), Function(a) a.Nd1 = a.Nd2)
+            Assert.All(G.Nodos.Take(6), Sub(n) Assert.InRange(n.X, 0, G.Grafico.TapizX))
+            ' Con arcos sobre un mismo nodo, los 6 lazos también; con densidad 0, ninguno.
+            Programa.Respuestas.Enqueue(DialogResult.Yes)
+            f.mnuArchivoNuevoAleatorio.PerformClick()
+            c.chkArcosMismoNodo.Checked = True
+            c.btnCrear.PerformClick()
+            Assert.Equal(36, G.TotalArcos)
+            Programa.Respuestas.Enqueue(DialogResult.Yes)
+            f.mnuArchivoNuevoAleatorio.PerformClick()
+            c.udTNodos.Value = 4 : c.udTArcos.Value = 0
+            c.btnCrear.PerformClick()
+            Assert.Equal(4, G.TotalNodos) : Assert.Equal(0, G.TotalArcos)
+            Assert.Equal("", G.Grafico.Fichero)
+            ' Contestar No a la confirmación deja el grafo.
+            Programa.Respuestas.Enqueue(DialogResult.No)
+            f.mnuArchivoNuevoAleatorio.PerformClick()
+            Assert.False(c.Visible)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Abrir_FicherosDefectuosos_DanElMensajeDelCodigo()
+        Dim f = Programa.Principal()
+        Dim ruta = Temporal("mal.grf")
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            File.WriteAllText(ruta, """Calvavan""" & vbCrLf & """versión: 1.2.7""" & vbCrLf & "x" & vbCrLf)
+            Contesta(ruta, 2)
+            f.mnuArchivoAbrir.PerformClick()
+            Assert.StartsWith("Ha fallado la operación de abrir fichero .grf", Programa.Mensajes.Last())
+            ' Un GraphML con la cabecera de Calvavan pero XML roto.
+            Dim xml = Temporal("mal.graphml")
+            File.WriteAllText(xml, "<?xml version=""1.0""?>" & vbCrLf & "<!-- a -->" & vbCrLf & "<!-- b -->" & vbCrLf &
+                              "<!-- c -->" & vbCrLf & "<!-- Fecha: 1/1/2020 -->" & vbCrLf & "<!-- Version: 1.2.7  -->" & vbCrLf & "<graphml><graph></node>")
+            Contesta(xml, 1)
+            f.mnuArchivoAbrir.PerformClick()
+            Assert.StartsWith("Ha fallado la operación de abrir fichero .graphML", Programa.Mensajes.Last())
+            Directory.Delete(Path.GetDirectoryName(xml), True)
+            ' Guardar sin nodos.
+            G.TotalNodos = 0
+            f.mnuArchivoGuardar.PerformClick()
+            Assert.Equal("Debe de crear primero algún nodo", Programa.Mensajes.Last())
+        Finally
+            Programa.Cierra()
+            Directory.Delete(Path.GetDirectoryName(ruta), True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportarDatos_MatricesDeArcos_SustituirYActualizar()
+        Dim f = Programa.Principal()
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            Grafo3(f)
+            ' Sustituir con una matriz de mínimos separada por tabuladores: A->B 4, B->C 7.5, C->A 2.
+            Importa(f, "#" & vbTab & "4" & vbTab & "#" & vbCrLf & "#" & vbTab & "#" & vbTab & "7.5" & vbCrLf &
+                       "2" & vbTab & "#" & vbTab & "#" & vbCrLf, "opMatrizMinimo", True)
+            Assert.Contains("Con la opción Sustituir activada", Programa.Mensajes.Last())
+            Assert.Equal("0 0|1 0|2 0", Nodos())
+            Assert.Equal("0>1 4,0,0|1>2 7.5,0,0|2>0 2,0,0", Arcos())
+            ' Actualizar con matrices de coste y de máximo separadas por comas: guardan el mínimo.
+            Importa(f, "#,3,#" & vbCrLf & "#,#,1" & vbCrLf & "5,#,#" & vbCrLf, "opMatrizCoste", False, ",")
+            Assert.Contains("Con la opción Actualizar activada", Programa.Mensajes.Last())
+            Importa(f, "#,9,#" & vbCrLf & "#,#,8" & vbCrLf & "7,#,#" & vbCrLf, "opMatrizMaximo", False, ",")
+            Assert.Equal("0>1 4,9,3|1>2 7.5,8,1|2>0 2,7,5", Arcos())
+            Assert.False(Caja(Of Calvavan.frmImportarDatos)(f, "CajaImportar").Visible)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportarDatos_ListasDeNodosDeUnaDosYTresColumnas()
+        Dim f = Programa.Principal()
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            Grafo3(f)
+            Importa(f, "X" & vbTab & "1.5" & vbCrLf & "Y" & vbTab & "2" & vbCrLf & "Z" & vbTab & "3" & vbCrLf, "opMatrizEtiquetaValor", False)
+            Assert.Equal("X 1.5|Y 2|Z 3", Nodos())
+            Assert.Equal(3, G.TotalArcos)
+            Importa(f, "4" & vbCrLf & "5" & vbCrLf & "6" & vbCrLf, "opMatrizValor", False)
+            Assert.Equal("0 4|1 5|2 6", Nodos())
+            Importa(f, "M" & vbCrLf & "N" & vbCrLf, "opMatrizEtiqueta", False)
+            Assert.Equal("M 0|N 0", Nodos())
+            Assert.Equal("0>1 1,5,2.5", Arcos())
+            Importa(f, "P,100,50" & vbCrLf & "Q,300,200" & vbCrLf, "opMatrizEtiquetaCoordXY", True, ",")
+            Assert.Equal("P 0|Q 0", Nodos())
+            Assert.Equal("100,50 300,200", $"{G.Nodos(0).X},{G.Nodos(0).Y} {G.Nodos(1).X},{G.Nodos(1).Y}")
+            Assert.Equal(0, G.TotalArcos)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ImportarDatos_FicherosQueNoEncajan_DanElMensajeDelCodigo()
+        Dim f = Programa.Principal()
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            Programa.Mensajes.Clear()
+            ' Filas de distinta longitud: la primera da 3 columnas para 2 filas.
+            Importa(f, "1" & vbTab & "2" & vbTab & "3" & vbCrLf & "4" & vbTab & "5" & vbCrLf, "opMatrizCoste", True)
+            Assert.EndsWith("La matriz debe ser cuadrada.", Programa.Mensajes.Last())
+            Importa(f, "1" & vbTab & "2" & vbCrLf, "opMatrizCoste", True)
+            Assert.EndsWith("La matriz debe ser cuadrada.", Programa.Mensajes.Last())
+            Importa(f, "A" & vbTab & "1" & vbCrLf, "opMatrizEtiquetaCoordXY", True)
+            Assert.EndsWith("Número de columnas incorrecto.", Programa.Mensajes.Last())
+            Importa(f, "", "opMatrizEtiqueta", True)
+            Assert.EndsWith("Este fichero no contiene datos.", Programa.Mensajes.Last())
+            Importa(f, "1" & vbLf & "2" & vbLf, "opMatrizValor", True)
+            Assert.EndsWith("Número de filas insuficiente.", Programa.Mensajes.Last())
+            Assert.Equal(5, Programa.Mensajes.Count)
+            Assert.All(Programa.Mensajes, Sub(m) Assert.StartsWith("Ha fallado el proceso de importar datos.", m))
+            Assert.Equal(0, G.TotalNodos)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportarDatos_CadaMatrizEnSuFichero_QueImportarLee()
+        Dim f = Programa.Principal()
+        Dim ruta = Temporal("e.txt")
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            f.mnuArchivoExportarDatos.PerformClick()
+            Assert.StartsWith("No existen datos del grafo para exportar.", Programa.Mensajes.Last())
+            Grafo3(f)
+            f.mnuArchivoExportarDatos.PerformClick()
+            Dim c = Caja(Of Calvavan.frmExportarDatos)(f, "CajaExportar")
+            Assert.True(c.Visible)
+            c.chkInfoCalvavan.Checked = True
+            Contesta(ruta, 1)
+            c.btnExportar.PerformClick()
+            Dim base = ruta.Substring(0, ruta.Length - 4)
+            Dim t = vbTab, nl = vbCrLf
+            Assert.Equal("#" & t & "1" & t & "#" & nl & "#" & t & "#" & t & "0" & nl & "2" & t & "#" & t & "#" & nl, File.ReadAllText(base & "_amin.txt"))
+            Assert.Equal("#" & t & "1" & t & "#" & nl & "#" & t & "#" & t & "1" & nl & "1" & t & "#" & t & "#" & nl, File.ReadAllText(base & "_abin.txt"))
+            Assert.Equal("A" & nl & "B" & nl & "C" & nl, File.ReadAllText(base & "_netq.txt"))
+            Assert.Equal("1.5" & nl & "2" & nl & "0" & nl, File.ReadAllText(base & "_nval.txt"))
+            Assert.Equal("A" & t & "1.5" & nl & "B" & t & "2" & nl & "C" & t & "0" & nl, File.ReadAllText(base & "_nmat.txt"))
+            Assert.Equal("A" & t & "10" & t & "20" & nl & "B" & t & "200" & t & "40" & nl & "C" & t & "120" & t & "300" & nl, File.ReadAllText(base & "_nxy.txt"))
+            Assert.Equal("nodos =" & t & "3" & nl & "arcos =" & t & "3" & nl, File.ReadAllText(base & "_ginf.txt"))
+            ' Importar datos lee de vuelta la matriz de costes y la de máximos.
+            Importa(f, File.ReadAllText(base & "_acst.txt"), "opMatrizCoste", True)
+            Importa(f, File.ReadAllText(base & "_amax.txt"), "opMatrizMaximo", False)
+            Assert.Equal("0>1 0,5,2.5|1>2 0,4,3|2>0 0,6,1.25", Arcos())
+        Finally
+            Programa.Cierra()
+            Directory.Delete(Path.GetDirectoryName(ruta), True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub GuardarComo_GraphML_YAbrir_DevuelveElMismoGrafo()
         Dim f = Programa.Principal()
@@ -95,6 +320,32 @@ Public Class ArchivoTests
             EsGrafo3()
             Assert.Equal(Color.FromArgb(255, 10, 20, 30), G.Grafico.ColArco)
             Assert.Equal(ruta, f.StatusBar.Items(8).Text)
+        Finally
+            Programa.Cierra()
+            Directory.Delete(Path.GetDirectoryName(ruta), True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Guardar_Grf_YAbrirConSuFiltro_DevuelveElMismoGrafo()
+        Dim f = Programa.Principal()
+        Dim ruta = Temporal("g.grf")
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            Grafo3(f)
+            G.Grafico.ColArco = Color.FromArgb(255, 10, 20, 30)
+            G.Grafico.Fichero = ruta : G.Grafico.Extension = ".grf"
+            f.mnuArchivoGuardar.PerformClick()
+            Assert.StartsWith("""Calvavan", File.ReadAllText(ruta))
+
+            f.mnuArchivoNuevo.PerformClick()
+            Programa.Mensajes.Clear()
+            Contesta(ruta, 2)
+            f.mnuArchivoAbrir.PerformClick()
+            Assert.Empty(Programa.Mensajes)
+            EsGrafo3()
+            Assert.Equal(Color.FromArgb(255, 10, 20, 30), G.Grafico.ColArco)
+            Assert.Equal(".grf", G.Grafico.Extension)
         Finally
             Programa.Cierra()
             Directory.Delete(Path.GetDirectoryName(ruta), True)
