@@ -299,9 +299,131 @@ Public Class ArchivoTests
     End Sub
 
     <Fact>
+    Public Sub CopiarImagen_MenuYBoton_EntreganLaImagenDelGrafoAlPortapapeles()
+        ' El portapapeles X11 de Mono 6.8 no guarda imágenes (GetImage da Nothing incluso con
+        ' Clipboard.SetImage): aquí se prueba que ambos llaman sin error con la imagen del grafo.
+        Dim f = Programa.Principal()
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            Grafo3(f)
+            ' El nodo A (rojo, radio 15) está en (10, 20) de la imagen que se copia.
+            Dim img = CType(f.PictureBox1.Image, Bitmap)
+            Assert.Contains(Color.Red.ToArgb(), From x In Enumerable.Range(0, 25) From y In Enumerable.Range(5, 30) Select img.GetPixel(x, y).ToArgb())
+            f.mnuArchivoCopiarImg.PerformClick()
+            f.btnCopiaImagen.PerformClick()
+            Assert.Empty(Programa.Mensajes.Where(Function(m) m.StartsWith("Ha fallado")))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportarImagen_EnCadaFormato()
+        Dim f = Programa.Principal()
+        Dim dir = Path.GetDirectoryName(Temporal("x"))
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            Grafo3(f)
+            Dim formatos = {("g.gif", Imaging.ImageFormat.Gif), ("g.bmp", Imaging.ImageFormat.Bmp),
+                            ("g.tif", Imaging.ImageFormat.Tiff), ("g.png", Imaging.ImageFormat.Png)}
+            For i = 0 To 3
+                Dim ruta = Path.Combine(dir, formatos(i).Item1)
+                Contesta(ruta, i + 1)
+                f.mnuArchivoExportarImg.PerformClick()
+                Using img = Image.FromFile(ruta)
+                    Assert.Equal(formatos(i).Item2.Guid, img.RawFormat.Guid)
+                    Assert.Equal(f.PictureBox1.Image.Size, img.Size)
+                End Using
+            Next
+            Dim svg = Path.Combine(dir, "g.svg")
+            Contesta(svg, 5)
+            f.mnuArchivoExportarImg.PerformClick()
+            Assert.Empty(Programa.Mensajes.Where(Function(m) m.StartsWith("Ha fallado")))
+            Dim x = Xml.Linq.XDocument.Load(svg)
+            Assert.Equal(3, x.Descendants("ellipse").Count())
+            Assert.Equal({"A", "1.5", "B", "2", "C", "0"}, x.Descendants("text").Select(Function(t) t.Value).Where(Function(t) "ABC".Contains(t.Substring(0, 1)) OrElse Char.IsDigit(t(0))).Take(6).ToArray())
+            Assert.Contains("rgb(255,0,0)", x.Descendants("ellipse").First().Attribute("style").Value)
+            Assert.Contains("<EMBED SRC=""" & svg, File.ReadAllText(svg & ".htm"))
+        Finally
+            Programa.Cierra()
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Imprimir_SinImpresoraLaVistaPreviaLoDice()
+        ' Estas máquinas no tienen impresora instalada: Mono no da tamaño de papel ni páginas de
+        ' vista previa sin ella, así que PrintDocument1_PrintPage no llega a dibujar aquí.
+        Dim f = Programa.Principal()
+        Dim paginas As Printing.PreviewPageInfo() = Nothing
+        Try
+            f.mnuArchivoNuevo.PerformClick()
+            Grafo3(f)
+            Programa.Mensajes.Clear()
+            f.mnuArchivoConfigurarImp.PerformClick()
+            f.mnuArchivoConfigurarPag.PerformClick()
+            Assert.Equal({"No printers are installed."}, Programa.Mensajes)
+            Programa.Mensajes.Clear()
+            Programa.AlDialogo =
+                Sub(d As Form)
+                    Dim vista = TryCast(d, PrintPreviewDialog)
+                    If vista Is Nothing Then d.DialogResult = DialogResult.OK : Return
+                    paginas = CType(GetType(PrintPreviewControl).GetField("page_infos", Priv).GetValue(vista.PrintPreviewControl), Printing.PreviewPageInfo())
+                    If paginas IsNot Nothing Then vista.Close()
+                End Sub
+            f.mnuArchivoImprimir.PerformClick()
+            Assert.Empty(paginas)
+            Assert.Contains("No printers are installed.", Programa.Mensajes)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Salir_ConCancelarSigueElPrograma()
+        ' Aceptar ejecuta End, que termina el proceso (también el de las pruebas): solo se prueba
+        ' aquí la rama de Cancelar.
+        Dim f = Programa.Principal()
+        Try
+            Programa.Respuestas.Enqueue(DialogResult.Cancel)
+            f.mnuArchivoSalir.PerformClick()
+            Assert.Equal("¿Desea realmente finalizar el programa?", Programa.Mensajes.Last())
+            Assert.True(f.Visible)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AcercaDe_MuestraVersionComentariosYCopyright()
+        Dim f = Programa.Principal()
+        Dim v As Calvavan.frmAcercade = Nothing
+        Dim version = Path.Combine(Application.StartupPath, "version.txt")
+        Dim habia = File.Exists(version)
+        Try
+            f.mnuAcercade.PerformClick()
+            v = Application.OpenForms.OfType(Of Calvavan.frmAcercade)().Single()
+            Assert.Equal("Acerca de Calvavan", v.Text)
+            Assert.Equal("versión: 1.2.7", v.lblVersion.Text)
+            Assert.StartsWith("Calvavan es un editor de grafos", v.lblDescripcion.Text)
+            Assert.Equal("Copyright © Calvavan", v.lblCopyR.Text)
+            ' "comprobar versión": la dirección fija no se alcanza desde aquí; el código lo calla.
+            Programa.Mensajes.Clear()
+            v.btnCompruebaVersion.PerformClick()
+            Assert.Empty(Programa.Mensajes)
+            Assert.Equal(Cursors.Default, v.Cursor)
+        Finally
+            v?.Close()
+            If Not habia Then File.Delete(version)
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GuardarComo_GraphML_YAbrir_DevuelveElMismoGrafo()
         Dim f = Programa.Principal()
         Dim ruta = Temporal("g.graphml")
+        Dim actual = Environment.CurrentDirectory
         Try
             f.mnuArchivoNuevo.PerformClick()
             Grafo3(f)
@@ -320,6 +442,7 @@ Public Class ArchivoTests
             EsGrafo3()
             Assert.Equal(Color.FromArgb(255, 10, 20, 30), G.Grafico.ColArco)
             Assert.Equal(ruta, f.StatusBar.Items(8).Text)
+            Assert.Equal(actual, Environment.CurrentDirectory)
         Finally
             Programa.Cierra()
             Directory.Delete(Path.GetDirectoryName(ruta), True)
