@@ -541,7 +541,7 @@ Partial Public Class Form1
             Nodos(i).Radio = Grafico.RadioNodo
             Nodos(i).Grosor = Grafico.TrazoNodo
             Nodos(i).Valor = 0
-            pgbstatus.Value = i / TotalNodos * 10
+            pgbstatus.Visible = CBool(i / TotalNodos * 10)
         Next
 
         'Creamos los arcos
