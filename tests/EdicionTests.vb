@@ -270,17 +270,37 @@ Public Class EdicionTests
             Assert.Equal("2", Celda(f, 0, 2)) : Assert.Equal("6", Celda(f, 1, 3)) : Assert.Equal("", Celda(f, 1, 1))
             Pestaña(f, "TabValorNodos")
             Assert.Equal("B", Celda(f, 1, 0)) : Assert.Equal("20", Celda(f, 1, 1))
-            ' Ediciones: valor de C = 7, nombre de A = "Q", coste C->A = 4, coste A->B borrado.
+            ' Ediciones: valor de C = 7, nombre de B = "Q", coste C->A = 4, coste A->B borrado.
             Edita(f, 2, 1, "7") : Edita(f, 1, 0, "Q")
             Pestaña(f, "TabCosteArcos")
             Edita(f, 2, 1, "4") : Edita(f, 0, 2, "")
             f.mnuEdicionGrafica.PerformClick()
             Assert.True(f.PictureBox1.Visible)
-            Assert.Equal({"Q", "C"}, Form1.Nodos.Skip(1).Select(Function(n) n.Texto).ToArray())
+            Assert.Equal({"A", "Q", "C"}, Form1.Nodos.Select(Function(n) n.Texto).ToArray())
             Assert.Equal(7.0F, Form1.Nodos(2).Valor)
             ' A->B sigue (mínimo y máximo 0 siguen siendo valores); B->C 6; C->A 4.
             Dim arcos = Form1.Arcos.Take(CInt(Form1.TotalArcos)).Select(Function(a) a.Nd1 & ">" & a.Nd2 & ":" & a.Coste).OrderBy(Function(t) t)
             Assert.Equal({"0>1:0", "1>2:6", "2>0:4"}, arcos.ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Tabla_EntrarDosVecesConservaNombres()
+        Dim f = Arranca()
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            Assert.Equal({"A", "B", "C"}, f.Cabecera1.Take(3).Select(Function(c) CStr(c)).ToArray())
+            Assert.Equal("A", Celda(f, 0, 0))
+            ' Redibujo por pestaña tras editar una celda: los nombres siguen.
+            Edita(f, 2, 1, "7")
+            Pestaña(f, "TabCosteArcos")
+            Assert.Equal("A", CStr(f.Cabecera1(0))) : Assert.Equal("A", Celda(f, 0, 0))
+            f.mnuEdicionGrafica.PerformClick()
+            Assert.Equal("A", Form1.Nodos(0).Texto)
+            f.mnuEdicionTabular.PerformClick()
+            Assert.True(f.DGTabla.Visible)
+            Assert.Equal("A", Celda(f, 0, 0)) : Assert.Equal("A", Form1.Nodos(0).Texto)
         Finally
             Programa.Cierra()
         End Try

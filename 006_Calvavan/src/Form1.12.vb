@@ -21,7 +21,9 @@ Partial Public Class Form1
         ' The grid stays hidden while it is rebuilt and filled, and is shown again at the end.
         DGTabla.Visible = False
         'preparacion de propiedades de datagrid para pasar datos
-        DGTabla.EditMode = DataGridViewEditMode.EditOnEnter
+        ' No cell edit opens while the grid is rebuilt: the first row added becomes the current
+        ' cell, and an edit opened on it while still empty would later write "" over its value.
+        DGTabla.EditMode = DataGridViewEditMode.EditProgrammatically
         DGTabla.ScrollBars = ScrollBars.Both
         DGTabla.AllowUserToAddRows = False
         DGTabla.AllowUserToDeleteRows = False
@@ -59,6 +61,7 @@ Partial Public Class Form1
         ' after the SortMode loop.
         DGTabla.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect
         DGTabla.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableWithAutoHeaderText
+        DGTabla.EditMode = DataGridViewEditMode.EditOnEnter
         TabControlTabla.Visible = True
         DGTabla.Visible = True
         pgbstatus.Visible = False
