@@ -296,11 +296,125 @@ Public Class EdicionTests
             Edita(f, 2, 1, "7")
             Pestaña(f, "TabCosteArcos")
             Assert.Equal("A", CStr(f.Cabecera1(0))) : Assert.Equal("A", Celda(f, 0, 0))
+            ' Se sale con una celda numérica aún en edición y vacía (coste A->B).
+            Edita(f, 0, 2, "")
             f.mnuEdicionGrafica.PerformClick()
             Assert.Equal("A", Form1.Nodos(0).Texto)
+            ' Segunda entrada: sin excepción al rehacer la tabla.
             f.mnuEdicionTabular.PerformClick()
             Assert.True(f.DGTabla.Visible)
             Assert.Equal("A", Celda(f, 0, 0)) : Assert.Equal("A", Form1.Nodos(0).Texto)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    ' Columna 0 de la tabla visible (nombres de los nodos).
+    Private Shared Function Nombres(f As Form1) As String()
+        Return Enumerable.Range(0, f.DGTabla.RowCount).Select(Function(i) Celda(f, i, 0)).ToArray()
+    End Function
+
+    <Fact> Sub Tabla_GrafoVacioPideNodos_TotalNodos_AñadirYBorrarNodo()
+        Dim f = Arranca(False)
+        Try
+            Form1.TotalNodos = 0
+            ' frmTotalNodos: 3 nodos; renumerar: Sí -> 0, 1, 2.
+            Programa.AlDialogo = Sub(d)
+                                     Dim t = DirectCast(d, frmTotalNodos)
+                                     t.udTNodos.Value = 3 : t.btnAceptar.PerformClick()
+                                 End Sub
+            Programa.Respuestas.Enqueue(DialogResult.Yes)
+            f.mnuEdicionTabular.PerformClick()
+            Assert.Equal({"0", "1", "2"}, Nombres(f))
+            Assert.Equal(3L, Form1.TotalNodos)
+            ' Total nodos 4, sin renumerar: la fila nueva sin nombre.
+            Programa.AlDialogo = Sub(d)
+                                     Dim t = DirectCast(d, frmTotalNodos)
+                                     t.udTNodos.Value = 4 : t.btnAceptar.PerformClick()
+                                 End Sub
+            Programa.Respuestas.Enqueue(DialogResult.No)
+            f.btnTablaTotalNodos.PerformClick()
+            Assert.Equal({"0", "1", "2", ""}, Nombres(f))
+            ' Añadir nodo: "Nuevo Nodo" al final.
+            f.btnTablaAñadirNodo.PerformClick()
+            Assert.Equal(5L, Form1.NodosMatriz) : Assert.Equal("Nuevo Nodo", Nombres(f)(4))
+            ' Borrar el nodo de la fila en edición (fila 1, nombre), sin renumerar.
+            f.DGTabla.CurrentCell = f.DGTabla.Rows(1).Cells(0)
+            Assert.True(f.btnTablaBorrarNodo.Enabled)
+            Programa.Respuestas.Enqueue(DialogResult.No)
+            f.btnTablaBorrarNodo.PerformClick()
+            Assert.Equal({"0", "2", "", "Nuevo Nodo"}, Nombres(f))
+            Assert.Equal(4L, Form1.TotalNodos)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    ' Arcos del grafo como "origen>destino:coste", ordenados.
+    Private Shared Function ArcosTexto() As String()
+        Return Form1.Arcos.Take(CInt(Form1.TotalArcos)).Select(Function(a) Chr(65 + a.Nd1) & ">" & Chr(65 + a.Nd2) & ":" & a.Coste).OrderBy(Function(t) t).ToArray()
+    End Function
+
+    ' Costes no vacíos de la pestaña de costes como "origen>destino:coste", ordenados.
+    Private Shared Function CostesTabla(f As Form1) As String()
+        Pestaña(f, "TabCosteArcos")
+        Dim r As New List(Of String)
+        For i = 0 To f.DGTabla.RowCount - 1
+            For j = 1 To f.DGTabla.ColumnCount - 1
+                If Celda(f, i, j) <> "" Then r.Add(Chr(65 + i) & ">" & Chr(64 + j) & ":" & Celda(f, i, j))
+            Next
+        Next
+        Return r.OrderBy(Function(t) t).ToArray()
+    End Function
+
+    <Fact> Sub Tabla_Traspuesta_SimetricaInferiorYSuperior()
+        Dim f = Arranca()
+        Try
+            ' Arcos A>B 2, B>C 6 y C>A 4 (bajo la diagonal de la tabla).
+            ReDim Preserve Form1.Arcos(2) : Form1.TotalArcos = 3
+            Form1.Arcos(2) = New Form1.Arco With {.Nd1 = 2, .Nd2 = 0, .Coste = 4, .Grosor = 1}
+            f.mnuEdicionTabular.PerformClick()
+            f.btnTablaTranspuesta.PerformClick()
+            Assert.Equal({"A>C:4", "B>A:2", "C>B:6"}, CostesTabla(f))
+            ' Cancelar deja la tabla.
+            Programa.Respuestas.Enqueue(DialogResult.Cancel)
+            f.btnTablaSimetricaINF.PerformClick()
+            Assert.Equal({"A>C:4", "B>A:2", "C>B:6"}, CostesTabla(f))
+            ' Inferior sobre superior: B>A y C>B pasan a A>B y B>C; A>C se pierde (C>A vacío).
+            f.btnTablaSimetricaINF.PerformClick()
+            Assert.Equal({"A>B:2", "B>A:2", "B>C:6", "C>B:6"}, CostesTabla(f))
+            ' A>C = 9 y superior sobre inferior: C>A = 9.
+            Edita(f, 0, 3, "9")
+            f.btnTablaSimetricaSUP.PerformClick()
+            Assert.Equal({"A>B:2", "A>C:9", "B>A:2", "B>C:6", "C>A:9", "C>B:6"}, CostesTabla(f))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Tabla_ConmutadoresMinimoMaximoCoste()
+        Dim f = Arranca()
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            Dim antes = {f.btnTablaminArco.Checked, f.btnTablamaxArco.Checked, f.btnTablaCostArco.Checked}
+            ' Sólo el coste: mínimo y máximo apagados.
+            If f.btnTablaminArco.Checked Then f.btnTablaminArco.PerformClick()
+            If f.btnTablamaxArco.Checked Then f.btnTablamaxArco.PerformClick()
+            If Not f.btnTablaCostArco.Checked Then f.btnTablaCostArco.PerformClick()
+            Assert.False(Form1.Grafico.minArco) : Assert.False(Form1.Grafico.maxArco) : Assert.True(Form1.Grafico.costArco)
+            ' Coste A>B borrado: sin mínimo ni máximo activos, el arco desaparece.
+            Pestaña(f, "TabCosteArcos")
+            Edita(f, 0, 2, "")
+            f.mnuEdicionGrafica.PerformClick()
+            Assert.Equal({"B>C:6"}, ArcosTexto())
+            ' Con el mínimo activo, un mínimo sin coste hace arco.
+            f.mnuEdicionTabular.PerformClick()
+            f.btnTablaminArco.PerformClick() : f.btnTablaCostArco.PerformClick()
+            Assert.True(Form1.Grafico.minArco) : Assert.False(Form1.Grafico.costArco)
+            Pestaña(f, "TabMinimoArcos")
+            Edita(f, 2, 1, "1")
+            f.mnuEdicionGrafica.PerformClick()
+            Assert.Equal({"B>C:6", "C>A:0"}, ArcosTexto())
         Finally
             Programa.Cierra()
         End Try

@@ -21,8 +21,10 @@ Partial Public Class Form1
         ' The grid stays hidden while it is rebuilt and filled, and is shown again at the end.
         DGTabla.Visible = False
         'preparacion de propiedades de datagrid para pasar datos
-        ' No cell edit opens while the grid is rebuilt: the first row added becomes the current
-        ' cell, and an edit opened on it while still empty would later write "" over its value.
+        ' No cell edit stays open or opens while the grid is rebuilt: a pending edit would be
+        ' committed while its rows are removed, and the first row added becomes the current cell,
+        ' where an edit opened while still empty would later write "" over its value.
+        DGTabla.CancelEdit()
         DGTabla.EditMode = DataGridViewEditMode.EditProgrammatically
         DGTabla.ScrollBars = ScrollBars.Both
         DGTabla.AllowUserToAddRows = False
