@@ -420,4 +420,74 @@ Public Class EdicionTests
         End Try
     End Sub
 
+    Private Shared Function Lineas(texto As String) As String()
+        Return texto.Replace(vbCr, "").Split(ChrW(10)).Where(Function(l) l <> "").ToArray()
+    End Function
+
+    ' Controles de un formulario, en profundidad.
+    Private Shared Function Controles(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Controles(h)))
+    End Function
+
+    <Fact> Sub Tabla_GuardarTxt_CopiarTablaYSeleccion()
+        Dim f = Arranca()
+        Dim fichero = IO.Path.Combine(IO.Path.GetTempPath(), "calvavan_tabla_" & Guid.NewGuid().ToString("N") & ".txt")
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            ' Diálogo Guardar de Mono: nombre del fichero y botón Save, una vez.
+            Dim hecho = False
+            Programa.AlDialogo = Sub(d)
+                                     If hecho Then Return
+                                     hecho = True
+                                     Controles(d).OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = fichero
+                                     Controles(d).OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                 End Sub
+            f.btnTablaGuardarDatos.PerformClick()
+            ' Pestaña Valor: nombre y valor por fila, separados por tabulador (Mono no pone cabecera).
+            Dim filas = {"A" & vbTab & "10", "B" & vbTab & "20", "C" & vbTab & "30"}
+            Assert.Equal(filas, Lineas(IO.File.ReadAllText(fichero)).Reverse().Take(3).Reverse().ToArray())
+            ' Copiar tabla: lo mismo al portapapeles, sin dejar la selección.
+            Clipboard.SetText("x")
+            f.btnTablaCopiarTabla.PerformClick()
+            Assert.Equal(filas, Lineas(Clipboard.GetText()).Reverse().Take(3).Reverse().ToArray())
+            Assert.Equal(0, f.DGTabla.SelectedCells.Count)
+            ' Copiar selección sin nada seleccionado: no hace nada.
+            Clipboard.SetText("x")
+            f.btnTablaCopiarSel.PerformClick()
+            Assert.Equal("x", Clipboard.GetText())
+            ' Copiar selección: coste B->C.
+            Pestaña(f, "TabCosteArcos")
+            f.DGTabla.ClearSelection() : f.DGTabla.Rows(1).Cells(3).Selected = True
+            f.btnTablaCopiarSel.PerformClick()
+            Assert.Equal("6", Clipboard.GetText().Trim())
+        Finally
+            Programa.Cierra()
+            IO.File.Delete(fichero)
+        End Try
+    End Sub
+
+    <Fact> Sub Tabla_ImportarYExportarPasanLaTablaAlGrafo()
+        Dim f = Arranca()
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            Pestaña(f, "TabCosteArcos")
+            Edita(f, 2, 1, "4")
+            ' Exportar: el grafo se rehace desde la tabla y se abre la caja de exportar.
+            f.btnTablaExportarDatos.PerformClick()
+            Assert.True(DirectCast(Campo(f, "CajaExportar"), Form).Visible)
+            Assert.Contains("C>A:4", ArcosTexto())
+            DirectCast(Campo(f, "CajaExportar"), Form).Visible = False
+            ' Importar: igual con la caja de importar; al importar, la tabla se rehace del grafo.
+            f.btnTablaImportarDatos.PerformClick()
+            Dim caja = DirectCast(Campo(f, "_CajaImportar"), Form)
+            Assert.True(caja.Visible)
+            Form1.Arcos(Array.FindIndex(Form1.Arcos, Function(a) a.Nd1 = 0 And a.Nd2 = 1)).Coste = 8
+            Llama(f, "CajaImportar_ActualizaGrafo", True)
+            Assert.False(caja.Visible) : Assert.True(f.DGTabla.Visible)
+            Assert.Contains("A>B:8", CostesTabla(f))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
 End Class

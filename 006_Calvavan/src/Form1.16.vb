@@ -492,7 +492,6 @@ Partial Public Class Form1
             End If
         Else
             If valor = True Then
-                DGTabla.Columns.Clear()
                 Grafo_Matrices()
                 DibujaTabla()
                 ModoTabla()
