@@ -490,4 +490,36 @@ Public Class EdicionTests
         End Try
     End Sub
 
+    <Fact> Sub Formas_DelGrafo()
+        Dim f = Arranca()
+        Try
+            ' Cadena A->B->C (A es el origen); tapiz 800 x 600.
+            Form1.Grafico.TapizX = 800 : Form1.Grafico.TapizY = 600
+            Dim dist = Function(i As Integer, cx As Single, cy As Single) Math.Sqrt((Form1.Nodos(i).X - cx) ^ 2 + (Form1.Nodos(i).Y - cy) ^ 2)
+            ' Circular: los tres a 0.9 * 300 del centro (400,300).
+            f.btnFormaCircular.PerformClick()
+            For i = 0 To 2 : Assert.Equal(270.0, dist(i, 400, 300), 1) : Next
+            ' Tablero: 2 x 2 celdas de 400 x 300, por columnas.
+            f.btnFormaTablero.PerformClick()
+            Assert.Equal({"200,150", "200,450", "600,150"}, {XY(0), XY(1), XY(2)})
+            ' Aleatorio: dentro del 90 % del tapiz.
+            f.btnFormaAleatorio.PerformClick()
+            Assert.True(Form1.Nodos.All(Function(n) n.X >= 0 And n.X < 720 And n.Y >= 0 And n.Y < 540))
+            ' Árbol: un nivel por profundidad, de arriba abajo; Flujo: de izquierda a derecha.
+            f.btnFormaArbol.PerformClick()
+            Assert.True(Form1.Nodos(0).Y < Form1.Nodos(1).Y And Form1.Nodos(1).Y < Form1.Nodos(2).Y)
+            f.btnFormaFlujo.PerformClick()
+            Assert.True(Form1.Nodos(0).X < Form1.Nodos(1).X And Form1.Nodos(1).X < Form1.Nodos(2).X)
+            ' Radial: el nodo central (B) en el centro del tapiz y sus vecinos a la misma distancia.
+            f.btnFormaRadial.PerformClick()
+            Assert.Equal("400,300", XY(1)) : Assert.Equal(dist(0, 400, 300), dist(2, 400, 300), 1)
+            ' Orgánico: dentro del tapiz.
+            f.btnFormaOrganico.PerformClick()
+            Assert.True(Form1.Nodos.All(Function(n) n.X >= 0 And n.X <= 800 And n.Y >= 0 And n.Y <= 600))
+            Assert.Equal(7, Programa.Mensajes.Count)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
 End Class
