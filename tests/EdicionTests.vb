@@ -270,17 +270,253 @@ Public Class EdicionTests
             Assert.Equal("2", Celda(f, 0, 2)) : Assert.Equal("6", Celda(f, 1, 3)) : Assert.Equal("", Celda(f, 1, 1))
             Pestaña(f, "TabValorNodos")
             Assert.Equal("B", Celda(f, 1, 0)) : Assert.Equal("20", Celda(f, 1, 1))
-            ' Ediciones: valor de C = 7, nombre de A = "Q", coste C->A = 4, coste A->B borrado.
+            ' Ediciones: valor de C = 7, nombre de B = "Q", coste C->A = 4, coste A->B borrado.
             Edita(f, 2, 1, "7") : Edita(f, 1, 0, "Q")
             Pestaña(f, "TabCosteArcos")
             Edita(f, 2, 1, "4") : Edita(f, 0, 2, "")
             f.mnuEdicionGrafica.PerformClick()
             Assert.True(f.PictureBox1.Visible)
-            Assert.Equal({"Q", "C"}, Form1.Nodos.Skip(1).Select(Function(n) n.Texto).ToArray())
+            Assert.Equal({"A", "Q", "C"}, Form1.Nodos.Select(Function(n) n.Texto).ToArray())
             Assert.Equal(7.0F, Form1.Nodos(2).Valor)
             ' A->B sigue (mínimo y máximo 0 siguen siendo valores); B->C 6; C->A 4.
             Dim arcos = Form1.Arcos.Take(CInt(Form1.TotalArcos)).Select(Function(a) a.Nd1 & ">" & a.Nd2 & ":" & a.Coste).OrderBy(Function(t) t)
             Assert.Equal({"0>1:0", "1>2:6", "2>0:4"}, arcos.ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Tabla_EntrarDosVecesConservaNombres()
+        Dim f = Arranca()
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            Assert.Equal({"A", "B", "C"}, f.Cabecera1.Take(3).Select(Function(c) CStr(c)).ToArray())
+            Assert.Equal("A", Celda(f, 0, 0))
+            ' Redibujo por pestaña tras editar una celda: los nombres siguen.
+            Edita(f, 2, 1, "7")
+            Pestaña(f, "TabCosteArcos")
+            Assert.Equal("A", CStr(f.Cabecera1(0))) : Assert.Equal("A", Celda(f, 0, 0))
+            ' Se sale con una celda numérica aún en edición y vacía (coste A->B).
+            Edita(f, 0, 2, "")
+            f.mnuEdicionGrafica.PerformClick()
+            Assert.Equal("A", Form1.Nodos(0).Texto)
+            ' Segunda entrada: sin excepción al rehacer la tabla.
+            f.mnuEdicionTabular.PerformClick()
+            Assert.True(f.DGTabla.Visible)
+            Assert.Equal("A", Celda(f, 0, 0)) : Assert.Equal("A", Form1.Nodos(0).Texto)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    ' Columna 0 de la tabla visible (nombres de los nodos).
+    Private Shared Function Nombres(f As Form1) As String()
+        Return Enumerable.Range(0, f.DGTabla.RowCount).Select(Function(i) Celda(f, i, 0)).ToArray()
+    End Function
+
+    <Fact> Sub Tabla_GrafoVacioPideNodos_TotalNodos_AñadirYBorrarNodo()
+        Dim f = Arranca(False)
+        Try
+            Form1.TotalNodos = 0
+            ' frmTotalNodos: 3 nodos; renumerar: Sí -> 0, 1, 2.
+            Programa.AlDialogo = Sub(d)
+                                     Dim t = DirectCast(d, frmTotalNodos)
+                                     t.udTNodos.Value = 3 : t.btnAceptar.PerformClick()
+                                 End Sub
+            Programa.Respuestas.Enqueue(DialogResult.Yes)
+            f.mnuEdicionTabular.PerformClick()
+            Assert.Equal({"0", "1", "2"}, Nombres(f))
+            Assert.Equal(3L, Form1.TotalNodos)
+            ' Total nodos 4, sin renumerar: la fila nueva sin nombre.
+            Programa.AlDialogo = Sub(d)
+                                     Dim t = DirectCast(d, frmTotalNodos)
+                                     t.udTNodos.Value = 4 : t.btnAceptar.PerformClick()
+                                 End Sub
+            Programa.Respuestas.Enqueue(DialogResult.No)
+            f.btnTablaTotalNodos.PerformClick()
+            Assert.Equal({"0", "1", "2", ""}, Nombres(f))
+            ' Añadir nodo: "Nuevo Nodo" al final.
+            f.btnTablaAñadirNodo.PerformClick()
+            Assert.Equal(5L, Form1.NodosMatriz) : Assert.Equal("Nuevo Nodo", Nombres(f)(4))
+            ' Borrar el nodo de la fila en edición (fila 1, nombre), sin renumerar.
+            f.DGTabla.CurrentCell = f.DGTabla.Rows(1).Cells(0)
+            Assert.True(f.btnTablaBorrarNodo.Enabled)
+            Programa.Respuestas.Enqueue(DialogResult.No)
+            f.btnTablaBorrarNodo.PerformClick()
+            Assert.Equal({"0", "2", "", "Nuevo Nodo"}, Nombres(f))
+            Assert.Equal(4L, Form1.TotalNodos)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    ' Arcos del grafo como "origen>destino:coste", ordenados.
+    Private Shared Function ArcosTexto() As String()
+        Return Form1.Arcos.Take(CInt(Form1.TotalArcos)).Select(Function(a) Chr(65 + a.Nd1) & ">" & Chr(65 + a.Nd2) & ":" & a.Coste).OrderBy(Function(t) t).ToArray()
+    End Function
+
+    ' Costes no vacíos de la pestaña de costes como "origen>destino:coste", ordenados.
+    Private Shared Function CostesTabla(f As Form1) As String()
+        Pestaña(f, "TabCosteArcos")
+        Dim r As New List(Of String)
+        For i = 0 To f.DGTabla.RowCount - 1
+            For j = 1 To f.DGTabla.ColumnCount - 1
+                If Celda(f, i, j) <> "" Then r.Add(Chr(65 + i) & ">" & Chr(64 + j) & ":" & Celda(f, i, j))
+            Next
+        Next
+        Return r.OrderBy(Function(t) t).ToArray()
+    End Function
+
+    <Fact> Sub Tabla_Traspuesta_SimetricaInferiorYSuperior()
+        Dim f = Arranca()
+        Try
+            ' Arcos A>B 2, B>C 6 y C>A 4 (bajo la diagonal de la tabla).
+            ReDim Preserve Form1.Arcos(2) : Form1.TotalArcos = 3
+            Form1.Arcos(2) = New Form1.Arco With {.Nd1 = 2, .Nd2 = 0, .Coste = 4, .Grosor = 1}
+            f.mnuEdicionTabular.PerformClick()
+            f.btnTablaTranspuesta.PerformClick()
+            Assert.Equal({"A>C:4", "B>A:2", "C>B:6"}, CostesTabla(f))
+            ' Cancelar deja la tabla.
+            Programa.Respuestas.Enqueue(DialogResult.Cancel)
+            f.btnTablaSimetricaINF.PerformClick()
+            Assert.Equal({"A>C:4", "B>A:2", "C>B:6"}, CostesTabla(f))
+            ' Inferior sobre superior: B>A y C>B pasan a A>B y B>C; A>C se pierde (C>A vacío).
+            f.btnTablaSimetricaINF.PerformClick()
+            Assert.Equal({"A>B:2", "B>A:2", "B>C:6", "C>B:6"}, CostesTabla(f))
+            ' A>C = 9 y superior sobre inferior: C>A = 9.
+            Edita(f, 0, 3, "9")
+            f.btnTablaSimetricaSUP.PerformClick()
+            Assert.Equal({"A>B:2", "A>C:9", "B>A:2", "B>C:6", "C>A:9", "C>B:6"}, CostesTabla(f))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Tabla_ConmutadoresMinimoMaximoCoste()
+        Dim f = Arranca()
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            Dim antes = {f.btnTablaminArco.Checked, f.btnTablamaxArco.Checked, f.btnTablaCostArco.Checked}
+            ' Sólo el coste: mínimo y máximo apagados.
+            If f.btnTablaminArco.Checked Then f.btnTablaminArco.PerformClick()
+            If f.btnTablamaxArco.Checked Then f.btnTablamaxArco.PerformClick()
+            If Not f.btnTablaCostArco.Checked Then f.btnTablaCostArco.PerformClick()
+            Assert.False(Form1.Grafico.minArco) : Assert.False(Form1.Grafico.maxArco) : Assert.True(Form1.Grafico.costArco)
+            ' Coste A>B borrado: sin mínimo ni máximo activos, el arco desaparece.
+            Pestaña(f, "TabCosteArcos")
+            Edita(f, 0, 2, "")
+            f.mnuEdicionGrafica.PerformClick()
+            Assert.Equal({"B>C:6"}, ArcosTexto())
+            ' Con el mínimo activo, un mínimo sin coste hace arco.
+            f.mnuEdicionTabular.PerformClick()
+            f.btnTablaminArco.PerformClick() : f.btnTablaCostArco.PerformClick()
+            Assert.True(Form1.Grafico.minArco) : Assert.False(Form1.Grafico.costArco)
+            Pestaña(f, "TabMinimoArcos")
+            Edita(f, 2, 1, "1")
+            f.mnuEdicionGrafica.PerformClick()
+            Assert.Equal({"B>C:6", "C>A:0"}, ArcosTexto())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    Private Shared Function Lineas(texto As String) As String()
+        Return texto.Replace(vbCr, "").Split(ChrW(10)).Where(Function(l) l <> "").ToArray()
+    End Function
+
+    ' Controles de un formulario, en profundidad.
+    Private Shared Function Controles(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Controles(h)))
+    End Function
+
+    <Fact> Sub Tabla_GuardarTxt_CopiarTablaYSeleccion()
+        Dim f = Arranca()
+        Dim fichero = IO.Path.Combine(IO.Path.GetTempPath(), "calvavan_tabla_" & Guid.NewGuid().ToString("N") & ".txt")
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            ' Diálogo Guardar de Mono: nombre del fichero y botón Save, una vez.
+            Dim hecho = False
+            Programa.AlDialogo = Sub(d)
+                                     If hecho Then Return
+                                     hecho = True
+                                     Controles(d).OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = fichero
+                                     Controles(d).OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                 End Sub
+            f.btnTablaGuardarDatos.PerformClick()
+            ' Pestaña Valor: nombre y valor por fila, separados por tabulador (Mono no pone cabecera).
+            Dim filas = {"A" & vbTab & "10", "B" & vbTab & "20", "C" & vbTab & "30"}
+            Assert.Equal(filas, Lineas(IO.File.ReadAllText(fichero)).Reverse().Take(3).Reverse().ToArray())
+            ' Copiar tabla: lo mismo al portapapeles, sin dejar la selección.
+            Clipboard.SetText("x")
+            f.btnTablaCopiarTabla.PerformClick()
+            Assert.Equal(filas, Lineas(Clipboard.GetText()).Reverse().Take(3).Reverse().ToArray())
+            Assert.Equal(0, f.DGTabla.SelectedCells.Count)
+            ' Copiar selección sin nada seleccionado: no hace nada.
+            Clipboard.SetText("x")
+            f.btnTablaCopiarSel.PerformClick()
+            Assert.Equal("x", Clipboard.GetText())
+            ' Copiar selección: coste B->C.
+            Pestaña(f, "TabCosteArcos")
+            f.DGTabla.ClearSelection() : f.DGTabla.Rows(1).Cells(3).Selected = True
+            f.btnTablaCopiarSel.PerformClick()
+            Assert.Equal("6", Clipboard.GetText().Trim())
+        Finally
+            Programa.Cierra()
+            IO.File.Delete(fichero)
+        End Try
+    End Sub
+
+    <Fact> Sub Tabla_ImportarYExportarPasanLaTablaAlGrafo()
+        Dim f = Arranca()
+        Try
+            f.mnuEdicionTabular.PerformClick()
+            Pestaña(f, "TabCosteArcos")
+            Edita(f, 2, 1, "4")
+            ' Exportar: el grafo se rehace desde la tabla y se abre la caja de exportar.
+            f.btnTablaExportarDatos.PerformClick()
+            Assert.True(DirectCast(Campo(f, "CajaExportar"), Form).Visible)
+            Assert.Contains("C>A:4", ArcosTexto())
+            DirectCast(Campo(f, "CajaExportar"), Form).Visible = False
+            ' Importar: igual con la caja de importar; al importar, la tabla se rehace del grafo.
+            f.btnTablaImportarDatos.PerformClick()
+            Dim caja = DirectCast(Campo(f, "_CajaImportar"), Form)
+            Assert.True(caja.Visible)
+            Form1.Arcos(Array.FindIndex(Form1.Arcos, Function(a) a.Nd1 = 0 And a.Nd2 = 1)).Coste = 8
+            Llama(f, "CajaImportar_ActualizaGrafo", True)
+            Assert.False(caja.Visible) : Assert.True(f.DGTabla.Visible)
+            Assert.Contains("A>B:8", CostesTabla(f))
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Formas_DelGrafo()
+        Dim f = Arranca()
+        Try
+            ' Cadena A->B->C (A es el origen); tapiz 800 x 600.
+            Form1.Grafico.TapizX = 800 : Form1.Grafico.TapizY = 600
+            Dim dist = Function(i As Integer, cx As Single, cy As Single) Math.Sqrt((Form1.Nodos(i).X - cx) ^ 2 + (Form1.Nodos(i).Y - cy) ^ 2)
+            ' Circular: los tres a 0.9 * 300 del centro (400,300).
+            f.btnFormaCircular.PerformClick()
+            For i = 0 To 2 : Assert.Equal(270.0, dist(i, 400, 300), 1) : Next
+            ' Tablero: 2 x 2 celdas de 400 x 300, por columnas.
+            f.btnFormaTablero.PerformClick()
+            Assert.Equal({"200,150", "200,450", "600,150"}, {XY(0), XY(1), XY(2)})
+            ' Aleatorio: dentro del 90 % del tapiz.
+            f.btnFormaAleatorio.PerformClick()
+            Assert.True(Form1.Nodos.All(Function(n) n.X >= 0 And n.X < 720 And n.Y >= 0 And n.Y < 540))
+            ' Árbol: un nivel por profundidad, de arriba abajo; Flujo: de izquierda a derecha.
+            f.btnFormaArbol.PerformClick()
+            Assert.True(Form1.Nodos(0).Y < Form1.Nodos(1).Y And Form1.Nodos(1).Y < Form1.Nodos(2).Y)
+            f.btnFormaFlujo.PerformClick()
+            Assert.True(Form1.Nodos(0).X < Form1.Nodos(1).X And Form1.Nodos(1).X < Form1.Nodos(2).X)
+            ' Radial: el nodo central (B) en el centro del tapiz y sus vecinos a la misma distancia.
+            f.btnFormaRadial.PerformClick()
+            Assert.Equal("400,300", XY(1)) : Assert.Equal(dist(0, 400, 300), dist(2, 400, 300), 1)
+            ' Orgánico: dentro del tapiz.
+            f.btnFormaOrganico.PerformClick()
+            Assert.True(Form1.Nodos.All(Function(n) n.X >= 0 And n.X <= 800 And n.Y >= 0 And n.Y <= 600))
+            Assert.Equal(7, Programa.Mensajes.Count)
         Finally
             Programa.Cierra()
         End Try

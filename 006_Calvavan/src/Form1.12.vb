@@ -21,7 +21,11 @@ Partial Public Class Form1
         ' The grid stays hidden while it is rebuilt and filled, and is shown again at the end.
         DGTabla.Visible = False
         'preparacion de propiedades de datagrid para pasar datos
-        DGTabla.EditMode = DataGridViewEditMode.EditOnEnter
+        ' No cell edit stays open or opens while the grid is rebuilt: a pending edit would be
+        ' committed while its rows are removed, and the first row added becomes the current cell,
+        ' where an edit opened while still empty would later write "" over its value.
+        DGTabla.CancelEdit()
+        DGTabla.EditMode = DataGridViewEditMode.EditProgrammatically
         DGTabla.ScrollBars = ScrollBars.Both
         DGTabla.AllowUserToAddRows = False
         DGTabla.AllowUserToDeleteRows = False
@@ -59,6 +63,7 @@ Partial Public Class Form1
         ' after the SortMode loop.
         DGTabla.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect
         DGTabla.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableWithAutoHeaderText
+        DGTabla.EditMode = DataGridViewEditMode.EditOnEnter
         TabControlTabla.Visible = True
         DGTabla.Visible = True
         pgbstatus.Visible = False
