@@ -194,6 +194,9 @@ Public Class RutasTests
     Private Sub Fichero(ruta As String)
         Programa.AlDialogo = Sub(d)
                                  Dim cs = d.Controls.Cast(Of Control)()
+                                 ' Carpeta del fichero, por si la última del diálogo (~/.mono/mwf_config) ya no existe.
+                                 Dim v = cs.First(Function(c) c.GetType().Name = "MWFFileView")
+                                 v.GetType().GetMethod("ChangeDirectory", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(Object), GetType(String)}, Nothing).Invoke(v, {Nothing, IO.Path.GetDirectoryName(ruta)})
                                  cs.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = ruta
                                  DirectCast(cs.First(Function(c) TypeOf c Is Button AndAlso (c.Text = "Open" OrElse c.Text = "Save")), Button).PerformClick()
                              End Sub
@@ -293,6 +296,41 @@ Public Class RutasTests
             Assert.StartsWith("La capacidad total de los vehículos = 4 de la estructura de datos VRP-XML es insuficiente para atender la demanda total = 6", Programa.Mensajes(2))
         Finally
             Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DatosVRPXML_NuevoConTituloVehiculoDepositoYClienteSeGuardan()
+        Dim f = Programa.Principal()
+        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_nuevo.vrpxml")
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
+            Dim x = DirectCast(Programa.Campo(f, "_CajaVRPXML"), frmVRPXML)
+            f.btnAnVRPXML.PerformClick()
+            x.btnNuevo.PerformClick()
+            ' Se escribe como el usuario: foco en la caja, texto y foco a la siguiente.
+            Dim Escribe = Sub(t As TextBox, texto As String, siguiente As Control)
+                              t.Focus() : t.Text = texto : siguiente.Focus() : Application.DoEvents()
+                          End Sub
+            Escribe(x.txtTituloEscenario, "Reparto", x.txtDescripcionEscenario)
+            x.TabControl1.SelectedIndex = 1 : x.btnNuevoVehiculo.PerformClick()
+            Escribe(x.txtCapacidadVehiculo, "7", x.txtCFVehiculo)
+            x.TabControl1.SelectedIndex = 2 : x.cbNodos.SelectedIndex = 0 : x.btnCargaNodoDeposito.PerformClick()
+            x.TabControl1.SelectedIndex = 3 : x.btnNuevoCliente.PerformClick()
+            x.cbNodosClientes.SelectedIndex = 2 : x.btnCargaNodoCliente.PerformClick()
+            ' La demanda queda escrita sin salir de la caja: Grabar (barra de herramientas) no toma el foco.
+            x.txtDemandaCliente.Focus() : x.txtDemandaCliente.Text = "3"
+            Fichero(ruta)
+            x.btnGrabar.PerformClick()
+            Dim ds As DataSet = New dsVRP_XML
+            ds.ReadXml(ruta)
+            Dim v = Function(tabla As String, columna As String) String.Join(",", ds.Tables(tabla).Rows.Cast(Of DataRow).Select(Function(r) r(columna).ToString()))
+            Assert.Equal({"Reparto", "0", "A", "1", "nuevo vehículo", "7", "1", "2", "C", "3"},
+                         {v("Escenario", "Titulo"), v("Deposito", "IdNodo"), v("Deposito", "EtiquetaNodo"), v("Vehiculos", "IdVehiculo"), v("Vehiculos", "Descripcion"),
+                          v("Vehiculos", "Capacidad"), v("Clientes", "IdCliente"), v("Clientes", "IdNodo"), v("Clientes", "EtiquetaNodo"), v("Clientes", "Demanda")})
+        Finally
+            Programa.Cierra()
+            IO.File.Delete(ruta)
         End Try
     End Sub
 

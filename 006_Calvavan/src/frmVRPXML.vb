@@ -40,6 +40,17 @@ Public Class frmVRPXML
     End Sub
 
     Private Sub frmVRPXML_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono gives the ToolStripContainer a BindingContext of its own when the bindings are added
+        ' before it is on the form, so the boxes would edit other rows than the form's AddNew and
+        ' EndCurrentEdit; sharing the form's one makes them the same.
+        Me.BindingContext = Me.ToolStripContainer1.BindingContext
+        ' Mono's EndCurrentEdit does not write the boxes into the row as .NET does, so the values
+        ' set by the "<" and Nuevo buttons, or typed just before Grabar, are written as they change.
+        For Each Tabla As String In New String() {"Escenario", "Vehiculos", "Deposito", "Clientes"}
+            For Each Enlace As Binding In Me.BindingContext(Me.dsVRP_XML, Tabla).Bindings
+                Enlace.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
+            Next
+        Next
         Call DesactivaTabs()
         Call Enlazar()
     End Sub
