@@ -8,25 +8,6 @@ Public Class ArchivoTests
 
     Private Const Priv As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
-    ' Contesta el próximo cuadro de fichero (OpenFileDialog/SaveFileDialog de Mono) con la ruta y
-    ' el filtro dados, como si el usuario los hubiera escrito y pulsado Abrir/Guardar.
-    Private Shared Sub Contesta(ruta As String, Optional filtro As Integer = 0)
-        Programa.AlDialogo =
-            Sub(f As Form)
-                Dim dueño = f.GetType().GetField("owner", Priv)?.GetValue(f)
-                If TypeOf dueño Is FileDialog Then
-                    Programa.AlDialogo = Nothing
-                    If filtro > 0 Then
-                        CType(GetType(FileDialog).GetField("fileTypeComboBox", Priv).GetValue(dueño), ComboBox).SelectedIndex = filtro - 1
-                    End If
-                    CType(GetType(FileDialog).GetField("fileNameComboBox", Priv).GetValue(dueño), ComboBox).Text = ruta
-                    GetType(FileDialog).GetMethod("OnClickOpenSaveButton", Priv).Invoke(dueño, {Nothing, EventArgs.Empty})
-                Else
-                    f.DialogResult = DialogResult.OK
-                End If
-            End Sub
-    End Sub
-
     ' Grafo de prueba: A(10,20) valor 1.5 rojo, B(200,40) valor 2 verde, C(120,300) valor 0 azul;
     ' arcos A->B (min 1, max 5, coste 2.5, "ab", naranja, grosor 2), B->C (0, 4, 3, "bc", negro),
     ' C->A (2, 6, 1.25, "", púrpura).
@@ -92,7 +73,7 @@ Public Class ArchivoTests
             c.opSustituir.Checked = sustituir : c.opActualizar.Checked = Not sustituir
             c.chkSPTab.Checked = (separador = "")
             If separador <> "" Then c.txtSP.Text = separador
-            Contesta(ruta)
+            Programa.ContestaFichero(ruta)
             c.btnImportar.PerformClick()
         Finally
             Directory.Delete(Path.GetDirectoryName(ruta), True)
@@ -172,14 +153,14 @@ Public Class ArchivoTests
         Try
             f.mnuArchivoNuevo.PerformClick()
             File.WriteAllText(ruta, """Calvavan""" & vbCrLf & """versión: 1.2.7""" & vbCrLf & "x" & vbCrLf)
-            Contesta(ruta, 2)
+            Programa.ContestaFichero(ruta, 2)
             f.mnuArchivoAbrir.PerformClick()
             Assert.StartsWith("Ha fallado la operación de abrir fichero .grf", Programa.Mensajes.Last())
             ' Un GraphML con la cabecera de Calvavan pero XML roto.
             Dim xml = Temporal("mal.graphml")
             File.WriteAllText(xml, "<?xml version=""1.0""?>" & vbCrLf & "<!-- a -->" & vbCrLf & "<!-- b -->" & vbCrLf &
                               "<!-- c -->" & vbCrLf & "<!-- Fecha: 1/1/2020 -->" & vbCrLf & "<!-- Version: 1.2.7  -->" & vbCrLf & "<graphml><graph></node>")
-            Contesta(xml, 1)
+            Programa.ContestaFichero(xml, 1)
             f.mnuArchivoAbrir.PerformClick()
             Assert.StartsWith("Ha fallado la operación de abrir fichero .graphML", Programa.Mensajes.Last())
             Directory.Delete(Path.GetDirectoryName(xml), True)
@@ -277,7 +258,7 @@ Public Class ArchivoTests
             Dim c = Caja(Of Calvavan.frmExportarDatos)(f, "CajaExportar")
             Assert.True(c.Visible)
             c.chkInfoCalvavan.Checked = True
-            Contesta(ruta, 1)
+            Programa.ContestaFichero(ruta, 1)
             c.btnExportar.PerformClick()
             Dim base = ruta.Substring(0, ruta.Length - 4)
             Dim t = vbTab, nl = vbCrLf
@@ -328,7 +309,7 @@ Public Class ArchivoTests
                             ("g.tif", Imaging.ImageFormat.Tiff), ("g.png", Imaging.ImageFormat.Png)}
             For i = 0 To 3
                 Dim ruta = Path.Combine(dir, formatos(i).Item1)
-                Contesta(ruta, i + 1)
+                Programa.ContestaFichero(ruta, i + 1)
                 f.mnuArchivoExportarImg.PerformClick()
                 Using img = Image.FromFile(ruta)
                     Assert.Equal(formatos(i).Item2.Guid, img.RawFormat.Guid)
@@ -336,7 +317,7 @@ Public Class ArchivoTests
                 End Using
             Next
             Dim svg = Path.Combine(dir, "g.svg")
-            Contesta(svg, 5)
+            Programa.ContestaFichero(svg, 5)
             f.mnuArchivoExportarImg.PerformClick()
             Assert.Empty(Programa.Mensajes.Where(Function(m) m.StartsWith("Ha fallado")))
             Dim x = Xml.Linq.XDocument.Load(svg)
@@ -428,7 +409,7 @@ Public Class ArchivoTests
             f.mnuArchivoNuevo.PerformClick()
             Grafo3(f)
             G.Grafico.ColArco = Color.FromArgb(255, 10, 20, 30)
-            Contesta(ruta, 1)
+            Programa.ContestaFichero(ruta, 1)
             f.mnuArchivoGuardar.PerformClick()
             Assert.True(File.Exists(ruta))
             Assert.Equal(ruta, G.Grafico.Fichero)
@@ -436,7 +417,7 @@ Public Class ArchivoTests
             f.mnuArchivoNuevo.PerformClick()
             Assert.Equal(0, G.TotalNodos)
             Programa.Mensajes.Clear()
-            Contesta(ruta, 1)
+            Programa.ContestaFichero(ruta, 1)
             f.mnuArchivoAbrir.PerformClick()
             Assert.Empty(Programa.Mensajes)
             EsGrafo3()
@@ -463,7 +444,7 @@ Public Class ArchivoTests
 
             f.mnuArchivoNuevo.PerformClick()
             Programa.Mensajes.Clear()
-            Contesta(ruta, 2)
+            Programa.ContestaFichero(ruta, 2)
             f.mnuArchivoAbrir.PerformClick()
             Assert.Empty(Programa.Mensajes)
             EsGrafo3()

@@ -424,24 +424,12 @@ Public Class EdicionTests
         Return texto.Replace(vbCr, "").Split(ChrW(10)).Where(Function(l) l <> "").ToArray()
     End Function
 
-    ' Controles de un formulario, en profundidad.
-    Private Shared Function Controles(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Controles(h)))
-    End Function
-
     <Fact> Sub Tabla_GuardarTxt_CopiarTablaYSeleccion()
         Dim f = Arranca()
         Dim fichero = IO.Path.Combine(IO.Path.GetTempPath(), "calvavan_tabla_" & Guid.NewGuid().ToString("N") & ".txt")
         Try
             f.mnuEdicionTabular.PerformClick()
-            ' Diálogo Guardar de Mono: nombre del fichero y botón Save, una vez.
-            Dim hecho = False
-            Programa.AlDialogo = Sub(d)
-                                     If hecho Then Return
-                                     hecho = True
-                                     Controles(d).OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = fichero
-                                     Controles(d).OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
-                                 End Sub
+            Programa.ContestaFichero(fichero)
             f.btnTablaGuardarDatos.PerformClick()
             ' Pestaña Valor: nombre y valor por fila, separados por tabulador (Mono no pone cabecera).
             Dim filas = {"A" & vbTab & "10", "B" & vbTab & "20", "C" & vbTab & "30"}

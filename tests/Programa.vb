@@ -13,11 +13,15 @@ Module Programa
     ' Qué hacer con un diálogo que no es MsgBox (p. ej. frmTotalNodos); Nothing lo cierra con OK.
     Public AlDialogo As Action(Of Form)
 
+    ' Un reloj no vuelve a saltar mientras atiende su Tick: el segundo contesta a los cuadros que
+    ' se abren desde una respuesta (p. ej. sobrescribir en un diálogo de fichero).
     Private WithEvents Reloj As New Timer With {.Interval = 50}
+    Private WithEvents Reloj2 As New Timer With {.Interval = 50}
+    Private ReadOnly Atendidos As New List(Of Form)
 
     Public Function Principal() As Calvavan.Form1
         Mensajes.Clear() : Respuestas.Clear() : AlDialogo = Nothing
-        Reloj.Start()
+        Reloj.Start() : Reloj2.Start()
         Dim f As Calvavan.Form1 = Calvavan.My.MyProject.Forms.Form1
         If Not f.Visible Then f.Show()
         Application.DoEvents()
@@ -27,12 +31,13 @@ Module Programa
     Public Sub Cierra()
         Calvavan.My.MyProject.Forms.Form1.Dispose()
         Calvavan.My.MyProject.Forms.Form1 = Nothing
-        Reloj.Stop()
+        Reloj.Stop() : Reloj2.Stop()
     End Sub
 
-    Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+    Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick, Reloj2.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If Not f.Modal Then Continue For
+            If Not f.Modal OrElse Atendidos.Contains(f) Then Continue For
+            Atendidos.Add(f)
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim t = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Mensajes.Add(CStr(t.GetValue(f)))
@@ -42,7 +47,30 @@ Module Programa
             Else
                 f.DialogResult = DialogResult.OK
             End If
+            Atendidos.Remove(f)
         Next
+    End Sub
+
+    ' Contesta el próximo cuadro de fichero (OpenFileDialog/SaveFileDialog de Mono) con la ruta y
+    ' el filtro dados, como si el usuario los hubiera escrito y pulsado Abrir/Guardar.
+    Public Sub ContestaFichero(ruta As String, Optional filtro As Integer = 0)
+        AlDialogo =
+            Sub(f As Form)
+                Dim dueño = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)
+                If TypeOf dueño Is FileDialog Then
+                    AlDialogo = Nothing
+                    ' Carpeta del fichero, por si la última del diálogo (~/.mono/mwf_config) ya no existe.
+                    Dim v = f.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "MWFFileView")
+                    v.GetType().GetMethod("ChangeDirectory", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(Object), GetType(String)}, Nothing).Invoke(v, {Nothing, IO.Path.GetDirectoryName(ruta)})
+                    If filtro > 0 Then
+                        CType(GetType(FileDialog).GetField("fileTypeComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dueño), ComboBox).SelectedIndex = filtro - 1
+                    End If
+                    CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dueño), ComboBox).Text = ruta
+                    GetType(FileDialog).GetMethod("OnClickOpenSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dueño, {Nothing, EventArgs.Empty})
+                Else
+                    f.DialogResult = DialogResult.OK
+                End If
+            End Sub
     End Sub
 
     ' Llama a un miembro privado de un objeto del programa (un manejador o la rutina que llama).

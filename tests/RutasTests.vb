@@ -190,18 +190,6 @@ Public Class RutasTests
         End Try
     End Sub
 
-    ' Contesta al diálogo de fichero (abrir o guardar) con la ruta dada.
-    Private Sub Fichero(ruta As String)
-        Programa.AlDialogo = Sub(d)
-                                 Dim cs = d.Controls.Cast(Of Control)()
-                                 ' Carpeta del fichero, por si la última del diálogo (~/.mono/mwf_config) ya no existe.
-                                 Dim v = cs.First(Function(c) c.GetType().Name = "MWFFileView")
-                                 v.GetType().GetMethod("ChangeDirectory", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(Object), GetType(String)}, Nothing).Invoke(v, {Nothing, IO.Path.GetDirectoryName(ruta)})
-                                 cs.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = ruta
-                                 DirectCast(cs.First(Function(c) TypeOf c Is Button AndAlso (c.Text = "Open" OrElse c.Text = "Save")), Button).PerformClick()
-                             End Sub
-    End Sub
-
     ' Fichero VRP-XML con el depósito en A, clientes (nodo, demanda) y vehículos de las capacidades dadas.
     Private Function FicheroVRPXML(capacidades As Decimal(), ParamArray clientes As Integer()()) As String
         Dim ds As DataSet = New dsVRP_XML, ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_cvrp.vrpxml")
@@ -228,7 +216,7 @@ Public Class RutasTests
     Private Function AbreVRPXML(f As Form1, ruta As String) As frmVRPXML
         Dim x = DirectCast(Programa.Campo(f, "_CajaVRPXML"), frmVRPXML)
         f.btnAnVRPXML.PerformClick()
-        Fichero(ruta)
+        Programa.ContestaFichero(ruta)
         x.btnLeer.PerformClick()
         Return x
     End Function
@@ -243,7 +231,7 @@ Public Class RutasTests
             Dim x = AbreVRPXML(f, FicheroVRPXML({4D, 5D}, {2, 3}))
             Assert.True(x.TabControl1.TabPages.Cast(Of TabPage).All(Function(t) t.Enabled))
             Assert.Equal({"2", "9", "1", "3"}, {x.lblTamFlota.Text, x.lblCapFlota.Text, x.lblNumClientes.Text, x.lblDemandaClientes.Text})
-            Fichero(ruta)
+            Programa.ContestaFichero(ruta)
             x.btnGrabarComo.PerformClick()
             Assert.Equal(ruta, x.StatusBar1.Items(0).Text)
             Dim xml = IO.File.ReadAllText(ruta)
@@ -320,7 +308,7 @@ Public Class RutasTests
             x.cbNodosClientes.SelectedIndex = 2 : x.btnCargaNodoCliente.PerformClick()
             ' La demanda queda escrita sin salir de la caja: Grabar (barra de herramientas) no toma el foco.
             x.txtDemandaCliente.Focus() : x.txtDemandaCliente.Text = "3"
-            Fichero(ruta)
+            Programa.ContestaFichero(ruta)
             x.btnGrabar.PerformClick()
             Dim ds As DataSet = New dsVRP_XML
             ds.ReadXml(ruta)
