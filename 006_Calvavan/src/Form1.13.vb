@@ -127,7 +127,7 @@ Partial Public Class Form1
                             ' A tree arc also highlights its reverse arc, so an edge stored in
                             ' both directions is shown as one tree edge.
                             sim = BuscaArcoSimetrico(n)
-                            If sim > 0 Then
+                            If sim >= 0 Then
                                 Arcos(sim).Col = CFGColorArboles
                                 Arcos(sim).Grosor = CFGTrazoArboles
                             End If
@@ -948,7 +948,7 @@ Partial Public Class Form1
                             Arcos(n).Col = CFGColorArboles
                             Arcos(n).Grosor = CFGTrazoArboles
                             sim = BuscaArcoSimetrico(n)
-                            If sim > 0 Then
+                            If sim >= 0 Then
                                 Arcos(sim).Col = CFGColorArboles
                                 Arcos(sim).Grosor = CFGTrazoArboles
                             End If
