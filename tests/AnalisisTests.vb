@@ -189,4 +189,77 @@ Public Class AnalisisTests
         End Try
     End Sub
 
+    ' El programa desactiva estos botones sin origen, destino o arcos (ActivarMenusAnalisis), así que
+    ' sus avisos se ven llamando al manejador; devuelve cuántos mensajes contienen el texto.
+    Private Shared Function Avisos(f As Form1, texto As String, ParamArray botones As ToolStripItem()) As Integer
+        Programa.Mensajes.Clear()
+        For Each b In botones
+            Programa.Llama(f, b.Name & "_Click", b, EventArgs.Empty)
+        Next
+        Application.DoEvents()
+        Return Programa.Mensajes.Where(Function(m) m.Contains(texto)).Count()
+    End Function
+
+    <Fact>
+    Public Sub Avisos_SinOrigenYSinDestino()
+        Dim f = Grafo(-1, 3)
+        Try
+            Assert.False(f.btnAnDijkstraMin.Enabled)
+            Assert.Equal(7, Avisos(f, "un nodo inicio con el botón izquierdo", f.btnAnDijkstraCM, f.btnAnDijkstraCC) +
+                            Avisos(f, "un nodo con el botón izquierdo", f.btnAnDijkstraMin, f.btnAnDijkstraMax) +
+                            Avisos(f, "un nodo origen con el botón izquierdo", f.btnAnBellmanFordCmin,
+                                   f.btnAnBellmanFordCmax, f.btnAnFordFulkersonMax))
+            Clic(f, MouseButtons.Left, 0)
+            Clic(f, MouseButtons.Right, -1)
+            Assert.True(f.btnAnDijkstraMin.Enabled)
+            Assert.False(f.btnAnDijkstraCM.Enabled)
+            Assert.Equal(5, Avisos(f, "un nodo fin con el botón derecho", f.btnAnDijkstraCM, f.btnAnDijkstraCC) +
+                            Avisos(f, "un nodo destino con el botón derecho", f.btnAnBellmanFordCmin,
+                                   f.btnAnBellmanFordCmax, f.btnAnFordFulkersonMax))
+            Assert.False(f.CajaSolucion.Visible)
+        Finally
+            Cierra(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Avisos_CosteOMaximoDesactivados()
+        Dim f = Grafo(0, 4)
+        Try
+            Form1.Grafico.costArco = False
+            Assert.Equal(11, Avisos(f, "debe activar la opción Coste", f.btnAnDijkstraCM, f.btnAnDijkstraCC,
+                                    f.btnAnDijkstraMin, f.btnAnDijkstraMax, f.btnAnBellmanFordCmin,
+                                    f.btnAnBellmanFordCmax, f.btnAnFloydWarshallmin, f.btnAnKruskalMin,
+                                    f.btnAnKruskalMax, f.btnAnPrimMin, f.btnAnPrimMax))
+            Form1.Grafico.maxArco = False
+            Assert.Equal(1, Avisos(f, "debe activar la opción Máximo", f.btnAnFordFulkersonMax))
+            Assert.False(f.CajaSolucion.Visible)
+        Finally
+            Cierra(f)
+        End Try
+    End Sub
+
+    ' Sin arcos cada control avisa por Fallo; Form1 reutiliza su Dijkstra, que después de ese
+    ' aviso debe calcular de nuevo cuando el grafo ya tiene arcos.
+    <Fact>
+    Public Sub Avisos_SinArcosYDijkstraTrasElAviso()
+        Dim f = Grafo(0, 3, conArcos:=False)
+        Try
+            Assert.False(f.btnAnKruskalMin.Enabled)
+            Assert.Equal(11, Avisos(f, "Debe existir al menos un Arco", f.btnAnDijkstraCM, f.btnAnDijkstraCC,
+                                    f.btnAnDijkstraMin, f.btnAnDijkstraMax, f.btnAnBellmanFordCmin,
+                                    f.btnAnBellmanFordCmax, f.btnAnFloydWarshallmin, f.btnAnKruskalMin,
+                                    f.btnAnKruskalMax, f.btnAnPrimMin, f.btnAnPrimMax))
+            Form1.TotalArcos = 7
+            Clic(f, MouseButtons.Right, 3)
+            Programa.Mensajes.Clear()
+            f.btnAnDijkstraCM.PerformClick()
+            Assert.Equal("AB BC CD", Marcados(Caminos, 3))
+            Assert.Contains("Coste total = 6", Texto(f))
+            Assert.Empty(Programa.Mensajes)
+        Finally
+            Cierra(f)
+        End Try
+    End Sub
+
 End Class
