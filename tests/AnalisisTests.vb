@@ -262,4 +262,69 @@ Public Class AnalisisTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Resultados_GuardarLetraTransparenciaVistaGrafoYCerrar()
+        Dim f = Grafo(0, 3)
+        Dim fichero = Path.Combine(Path.GetTempPath(), "calvavan_resultados.txt")
+        Try
+            f.btnAnDijkstraCM.PerformClick()
+            Dim r = f.CajaSolucion, t = Texto(f)
+            ' Grabar: el diálogo de fichero da el nombre a EscribeFicheroTexto.
+            Module1.EscribeFicheroTexto(fichero, r.txtResultados.Text)
+            Assert.Equal(t, File.ReadAllText(fichero))
+            r.btnFontResult.PerformClick()                       ' 9 pt -> 11 px
+            Assert.Equal(11.0F, r.txtResultados.Font.Size)
+            Assert.Equal(GraphicsUnit.Pixel, r.txtResultados.Font.Unit)
+            r.btnTransparente.PerformClick()
+            Assert.Equal(0.75, r.Opacity)
+            r.btnTransparente.PerformClick()
+            Assert.Equal(1.0, r.Opacity)
+            r.btnPrintPreview.PerformClick()                     ' la vista previa se cierra con OK
+            Assert.Empty(Programa.Mensajes)
+            r.btnSolucionGrafo.PerformClick()                    ' grafo original
+            Assert.Equal("", Marcados(Caminos, 3))
+            r.btnSolucionGrafo.PerformClick()                    ' solución
+            Assert.Equal("AB BC CD", Marcados(Caminos, 3))
+            r.btnCerrar.PerformClick()
+            Assert.False(r.Visible)
+            Assert.Null(Form1.txtResultadosAlgoritmo)
+        Finally
+            File.Delete(fichero)
+            Cierra(f)
+        End Try
+    End Sub
+
+    ' Configuración de análisis sobre una copia de config.ini en una carpeta temporal.
+    <Fact>
+    Public Sub Configuracion_MuestraAplicaYElSiguienteResultadoLaUsa()
+        Dim antes = Directory.GetCurrentDirectory()
+        Dim carpeta = Path.Combine(Path.GetTempPath(), "calvavan_cfg_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(carpeta)
+        File.Copy(Path.Combine(antes, "config.ini"), Path.Combine(carpeta, "config.ini"))
+        Directory.SetCurrentDirectory(carpeta)
+        Dim f = Grafo(0, 3)
+        Dim c As frmConfiguracion = Nothing
+        Try
+            f.btnAnalisisConfiguracion.PerformClick()
+            c = CType(Programa.Campo(f, "CajaConfiguracion"), frmConfiguracion)
+            Assert.True(c.Visible)
+            Assert.Equal(3D, c.udTrazoCamino.Value)
+            Assert.Equal(Caminos.ToArgb(), c.lblColorCamino.BackColor.ToArgb())
+            Assert.Equal(60D, c.udlpsolve_timeout.Value)
+            c.udTrazoCamino.Value = 5
+            c.lblColorCamino.BackColor = Color.FromArgb(255, 0, 0, 255)   ' lo que devuelve el selector de color
+            c.btnAplicar.PerformClick()
+            Dim ini = File.ReadAllText(Path.Combine(carpeta, "config.ini"))
+            Assert.Contains("[Resultados_Caminos]" & vbLf & "Trazo=5" & vbLf & "ColorA=255" & vbLf &
+                            "ColorR=0" & vbLf & "ColorG=0" & vbLf & "ColorB=255", ini.Replace(vbCr, ""))
+            f.btnAnDijkstraCM.PerformClick()
+            Assert.Equal("AB BC CD", Marcados(Color.FromArgb(255, 0, 0, 255), 5))
+        Finally
+            If c IsNot Nothing Then c.Dispose()
+            Cierra(f)
+            Directory.SetCurrentDirectory(antes)
+            Directory.Delete(carpeta, True)
+        End Try
+    End Sub
+
 End Class
