@@ -336,7 +336,7 @@ Public Class ArchivoTests
         ' Estas máquinas no tienen impresora instalada: Mono no da tamaño de papel ni páginas de
         ' vista previa sin ella, así que PrintDocument1_PrintPage no llega a dibujar aquí.
         Dim f = Programa.Principal()
-        Dim paginas As Printing.PreviewPageInfo() = Nothing
+        Dim paginas As Printing.PreviewPageInfo() = Nothing, vueltas = 0
         Try
             f.mnuArchivoNuevo.PerformClick()
             Grafo3(f)
@@ -350,10 +350,12 @@ Public Class ArchivoTests
                     Dim vista = TryCast(d, PrintPreviewDialog)
                     If vista Is Nothing Then d.DialogResult = DialogResult.OK : Return
                     paginas = CType(GetType(PrintPreviewControl).GetField("page_infos", Priv).GetValue(vista.PrintPreviewControl), Printing.PreviewPageInfo())
-                    If paginas IsNot Nothing Then vista.Close()
+                    ' Sin impresora Mono puede no llegar a preparar las páginas: se cierra al segundo.
+                    vueltas += 1
+                    If paginas IsNot Nothing OrElse vueltas > 20 Then vista.Close()
                 End Sub
             f.mnuArchivoImprimir.PerformClick()
-            Assert.Empty(paginas)
+            Assert.True(paginas Is Nothing OrElse paginas.Length = 0)
             Assert.Contains("No printers are installed.", Programa.Mensajes)
         Finally
             Programa.Cierra()

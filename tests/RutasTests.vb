@@ -22,6 +22,7 @@ Public Class RutasTests
             Form1.Arcos(k).Col = Color.Black : Form1.Arcos(k).Grosor = 1 : Form1.Arcos(k).Texto = ""
             Form1.Arcos(k).EstiloFlechaArco = 1
         Next
+        Form1.Nd1S = -1 : Form1.Nd2S = -1
         Form1.Grafico.costArco = True : Form1.Grafico.costNodo = True
         Form1.Grafico.minArco = True : Form1.Grafico.maxArco = True
         f.ActivarMenusAnalisis()
