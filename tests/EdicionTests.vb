@@ -522,4 +522,103 @@ Public Class EdicionTests
         End Try
     End Sub
 
+    <Fact> Sub Utilidades_RadioPorValorYTrazoPorCoste()
+        Dim f = Arranca()
+        Try
+            ' Cancelar no cambia nada.
+            Programa.Respuestas.Enqueue(DialogResult.Cancel)
+            f.btnUtilidadesAutoRadio.PerformClick()
+            Assert.Equal(15.0F, Form1.Nodos(0).Radio)
+            ' Valores 10, 20, 30 (suma 60): 10/60*40+10 = 16.7 -> 17, 23.3 -> 23, 30.
+            f.btnUtilidadesAutoRadio.PerformClick()
+            Assert.Equal({17.0F, 23.0F, 30.0F}, Form1.Nodos.Select(Function(n) n.Radio).ToArray())
+            ' Costes 2 y 6 (suma 8): 2/8*7+1 = 2.75 -> 3, 6.25 -> 6.
+            f.btnUtilidadesAutoTrazo.PerformClick()
+            Assert.Equal({3.0F, 6.0F}, Form1.Arcos.Select(Function(a) a.Grosor).ToArray())
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Utilidades_CosteDeArcosPorDistancia()
+        Dim f = Arranca()
+        Try
+            f.btnUtilidadesAutoCosteArcosDistancia.PerformClick()
+            Dim d = DirectCast(Campo(f, "_CajaDistancias"), frmDistanciaArcos)
+            Assert.True(d.Visible)
+            ' 2 por cada 10 px, un decimal: A-B 200 px -> 40; B-C raíz(100²+200²) = 223.607 px -> 44.72 -> 44.7.
+            d.chkEscala.Checked = True : d.txtCosteEscala.Text = "2" : d.txtPXEscala.Text = "10"
+            d.udDecimales.Value = 1 : d.chkNodosSel.Checked = False
+            d.btnAplicar.PerformClick()
+            Assert.Equal({40.0F, 44.7F}, Form1.Arcos.Select(Function(a) a.Coste).ToArray())
+            ' Coste fijo 3,5 sólo entre seleccionados (A y B): B-C se queda en 44.7.
+            Form1.Nodos(0).Sel = True : Form1.Nodos(1).Sel = True
+            d.chkEscala.Checked = False : d.txtCosteFijo.Text = "3,5" : d.chkNodosSel.Checked = True
+            d.btnAplicar.PerformClick()
+            Assert.Equal({3.5F, 44.7F}, Form1.Arcos.Select(Function(a) a.Coste).ToArray())
+            ' Deshacer vuelve a los costes por distancia.
+            f.btnDeshacer.PerformClick()
+            Assert.Equal(40.0F, Form1.Arcos(0).Coste)
+            d.btnCancelar.PerformClick()
+            Assert.False(d.Visible)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Formato_EstablecerAplicarRestaurar()
+        Dim f = Arranca()
+        Try
+            f.btnConfigurarFormato.PerformClick()
+            Dim p = DirectCast(Campo(f, "_CajaPropiedades"), frmFormato)
+            Assert.True(p.Visible) : Assert.False(f.btnConfigurarFormato.Enabled)
+            ' Establecer: sólo los valores por defecto; el nodo nuevo los toma, los existentes no.
+            p.udRadioNodo.Value = 25 : p.rbEstiloNodoCuadrado.Checked = True : p.lblColorNodo.BackColor = Color.Red
+            p.udTrazoArco.Value = 4 : p.chkBArco.Checked = True : p.rbEstiloPF3.Checked = True
+            p.btnAplicarNuevos.PerformClick()
+            Assert.Equal(25.0F, Form1.Grafico.RadioNodo) : Assert.Equal(15.0F, Form1.Nodos(0).Radio)
+            Raton(f, "MouseDown", MouseButtons.Right, 520, 410)
+            f.mnuAñadirNodo.PerformClick()
+            Assert.Equal(25.0F, Form1.Nodos(3).Radio) : Assert.Equal(1, Form1.Nodos(3).EstiloNodo)
+            Assert.Equal(Color.Red.ToArgb(), Form1.Nodos(3).Col.ToArgb())
+            ' Aplicar, cancelado: nada; aceptado: a todos los nodos y arcos.
+            Programa.Respuestas.Enqueue(DialogResult.Cancel)
+            p.btnAplicar.PerformClick()
+            Assert.Equal(1.0F, Form1.Arcos(0).Grosor)
+            p.btnAplicar.PerformClick()
+            Assert.Equal({"25:1", "25:1", "25:1", "25:1"}, Form1.Nodos.Select(Function(n) n.Radio & ":" & n.EstiloNodo).ToArray())
+            ' Simétrico queda global (Grafico.BArco); la B de cada arco la rehace el dibujo.
+            Assert.Equal({"4:3", "4:3"}, Form1.Arcos.Select(Function(a) a.Grosor & ":" & a.EstiloFlechaArco).ToArray())
+            Assert.True(Form1.Grafico.BArco)
+            ' Restaurar: valores por defecto en Grafico y en el cuadro.
+            p.btnRestaurar.PerformClick()
+            Assert.Equal(15.0F, Form1.Grafico.RadioNodo) : Assert.Equal(15D, p.udRadioNodo.Value)
+            Assert.True(p.rbEstiloNodoCirculo.Checked) : Assert.Equal(1, Form1.Grafico.EstiloFlechaArco)
+            p.btnCancelar.PerformClick()
+            Assert.False(p.Visible) : Assert.True(f.btnConfigurarFormato.Enabled)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact> Sub Rejilla_Y_MenuDeBarras()
+        Dim f = Arranca()
+        Try
+            Dim p = DirectCast(Campo(f, "_CajaPropiedades"), frmFormato)
+            Dim antes = Form1.Grafico.MostrarRejilla
+            f.btnRejilla.PerformClick()
+            Assert.Equal(Not antes, Form1.Grafico.MostrarRejilla) : Assert.Equal(Not antes, f.btnRejilla.Checked)
+            Assert.Equal(Not antes, p.chkMostrarRejilla.Checked)
+            f.btnRejilla.PerformClick()
+            Assert.Equal(antes, Form1.Grafico.MostrarRejilla)
+            ' Menú de barras: oculta y vuelve a mostrar la de utilidades.
+            f.mnuMostrarBH_Utilidades.PerformClick()
+            Assert.False(f.BH_Utilidades.Visible) : Assert.False(f.mnuMostrarBH_Utilidades.Checked)
+            f.mnuMostrarBH_Utilidades.PerformClick()
+            Assert.True(f.BH_Utilidades.Visible) : Assert.True(f.mnuMostrarBH_Utilidades.Checked)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
 End Class
