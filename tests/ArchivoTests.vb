@@ -308,7 +308,9 @@ Public Class ArchivoTests
             Dim formatos = {("g.gif", Imaging.ImageFormat.Gif), ("g.bmp", Imaging.ImageFormat.Bmp),
                             ("g.tif", Imaging.ImageFormat.Tiff), ("g.png", Imaging.ImageFormat.Png)}
             For i = 0 To 3
-                Dim ruta = Path.Combine(dir, formatos(i).Item1)
+                ' Cada imagen en una carpeta vacía: el diálogo de Mono, al cerrarse mientras hace
+                ' miniaturas de las imágenes de la carpeta, tira el proceso.
+                Dim ruta = Path.Combine(Directory.CreateDirectory(Path.Combine(dir, CStr(i))).FullName, formatos(i).Item1)
                 Programa.ContestaFichero(ruta, i + 1)
                 f.mnuArchivoExportarImg.PerformClick()
                 Using img = Image.FromFile(ruta)
@@ -316,7 +318,7 @@ Public Class ArchivoTests
                     Assert.Equal(f.PictureBox1.Image.Size, img.Size)
                 End Using
             Next
-            Dim svg = Path.Combine(dir, "g.svg")
+            Dim svg = Path.Combine(Directory.CreateDirectory(Path.Combine(dir, "4")).FullName, "g.svg")
             Programa.ContestaFichero(svg, 5)
             f.mnuArchivoExportarImg.PerformClick()
             Assert.Empty(Programa.Mensajes.Where(Function(m) m.StartsWith("Ha fallado")))
