@@ -589,6 +589,30 @@ Public Class EdicionTests
         End Try
     End Sub
 
+    <Fact> Sub Formato_ImagenDelTapiz()
+        Dim f = Arranca()
+        ' PNG rojo de 300 x 200 sin extensión: el filtro *.gif del diálogo no lo lista (ni le hace miniatura).
+        Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "calvavan-tapiz-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim fichero = IO.Path.Combine(dir, "tapiz")
+        Try
+            Using b As New Bitmap(300, 200), g = Graphics.FromImage(b)
+                g.Clear(Color.Red) : b.Save(fichero, Imaging.ImageFormat.Png)
+            End Using
+            f.btnConfigurarFormato.PerformClick()
+            Dim p = DirectCast(Campo(f, "_CajaPropiedades"), frmFormato)
+            p.chkTapizImagen.Checked = True
+            ' Tamaño distinto del tapiz: se acepta adaptarlo al de la imagen.
+            Programa.ContestaFichero(fichero)
+            p.btnImagenTapiz.PerformClick()
+            Assert.Equal(fichero, Form1.Grafico.ImagenTapiz) : Assert.Equal({300D, 200D}, {p.udTapizX.Value, p.udTapizY.Value})
+            p.btnAplicar.PerformClick()
+            Assert.Equal(Color.Red.ToArgb(), DirectCast(f.PictureBox1.Image, Bitmap).GetPixel(2, 2).ToArgb())
+        Finally
+            Programa.Cierra()
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+
     <Fact> Sub Rejilla_Y_MenuDeBarras()
         Dim f = Arranca()
         Try
