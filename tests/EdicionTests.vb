@@ -589,7 +589,7 @@ Public Class EdicionTests
         End Try
     End Sub
 
-    <Fact> Sub Formato_ImagenDelTapiz()
+    <Fact> Sub Formato_ImagenDelTapizYFuente()
         Dim f = Arranca()
         ' PNG rojo de 300 x 200 sin extensión: el filtro *.gif del diálogo no lo lista (ni le hace miniatura).
         Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "calvavan-tapiz-" & Guid.NewGuid().ToString("N"))).FullName
@@ -605,8 +605,15 @@ Public Class EdicionTests
             Programa.ContestaFichero(fichero)
             p.btnImagenTapiz.PerformClick()
             Assert.Equal(fichero, Form1.Grafico.ImagenTapiz) : Assert.Equal({300D, 200D}, {p.udTapizX.Value, p.udTapizY.Value})
+            ' Fuente: la que el usuario acepta en el diálogo de fuentes.
+            Programa.AlDialogo = Sub(d)
+                                     p.FontDialog1.Font = New Font(FontFamily.GenericSerif, 14)
+                                     d.DialogResult = DialogResult.OK
+                                 End Sub
+            p.btnFuente.PerformClick()
             p.btnAplicar.PerformClick()
             Assert.Equal(Color.Red.ToArgb(), DirectCast(f.PictureBox1.Image, Bitmap).GetPixel(2, 2).ToArgb())
+            Assert.Equal(14.0F, Form1.Grafico.Fuente.Size) : Assert.Equal(FontFamily.GenericSerif.Name, Form1.Grafico.Fuente.FontFamily.Name)
         Finally
             Programa.Cierra()
             IO.Directory.Delete(dir, True)
