@@ -334,31 +334,34 @@ Public Class ArchivoTests
     End Sub
 
     <Fact>
-    Public Sub Imprimir_SinImpresoraLaVistaPreviaLoDice()
-        ' Estas máquinas no tienen impresora instalada: Mono no da tamaño de papel ni páginas de
-        ' vista previa sin ella, así que PrintDocument1_PrintPage no llega a dibujar aquí.
+    Public Sub Imprimir_LaVistaPreviaMuestraElGrafo()
+        ' La impresora es la PDF de CUPS que instala .ci/run (un dispositivo: aquí el resultado es la
+        ' vista previa, cuya página debe llevar el nodo A rojo del grafo).
         Dim f = Programa.Principal()
-        Dim paginas As Printing.PreviewPageInfo() = Nothing, vueltas = 0
+        Dim paginas As Printing.PreviewPageInfo() = Nothing, hoja As Bitmap = Nothing
         Try
             f.mnuArchivoNuevo.PerformClick()
             Grafo3(f)
             Programa.Mensajes.Clear()
             f.mnuArchivoConfigurarImp.PerformClick()
             f.mnuArchivoConfigurarPag.PerformClick()
-            Assert.Equal({"No printers are installed."}, Programa.Mensajes)
-            Programa.Mensajes.Clear()
+            Assert.Empty(Programa.Mensajes)
+            Assert.True(f.PrintDocument1.PrinterSettings.IsValid)
             Programa.AlDialogo =
                 Sub(d As Form)
                     Dim vista = TryCast(d, PrintPreviewDialog)
                     If vista Is Nothing Then d.DialogResult = DialogResult.OK : Return
                     paginas = CType(GetType(PrintPreviewControl).GetField("page_infos", Priv).GetValue(vista.PrintPreviewControl), Printing.PreviewPageInfo())
-                    ' Sin impresora Mono puede no llegar a preparar las páginas: se cierra al segundo.
-                    vueltas += 1
-                    If paginas IsNot Nothing OrElse vueltas > 20 Then vista.Close()
+                    If paginas Is Nothing Then Return
+                    ' La página se copia antes de cerrar: al cerrarse la vista previa se libera.
+                    If paginas.Length > 0 Then hoja = New Bitmap(paginas(0).Image)
+                    vista.Close()
                 End Sub
             f.mnuArchivoImprimir.PerformClick()
-            Assert.True(paginas Is Nothing OrElse paginas.Length = 0)
-            Assert.Contains("No printers are installed.", Programa.Mensajes)
+            Assert.Empty(Programa.Mensajes)
+            Assert.Single(paginas)
+            Dim rojo = Enumerable.Range(0, hoja.Width).Any(Function(x) Enumerable.Range(0, hoja.Height).Any(Function(y) hoja.GetPixel(x, y).ToArgb() = Color.Red.ToArgb()))
+            Assert.True(rojo)
         Finally
             Programa.Cierra()
         End Try
