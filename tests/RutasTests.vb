@@ -273,6 +273,50 @@ Public Class RutasTests
     End Sub
 
     <Fact>
+    Public Sub CVRP_NumeroDeVehiculosCostesFijoYVariableYTodaLaFlota()
+        Dim f = Programa.Principal()
+        Try
+            ' Depósito C (no el primer nodo); A y B piden 3. Camión 1: capacidad 6, CF 10, CV 1; camiones 2 y 3: capacidad 3, CF 1, CV 3.
+            ' Un camión: C→B→A→C (4); dos: C→B→C (2) + C→A→C (4) = 6. Cada cliente sale una vez en el informe.
+            ' Nº vehículos: sólo el 1, distancia 4. CF+ruta: 1 solo 10+4 = 14; 2 y 3: 2+6 = 8 (óptimo).
+            ' CF+CV*distancia: 1 solo 10+1*4 = 14 (óptimo); 2 y 3: 2+3*6 = 20.
+            ' Toda la flota sin el camión 3: ambos salen; CF+CV: 1→A, 2→B: 10+4 + 1+3*2 = 21 (1→B, 2→A: 25).
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2), A(1, 2, 1), A(2, 1, 1))
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            Dim x = AbreVRPXML(f, FicheroVRPXML({6D, 3D, 3D}, {1, 3}, {2, 3}))
+            Dim flota = x.dsVRP_XML.Tables("Vehiculos").Rows, dep = x.dsVRP_XML.Tables("Deposito").Rows(0), cli = x.dsVRP_XML.Tables("Clientes").Rows(1)
+            dep("IdNodo") = 2 : dep("EtiquetaNodo") = "C" : cli("IdNodo") = 0 : cli("EtiquetaNodo") = "A"
+            For v = 0 To 2
+                flota(v)("CosteFijo") = If(v = 0, 10D, 1D) : flota(v)("CosteVariable") = If(v = 0, 1D, 3D)
+            Next
+            Dim casos = {({"rbNumVehiculos", "rbSoloNecesarios", "MÍNIMO NÚMERO DE VEHÍCULOS", "Distancia total = 4 unidades", "RUTA 1 :: IdVehículo 1:"}),
+                         ({"rbMinCosteTotal", "rbSoloNecesarios", "MÍNIMO COSTE FIJO FLOTA + COSTE RUTA", "Distancia total = 6 unidades", "Coste Fijo total = 2" & vbCrLf}),
+                         ({"rbMinCosteFlota", "rbSoloNecesarios", "MÍNIMO COSTE FIJO + COSTE VARIABLE", "Distancia total = 4 unidades", "Coste Total (CF+CV)= 14" & vbCrLf}),
+                         ({"rbMinCosteFlota", "rbTodaFlota", "MÍNIMO COSTE FIJO + COSTE VARIABLE", "Coste Variable = 1 * 4 = 4", "Coste Total (CF+CV)= 21" & vbCrLf})}
+            Dim rutas = {1, 2, 1, 2}
+            For n = 0 To casos.Length - 1
+                Dim caso = casos(n)
+                If n = 3 Then flota.RemoveAt(2)
+                Programa.AlDialogo = Sub(d)
+                                         Dim c = DirectCast(d, frmCVRP)
+                                         DirectCast(c.Controls.Find(caso(0), True)(0), RadioButton).Checked = True
+                                         DirectCast(c.Controls.Find(caso(1), True)(0), RadioButton).Checked = True
+                                         c.btnAceptar.PerformClick()
+                                     End Sub
+                f.btnAnRutasCVRP.PerformClick()
+                Dim r = Form1.txtResultadosAlgoritmo
+                Assert.StartsWith(caso(2), r)
+                Assert.Contains(caso(3), r) : Assert.Contains(caso(4), r)
+                Assert.Contains("RUTA " & rutas(n) & " ::", r) : Assert.DoesNotContain("RUTA " & rutas(n) + 1 & " ::", r)
+                Assert.Equal(2, Text.RegularExpressions.Regex.Matches(r, "\(3\) cliente \d > ").Count)
+            Next
+            Assert.Single(Programa.Mensajes)
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Comprobaciones_DatosVRPIncorrectos()
         Dim f = Programa.Principal()
         Try

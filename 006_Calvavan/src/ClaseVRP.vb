@@ -946,6 +946,13 @@ Public Class ClaseVRP
                     End If
                 End If
             Next
+            ' Las y de los nodos anteriores al origen aparecen antes con coeficiente 0, para que
+            ' las columnas sigan el orden nodo a nodo que lee MarcaCaminosCVRP
+            For j = 0 To NodoOrigen - 1
+                For i = 0 To NumVehiculos - 1
+                    txt1 = txt1 & " +0y_" & j.ToString & "_" & i.ToString
+                Next
+            Next
             For i = 0 To NumVehiculos - 1
                 If CFVehiculo(i) >= 0 Then txt2 = " +" & CFVehiculo(i).ToString
                 If CFVehiculo(i) < 0 Then txt2 = CFVehiculo(i).ToString
