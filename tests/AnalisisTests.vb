@@ -265,13 +265,17 @@ Public Class AnalisisTests
     <Fact>
     Public Sub Resultados_GuardarLetraTransparenciaVistaGrafoYCerrar()
         Dim f = Grafo(0, 3)
-        Dim fichero = Path.Combine(Path.GetTempPath(), "calvavan_resultados.txt")
+        Dim dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "calvavan-resultados-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim fichero = Path.Combine(dir, "resultados.txt")
         Try
             f.btnAnDijkstraCM.PerformClick()
             Dim r = f.CajaSolucion, t = Texto(f)
-            ' Grabar: el diálogo de fichero da el nombre a EscribeFicheroTexto.
-            Module1.EscribeFicheroTexto(fichero, r.txtResultados.Text)
+            Programa.ContestaFichero(fichero)
+            r.btnGrabarResult.PerformClick()
             Assert.Equal(t, File.ReadAllText(fichero))
+            ' Configurar impresora y página (la PDF de CUPS), aceptados sin aviso.
+            r.btnPrintSetup.PerformClick()
+            r.btnConfigPag.PerformClick()
             r.btnFontResult.PerformClick()                       ' 9 pt -> 11 px
             Assert.Equal(11.0F, r.txtResultados.Font.Size)
             Assert.Equal(GraphicsUnit.Pixel, r.txtResultados.Font.Unit)
@@ -289,7 +293,7 @@ Public Class AnalisisTests
             Assert.False(r.Visible)
             Assert.Null(Form1.txtResultadosAlgoritmo)
         Finally
-            File.Delete(fichero)
+            Directory.Delete(dir, True)
             Cierra(f)
         End Try
     End Sub
