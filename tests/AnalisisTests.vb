@@ -80,11 +80,6 @@ Public Class AnalisisTests
         Return f.CajaSolucion.txtResultados.Text
     End Function
 
-    Private Shared Sub Cierra(f As Form1)
-        f.CajaSolucion.Dispose()
-        Programa.Cierra()
-    End Sub
-
     <Fact>
     Public Sub Dijkstra_CaminoMinimoYCritico()
         Dim f = Grafo(0, 3)
@@ -100,7 +95,7 @@ Public Class AnalisisTests
             Assert.Contains("Coste total = 13", Texto(f))
             Assert.Empty(Programa.Mensajes)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -116,7 +111,7 @@ Public Class AnalisisTests
             Assert.Contains("ÁRBOL MÁXIMO - ALGORITMO DE DIJKSTRA", Texto(f))
             Assert.Empty(Programa.Mensajes)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -132,7 +127,7 @@ Public Class AnalisisTests
             Assert.Contains("13", Texto(f))
             Assert.Empty(Programa.Mensajes)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -147,7 +142,7 @@ Public Class AnalisisTests
             Assert.Equal("AB BC CD DE", Marcados(Caminos, 3))
             Assert.Empty(Programa.Mensajes)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -169,7 +164,7 @@ Public Class AnalisisTests
             Assert.Equal("AC BD CD CE", Marcados(Arboles, 3))
             Assert.Empty(Programa.Mensajes)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -185,7 +180,7 @@ Public Class AnalisisTests
             Assert.Equal("AB BC CD", Marcados(Color.FromArgb(255, 0, 0, 255), 2))     ' no saturados
             Assert.Empty(Programa.Mensajes)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -218,7 +213,7 @@ Public Class AnalisisTests
                                    f.btnAnBellmanFordCmax, f.btnAnFordFulkersonMax))
             Assert.False(f.CajaSolucion.Visible)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -235,7 +230,7 @@ Public Class AnalisisTests
             Assert.Equal(1, Avisos(f, "debe activar la opción Máximo", f.btnAnFordFulkersonMax))
             Assert.False(f.CajaSolucion.Visible)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -258,7 +253,7 @@ Public Class AnalisisTests
             Assert.Contains("Coste total = 6", Texto(f))
             Assert.Empty(Programa.Mensajes)
         Finally
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -294,7 +289,7 @@ Public Class AnalisisTests
             Assert.Null(Form1.txtResultadosAlgoritmo)
         Finally
             Directory.Delete(dir, True)
-            Cierra(f)
+            Programa.Cierra()
         End Try
     End Sub
 
@@ -325,7 +320,7 @@ Public Class AnalisisTests
             Assert.Equal("AB BC CD", Marcados(Color.FromArgb(255, 0, 0, 255), 5))
         Finally
             If c IsNot Nothing Then c.Dispose()
-            Cierra(f)
+            Programa.Cierra()
             Directory.SetCurrentDirectory(antes)
             Directory.Delete(carpeta, True)
         End Try

@@ -54,20 +54,13 @@ Public Class ArchivoTests
         Return Path.Combine(d, nombre)
     End Function
 
-    ' Un diálogo no modal de Form1 (campo WithEvents o no).
-    Private Shared Function Caja(Of T)(f As G, nombre As String) As T
-        Dim c = GetType(G).GetField("_" & nombre, Priv)
-        If c Is Nothing Then c = GetType(G).GetField(nombre, Priv)
-        Return CType(c.GetValue(f), T)
-    End Function
-
     ' Importar datos con la opción, el modo y el separador dados ("" = tabulador).
     Private Shared Sub Importa(f As G, texto As String, opcion As String, sustituir As Boolean, Optional separador As String = "")
         Dim ruta = Temporal("i.txt")
         Try
             File.WriteAllText(ruta, texto)
             f.mnuArchivoImportarDatos.PerformClick()
-            Dim c = Caja(Of Calvavan.frmImportarDatos)(f, "CajaImportar")
+            Dim c = DirectCast(Programa.Campo(f, "CajaImportar"), Calvavan.frmImportarDatos)
             Assert.True(c.Visible)
             CType(c.GetType().GetProperty(opcion, Priv Or BindingFlags.Public).GetValue(c), RadioButton).Checked = True
             c.opSustituir.Checked = sustituir : c.opActualizar.Checked = Not sustituir
@@ -116,7 +109,7 @@ Public Class ArchivoTests
         Try
             f.mnuArchivoNuevo.PerformClick()
             f.mnuArchivoNuevoAleatorio.PerformClick()
-            Dim c = Caja(Of Calvavan.frmNuevoAleatorio)(f, "CajaNuevoAleatorio")
+            Dim c = DirectCast(Programa.Campo(f, "CajaNuevoAleatorio"), Calvavan.frmNuevoAleatorio)
             Assert.True(c.Visible)
             ' Densidad 100 %: cada par ordenado i <> j tiene arco; sin arcos sobre un mismo nodo.
             c.udTNodos.Value = 6 : c.udTArcos.Value = 100 : c.chkArcosMismoNodo.Checked = False
@@ -191,7 +184,7 @@ Public Class ArchivoTests
             Assert.Contains("Con la opción Actualizar activada", Programa.Mensajes.Last())
             Importa(f, "#,9,#" & vbCrLf & "#,#,8" & vbCrLf & "7,#,#" & vbCrLf, "opMatrizMaximo", False, ",")
             Assert.Equal("0>1 4,9,3|1>2 7.5,8,1|2>0 2,7,5", Arcos())
-            Assert.False(Caja(Of Calvavan.frmImportarDatos)(f, "CajaImportar").Visible)
+            Assert.False(DirectCast(Programa.Campo(f, "CajaImportar"), Calvavan.frmImportarDatos).Visible)
         Finally
             Programa.Cierra()
         End Try
@@ -255,7 +248,7 @@ Public Class ArchivoTests
             Assert.StartsWith("No existen datos del grafo para exportar.", Programa.Mensajes.Last())
             Grafo3(f)
             f.mnuArchivoExportarDatos.PerformClick()
-            Dim c = Caja(Of Calvavan.frmExportarDatos)(f, "CajaExportar")
+            Dim c = DirectCast(Programa.Campo(f, "CajaExportar"), Calvavan.frmExportarDatos)
             Assert.True(c.Visible)
             c.chkInfoCalvavan.Checked = True
             Programa.ContestaFichero(ruta, 1)

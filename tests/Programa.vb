@@ -29,6 +29,8 @@ Module Programa
     End Function
 
     Public Sub Cierra()
+        ' La ventana de resultados no es hija de Form1: se cierra con ella.
+        Calvavan.My.MyProject.Forms.Form1.CajaSolucion.Dispose()
         Calvavan.My.MyProject.Forms.Form1.Dispose()
         Calvavan.My.MyProject.Forms.Form1 = Nothing
         Reloj.Stop() : Reloj2.Stop()
@@ -79,10 +81,10 @@ Module Programa
             BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static, Nothing, o, args)
     End Function
 
-    ' Lee un campo privado.
+    ' Lee un campo privado (un campo WithEvents se guarda como _Nombre).
     Public Function Campo(o As Object, nombre As String) As Object
-        Return o.GetType().GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Public Or
-            BindingFlags.Instance Or BindingFlags.Static).GetValue(o)
+        Const Todos = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+        Return If(o.GetType().GetField(nombre, Todos), o.GetType().GetField("_" & nombre, Todos)).GetValue(o)
     End Function
 
 End Module
