@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 
 <Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -62,10 +62,20 @@ Module Programa
                 If TypeOf dueño Is FileDialog Then
                     AlDialogo = Nothing
                     ' Carpeta del fichero, por si la última del diálogo (~/.mono/mwf_config) ya no existe.
+                    ' El hilo que lista cada carpeta avisa a la vista con BeginInvoke: se espera a que
+                    ' acabe y se atiende su aviso, que falla si el diálogo ya se ha cerrado.
+                    Dim vfs = GetType(FileDialog).GetField("vfs", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dueño)
+                    Dim espera = Sub()
+                                     CType(vfs.GetType().GetField("worker", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(vfs), Threading.Thread)?.Join()
+                                     Application.DoEvents()
+                                 End Sub
+                    espera()
                     Dim v = f.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "MWFFileView")
                     v.GetType().GetMethod("ChangeDirectory", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(Object), GetType(String)}, Nothing).Invoke(v, {Nothing, IO.Path.GetDirectoryName(ruta)})
+                    espera()
                     If filtro > 0 Then
                         CType(GetType(FileDialog).GetField("fileTypeComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dueño), ComboBox).SelectedIndex = filtro - 1
+                        espera()
                     End If
                     CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dueño), ComboBox).Text = ruta
                     GetType(FileDialog).GetMethod("OnClickOpenSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dueño, {Nothing, EventArgs.Empty})
