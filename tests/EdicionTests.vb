@@ -620,6 +620,33 @@ Public Class EdicionTests
         End Try
     End Sub
 
+    ' Cada barra visible del panel superior cabe entera en él y no pisa a otra.
+    Private Shared Sub BarrasALaVista(f As Form1)
+        Application.DoEvents()
+        Dim p = f.ToolStripContainer1.TopToolStripPanel
+        Dim barras = p.Controls.Cast(Of Control)().Where(Function(c) c.Visible).ToList()
+        For Each b In barras
+            Assert.True(p.ClientRectangle.Contains(b.Bounds), b.Name & " " & b.Bounds.ToString() & " fuera de " & p.ClientRectangle.ToString())
+            Assert.DoesNotContain(barras, Function(o) o IsNot b AndAlso o.Bounds.IntersectsWith(b.Bounds))
+        Next
+    End Sub
+
+    <Fact> Sub Barras_ALaVistaEnGraficaEnTablaYAlOcultarUna()
+        Dim f = Arranca()
+        Try
+            BarrasALaVista(f)
+            f.mnuEdicionTabular.PerformClick()
+            BarrasALaVista(f)
+            f.mnuEdicionGrafica.PerformClick()
+            BarrasALaVista(f)
+            f.mnuMostrarBH_Edicion.PerformClick()
+            BarrasALaVista(f)
+            f.mnuMostrarBH_Edicion.PerformClick()
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
     <Fact> Sub Rejilla_Y_MenuDeBarras()
         Dim f = Arranca()
         Try

@@ -327,6 +327,11 @@ Partial Public Class Form1
             Call Posiciona_BHs()
         End If
     End Sub
+    Private Sub ToolStripContainer1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Handles ToolStripContainer1.Resize
+        ' Al cambiar de tamaño, Mono recoloca las barras en sus propias filas.
+        Call Posiciona_BHs()
+    End Sub
     Private Sub mnuMostrarBH_Analisis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles mnuMostrarBH_Analisis.Click
         If mnuMostrarBH_Analisis.Checked Then

@@ -434,21 +434,23 @@ Partial Public Class Form1
         mnuPrincipal.Location = P
 
         P.X = 0
-        ' Rows are 31 apart; the last three toolbars share row 83 and sit on the same line.
-        P.Y = 21
+        ' Cada fila empieza bajo la anterior que se muestra (la marca del menú dice si se muestra);
+        ' las tres últimas barras comparten fila, una tras otra.
+        P.Y = mnuPrincipal.Height
         BH_Edicion.Location = P
+        If mnuMostrarBH_Edicion.Checked Then P.Y += BH_Edicion.Height
         P.X = 0
-        P.Y = 52
         BH_Tabla.Location = P
+        If mnuMostrarBH_Tabla.Checked Then P.Y += BH_Tabla.Height
         P.X = 0
-        P.Y = 83
         BH_FormaGrafo.Location = P
-        P.X = 0
-        P.Y = 83
+        If mnuMostrarBH_FormaGrafo.Checked Then P.X += BH_FormaGrafo.Width
         BH_Utilidades.Location = P
-        P.X = 0
-        P.Y = 83
+        If mnuMostrarBH_Utilidades.Checked Then P.X += BH_Utilidades.Width
         BH_Analisis.Location = P
+        If mnuMostrarBH_Analisis.Checked Or P.X > 0 Then P.Y += BH_Analisis.Height
+        ' El panel, tan alto como sus filas: Mono lo mide sin mirar dónde están las barras.
+        ToolStripContainer1.TopToolStripPanel.MinimumSize = New Size(0, P.Y)
     End Sub
 
     Sub MenusModoGrafico()
