@@ -265,6 +265,10 @@ Public Class EdicionTests
             f.mnuEdicionTabular.PerformClick()
             Assert.True(f.DGTabla.Visible) : Assert.False(f.PictureBox1.Visible)
             Assert.Contains("pérdida de los estilos", Programa.Mensajes.Last())
+            ' Las columnas se leen al entrar: cada una tan ancha al menos como su cabecera.
+            For Each c As DataGridViewColumn In f.DGTabla.Columns
+                Assert.True(c.Width >= TextRenderer.MeasureText(c.HeaderText, f.DGTabla.ColumnHeadersDefaultCellStyle.Font).Width, c.HeaderText & ": " & c.Width)
+            Next
             Pestaña(f, "TabCosteArcos")
             ' Filas origen, columnas destino (columna 1 = A).
             Assert.Equal("2", Celda(f, 0, 2)) : Assert.Equal("6", Celda(f, 1, 3)) : Assert.Equal("", Celda(f, 1, 1))
@@ -304,6 +308,11 @@ Public Class EdicionTests
             f.mnuEdicionTabular.PerformClick()
             Assert.True(f.DGTabla.Visible)
             Assert.Equal("A", Celda(f, 0, 0)) : Assert.Equal("A", Form1.Nodos(0).Texto)
+            ' Con una columna seleccionada por su cabecera, Archivo > Nuevo deja el grafo vacío.
+            f.DGTabla.Columns(1).Selected = True
+            f.mnuArchivoNuevo.PerformClick()
+            Assert.Equal(0, Form1.TotalNodos) : Assert.Equal(0, f.DGTabla.ColumnCount)
+            Assert.True(f.PictureBox1.Visible)
         Finally
             Programa.Cierra()
         End Try

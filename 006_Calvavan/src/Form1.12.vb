@@ -66,6 +66,8 @@ Partial Public Class Form1
         DGTabla.EditMode = DataGridViewEditMode.EditOnEnter
         TabControlTabla.Visible = True
         DGTabla.Visible = True
+        ' Mono no ajusta el ancho de las columnas (AllCells) mientras la tabla está oculta.
+        DGTabla.AutoResizeColumns()
         pgbstatus.Visible = False
 
         Me.Cursor = Cursors.Default  'Cursor normal
@@ -505,6 +507,7 @@ Partial Public Class Form1
 
         Me.Cursor = Cursors.WaitCursor
 
+        DGTabla.SelectionMode = DataGridViewSelectionMode.CellSelect   'Como en mnuArchivoNuevo_Click
         DGTabla.Columns.Clear()
 
         Select Case DirFich.FilterIndex

@@ -517,6 +517,7 @@ Partial Public Class Form1
         PictureBox1.Left = 0
         PictureBox1.Width = CInt(Grafico.TapizX * Grafico.Zoom)
         PictureBox1.Height = CInt(Grafico.TapizX * Grafico.Zoom)
+        DGTabla.SelectionMode = DataGridViewSelectionMode.CellSelect   'Como en mnuArchivoNuevo_Click
         DGTabla.Columns.Clear()
         ' Counts are cleared before CreaGrafoAleatorio fills the arrays again.
         TotalNodos = 0

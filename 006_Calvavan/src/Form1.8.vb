@@ -500,6 +500,8 @@ Partial Public Class Form1
         PictureBox1.Left = 0
         PictureBox1.Width = Grafico.TapizX * Grafico.Zoom
         PictureBox1.Height = Grafico.TapizX * Grafico.Zoom
+        ' Como en DibujaTabla: en ColumnHeaderSelect, una columna seleccionada impide vaciar la tabla.
+        DGTabla.SelectionMode = DataGridViewSelectionMode.CellSelect
         DGTabla.Columns.Clear()
         TotalNodos = 0
         TotalArcos = 0
