@@ -367,4 +367,35 @@ Public Class RutasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DatosVRPXML_DosVehiculosYDosClientesEnLasListasYEnGrabarComo()
+        Dim f = Programa.Principal()
+        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_dos.vrpxml")
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
+            Dim x = DirectCast(Programa.Campo(f, "_CajaVRPXML"), frmVRPXML)
+            f.btnAnVRPXML.PerformClick()
+            x.btnNuevo.PerformClick()
+            Dim Escribe = Sub(t As TextBox, texto As String, siguiente As Control)
+                              t.Focus() : t.Text = texto : siguiente.Focus() : Application.DoEvents()
+                          End Sub
+            Dim Textos = Function(l As ListBox) l.Items.Cast(Of Object).Select(Function(o) l.GetItemText(o)).ToArray()
+            x.TabControl1.SelectedIndex = 1
+            x.btnNuevoVehiculo.PerformClick() : x.btnNuevoVehiculo.PerformClick()
+            Escribe(x.txtDescripcionVehiculo, "camión 2", x.txtCapacidadVehiculo)
+            Assert.Equal({"nuevo vehículo", "camión 2"}, Textos(x.lbVehiculos))
+            x.TabControl1.SelectedIndex = 3
+            x.btnNuevoCliente.PerformClick() : x.btnNuevoCliente.PerformClick()
+            Assert.Equal({"nuevo cliente", "nuevo cliente"}, Textos(x.lbClientes))
+            Programa.ContestaFichero(ruta)
+            x.btnGrabarComo.PerformClick()
+            Dim ds As DataSet = New dsVRP_XML
+            ds.ReadXml(ruta)
+            Assert.Equal({2, 2}, {ds.Tables("Vehiculos").Rows.Count, ds.Tables("Clientes").Rows.Count})
+        Finally
+            Programa.Cierra()
+            IO.File.Delete(ruta)
+        End Try
+    End Sub
+
 End Class

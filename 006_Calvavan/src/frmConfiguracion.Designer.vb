@@ -301,7 +301,7 @@ Partial Class frmConfiguracion
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(96, 16)
         Me.Label7.TabIndex = 24
-        Me.Label7.Text = "Arco no saturado"
+        Me.Label7.Text = "Arco saturado"
         '
         'Label6
         '
@@ -309,7 +309,7 @@ Partial Class frmConfiguracion
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(96, 16)
         Me.Label6.TabIndex = 24
-        Me.Label6.Text = "Arco saturado"
+        Me.Label6.Text = "Arco no saturado"
         '
         'GroupBox5
         '

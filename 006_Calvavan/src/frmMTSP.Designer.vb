@@ -59,7 +59,6 @@ Partial Class frmMTSP
         Me.udMaxClientes.Name = "udMaxClientes"
         Me.udMaxClientes.Size = New System.Drawing.Size(48, 20)
         Me.udMaxClientes.TabIndex = 4
-        Me.udMaxClientes.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.udMaxClientes.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label2
@@ -80,7 +79,6 @@ Partial Class frmMTSP
         Me.udNumViajantes.Name = "udNumViajantes"
         Me.udNumViajantes.Size = New System.Drawing.Size(48, 20)
         Me.udNumViajantes.TabIndex = 2
-        Me.udNumViajantes.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.udNumViajantes.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label1

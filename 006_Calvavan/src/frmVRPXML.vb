@@ -28,11 +28,12 @@ Public Class frmVRPXML
     End Sub
 
     Private Sub GuardaVRPXML()
-        ' Pushes any value still being typed into the Escenario row; without it the last edit
-        ' would be missing from the file.
-        With BindingContext(Me.dsVRP_XML, "Escenario")
-            .EndCurrentEdit()
-        End With
+        ' All four tables commit their pending edits before writing so nothing typed is lost, and
+        ' Grabar and Grabar como write the same.
+        Me.BindingContext(Me.dsVRP_XML, "Escenario").EndCurrentEdit()
+        Me.BindingContext(Me.dsVRP_XML, "Vehiculos").EndCurrentEdit()
+        Me.BindingContext(Me.dsVRP_XML, "Clientes").EndCurrentEdit()
+        Me.BindingContext(Me.dsVRP_XML, "Deposito").EndCurrentEdit()
         dsVRP_XML.Escenario.AcceptChanges()
         ' The first status bar item doubles as the current file path; an empty path means no file
         ' has been chosen yet.
@@ -46,11 +47,20 @@ Public Class frmVRPXML
         Me.BindingContext = Me.ToolStripContainer1.BindingContext
         ' Mono's EndCurrentEdit does not write the boxes into the row as .NET does, so the values
         ' set by the "<" and Nuevo buttons, or typed just before Grabar, are written as they change.
+        ' Mono's Binding drops the designer's formattingEnabled, so an empty box shown for a new
+        ' row would throw as a number instead of leaving the field empty.
         For Each Tabla As String In New String() {"Escenario", "Vehiculos", "Deposito", "Clientes"}
             For Each Enlace As Binding In Me.BindingContext(Me.dsVRP_XML, Tabla).Bindings
                 Enlace.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
+                Enlace.FormattingEnabled = True
             Next
         Next
+        ' Mono does not follow a "Tabla.Columna" DisplayMember into a DataSet: the lists show the
+        ' view of their table that the boxes edit.
+        Me.lbVehiculos.DataSource = CType(Me.BindingContext(Me.dsVRP_XML, "Vehiculos"), CurrencyManager).List
+        Me.lbVehiculos.DisplayMember = "Descripcion"
+        Me.lbClientes.DataSource = CType(Me.BindingContext(Me.dsVRP_XML, "Clientes"), CurrencyManager).List
+        Me.lbClientes.DisplayMember = "Descripcion"
         Call DesactivaTabs()
         Call Enlazar()
     End Sub
@@ -223,11 +233,6 @@ Public Class frmVRPXML
     End Sub
 
     Private Sub btnGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGrabar.Click
-        ' All four tables commit their pending edits before writing so nothing typed is lost.
-        Me.BindingContext(Me.dsVRP_XML, "Escenario").EndCurrentEdit()
-        Me.BindingContext(Me.dsVRP_XML, "Vehiculos").EndCurrentEdit()
-        Me.BindingContext(Me.dsVRP_XML, "Clientes").EndCurrentEdit()
-        Me.BindingContext(Me.dsVRP_XML, "Deposito").EndCurrentEdit()
         If StatusBar1.Items(0).Text = "" Then
             Call Dialogo_GuardaVRPXML()
         Else
