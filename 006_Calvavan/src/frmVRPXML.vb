@@ -151,6 +151,8 @@ Public Class frmVRPXML
             Next
         End If
         Me.lblDemandaClientes.Text = total.ToString
+        ' Mono does not repaint the lists when a row is added or removed.
+        Me.lbVehiculos.Refresh() : Me.lbClientes.Refresh()
     End Sub
 
     Private Sub Enlazar()
