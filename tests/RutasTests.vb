@@ -332,19 +332,26 @@ Public Class RutasTests
         End Try
     End Sub
 
+    ' Ventana de datos VRP-XML con un conjunto nuevo, sobre el grafo A, B, C.
+    Private Function NuevoVRPXML(f As Form1) As frmVRPXML
+        Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
+        Dim x = DirectCast(Programa.Campo(f, "_CajaVRPXML"), frmVRPXML)
+        f.btnAnVRPXML.PerformClick()
+        x.btnNuevo.PerformClick()
+        Return x
+    End Function
+
+    ' Se escribe como el usuario: foco en la caja, texto y foco a la siguiente.
+    Private Shared Sub Escribe(t As TextBox, texto As String, siguiente As Control)
+        t.Focus() : t.Text = texto : siguiente.Focus() : Application.DoEvents()
+    End Sub
+
     <Fact>
     Public Sub DatosVRPXML_NuevoConTituloVehiculoDepositoYClienteSeGuardan()
         Dim f = Programa.Principal()
         Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_nuevo.vrpxml")
         Try
-            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
-            Dim x = DirectCast(Programa.Campo(f, "_CajaVRPXML"), frmVRPXML)
-            f.btnAnVRPXML.PerformClick()
-            x.btnNuevo.PerformClick()
-            ' Se escribe como el usuario: foco en la caja, texto y foco a la siguiente.
-            Dim Escribe = Sub(t As TextBox, texto As String, siguiente As Control)
-                              t.Focus() : t.Text = texto : siguiente.Focus() : Application.DoEvents()
-                          End Sub
+            Dim x = NuevoVRPXML(f)
             Escribe(x.txtTituloEscenario, "Reparto", x.txtDescripcionEscenario)
             x.TabControl1.SelectedIndex = 1 : x.btnNuevoVehiculo.PerformClick()
             Escribe(x.txtCapacidadVehiculo, "7", x.txtCFVehiculo)
@@ -372,13 +379,7 @@ Public Class RutasTests
         Dim f = Programa.Principal()
         Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_dos.vrpxml")
         Try
-            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
-            Dim x = DirectCast(Programa.Campo(f, "_CajaVRPXML"), frmVRPXML)
-            f.btnAnVRPXML.PerformClick()
-            x.btnNuevo.PerformClick()
-            Dim Escribe = Sub(t As TextBox, texto As String, siguiente As Control)
-                              t.Focus() : t.Text = texto : siguiente.Focus() : Application.DoEvents()
-                          End Sub
+            Dim x = NuevoVRPXML(f)
             Dim Textos = Function(l As ListBox) l.Items.Cast(Of Object).Select(Function(o) l.GetItemText(o)).ToArray()
             x.TabControl1.SelectedIndex = 1
             x.btnNuevoVehiculo.PerformClick() : x.btnNuevoVehiculo.PerformClick()
