@@ -293,6 +293,23 @@ Public Class AnalisisTests
         End Try
     End Sub
 
+    ' Copiar resultados, pulsado dos veces: las dos ponen todo el texto en el portapapeles.
+    <Fact>
+    Public Sub Resultados_CopiarDosVecesPoneTodoElTexto()
+        Dim f = Grafo(-1, -1, inverso:=True)
+        Try
+            f.btnAnKruskalMin.PerformClick()
+            Dim t = Texto(f)
+            For vez = 1 To 2
+                Clipboard.SetText("x")
+                f.CajaSolucion.btnCopiarResult.PerformClick()
+                Assert.Equal(t, Clipboard.GetText())
+            Next
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
     ' Configuración de análisis sobre una copia de config.ini en una carpeta temporal.
     <Fact>
     Public Sub Configuracion_MuestraAplicaYElSiguienteResultadoLaUsa()

@@ -440,14 +440,14 @@ Public Class EdicionTests
             f.mnuEdicionTabular.PerformClick()
             Programa.ContestaFichero(fichero)
             f.btnTablaGuardarDatos.PerformClick()
-            ' Pestaña Valor: nombre y valor por fila, separados por tabulador (Mono no pone cabecera).
-            Dim filas = {"A" & vbTab & "10", "B" & vbTab & "20", "C" & vbTab & "30"}
-            Assert.Equal(filas, Lineas(IO.File.ReadAllText(fichero)).Reverse().Take(3).Reverse().ToArray())
+            ' Pestaña Valor: la cabecera y nombre y valor por fila, separados por tabulador.
+            Dim filas = {"Nodos" & vbTab & "Valor", "A" & vbTab & "10", "B" & vbTab & "20", "C" & vbTab & "30"}
+            Assert.Equal(filas, Lineas(IO.File.ReadAllText(fichero)))
             ' Copiar tabla: lo mismo al portapapeles, sin dejar la selección.
             Clipboard.SetText("x")
             f.btnTablaCopiarTabla.PerformClick()
-            Assert.Equal(filas, Lineas(Clipboard.GetText()).Reverse().Take(3).Reverse().ToArray())
-            Assert.Equal(0, f.DGTabla.SelectedCells.Count)
+            Assert.Equal(filas, Lineas(Clipboard.GetText()))
+            Assert.Equal({0, 0}, {f.DGTabla.SelectedCells.Count, f.DGTabla.SelectedColumns.Count})
             ' Copiar selección sin nada seleccionado: no hace nada.
             Clipboard.SetText("x")
             f.btnTablaCopiarSel.PerformClick()

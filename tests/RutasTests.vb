@@ -250,6 +250,26 @@ Public Class RutasTests
         End Try
     End Sub
 
+    ' Abrir otra vez tras elegir una fila de cada lista: se leen las filas y las cajas muestran la primera.
+    <Fact>
+    Public Sub DatosVRPXML_AbrirTrasElegirUnaFilaDeLasListas()
+        Dim f = Programa.Principal()
+        Try
+            Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
+            Programa.Respuestas.Enqueue(DialogResult.OK)
+            Dim ruta = FicheroVRPXML({4D, 5D}, {1, 3}, {2, 2})
+            Dim x = AbreVRPXML(f, ruta)
+            x.TabControl1.SelectedIndex = 1 : x.lbVehiculos.SelectedIndex = 1
+            x.TabControl1.SelectedIndex = 3 : x.lbClientes.SelectedIndex = 1
+            Programa.ContestaFichero(ruta)
+            x.btnLeer.PerformClick()
+            Assert.Equal({2, 2}, {x.lbVehiculos.Items.Count, x.lbClientes.Items.Count})
+            Assert.Equal({"1", "camión 1", "1", "cliente 1"}, {x.txtIdVehiculo.Text, x.txtDescripcionVehiculo.Text, x.txtIdCliente.Text, x.txtDescripcionCliente.Text})
+        Finally
+            Programa.Cierra()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CVRP_DosVehiculosDeCapacidad4ParaDosClientesDe3()
         Dim f = Programa.Principal()

@@ -217,9 +217,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btnTablaCopiarTabla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTablaCopiarTabla.Click
-        ' GetClipboardContent copies only the selected cells, so everything is selected first. The
+        ' GetClipboardContent copies only the selected cells, so everything is selected first, and
+        ' the columns too, since Mono copies the header row only for selected columns. The
         ' selection is cleared afterwards so the grid looks unchanged.
         DGTabla.SelectAll()
+        For Each Columna As DataGridViewColumn In DGTabla.Columns : Columna.Selected = True : Next
         Clipboard.SetDataObject(DGTabla.GetClipboardContent)
         DGTabla.ClearSelection()
     End Sub

@@ -248,6 +248,7 @@ Public Class frmResultados
 
     Private Sub btnCopiarResult_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopiarResult.Click
         ' Copia resultados al portapapeles
+        txtResultados.DeselectAll()
         txtResultados.SelectAll()
         txtResultados.Copy()
     End Sub

@@ -209,8 +209,16 @@ Public Class frmVRPXML
         OpenFileDialog1.RestoreDirectory = True
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             StatusBar1.Items(0).Text = OpenFileDialog1.FileName
+            ' Mono's bindings keep the old position through Clear and write the boxes into the
+            ' rows being read; they are suspended until the file is read.
+            Dim Tablas As String() = {"Escenario", "Vehiculos", "Deposito", "Clientes"}
+            For Each Tabla As String In Tablas : Me.BindingContext(Me.dsVRP_XML, Tabla).SuspendBinding() : Next
             Call dsVRP_XML.Clear()
             dsVRP_XML.ReadXml(StatusBar1.Items(0).Text)
+            For Each Tabla As String In Tablas
+                Me.BindingContext(Me.dsVRP_XML, Tabla).ResumeBinding()
+                CType(Me.BindingContext(Me.dsVRP_XML, Tabla), CurrencyManager).Refresh()
+            Next
             dsVRP_XML.Escenario.AcceptChanges()
             Call ActivaEdicionXML()
             ' The counters continue from the number of rows read, so new rows are numbered after
