@@ -210,7 +210,8 @@ Public Class frmVRPXML
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             StatusBar1.Items(0).Text = OpenFileDialog1.FileName
             ' Mono's bindings keep the old position through Clear and write the boxes into the
-            ' rows being read; they are suspended until the file is read.
+            ' rows being read; they are suspended until the file is read, then refreshed so the
+            ' boxes show the first row read.
             Dim Tablas As String() = {"Escenario", "Vehiculos", "Deposito", "Clientes"}
             For Each Tabla As String In Tablas : Me.BindingContext(Me.dsVRP_XML, Tabla).SuspendBinding() : Next
             Call dsVRP_XML.Clear()
