@@ -268,13 +268,8 @@ Partial Public Class Form1
             ' last four characters.
             Fichero1 = Fichero1.Remove(Fichero1.Length - 4, 4)
             Me.Cursor = Cursors.WaitCursor
-            ' Para copiar del DataGrid al Clipboard, copiando también la cabecera
-            ' (Mono la copia sólo de las columnas seleccionadas, y SelectAll no las selecciona)
-            DGTabla.SelectAll()
-            For Each Columna As DataGridViewColumn In DGTabla.Columns : Columna.Selected = True : Next
-            Clipboard.SetDataObject(DGTabla.GetClipboardContent)
-            ' The selection is cleared so the grid does not stay fully selected after the export.
-            DGTabla.ClearSelection()
+            ' Para copiar del DataGrid al Clipboard, copiando también la cabecera, como Copiar tabla
+            Call btnTablaCopiarTabla_Click(sender, e)
             texto_portapapeles = ""
             ' Crea objeto conjunto de datos
             conjunto_datos = Clipboard.GetDataObject()

@@ -7,6 +7,8 @@ Public Class frmVRPXML
     ''' </summary>
     Private IdVehiculos As Int32
     Private IdClientes As Int32
+    ' The tables that the boxes are bound to.
+    Private ReadOnly Tablas As String() = {"Escenario", "Vehiculos", "Deposito", "Clientes"}
 
     Private Sub Dialogo_GuardaVRPXML()
         Dim SaveFileDialog1 As New SaveFileDialog()
@@ -49,7 +51,7 @@ Public Class frmVRPXML
         ' set by the "<" and Nuevo buttons, or typed just before Grabar, are written as they change.
         ' Mono's Binding drops the designer's formattingEnabled, so an empty box shown for a new
         ' row would throw as a number instead of leaving the field empty.
-        For Each Tabla As String In New String() {"Escenario", "Vehiculos", "Deposito", "Clientes"}
+        For Each Tabla As String In Tablas
             For Each Enlace As Binding In Me.BindingContext(Me.dsVRP_XML, Tabla).Bindings
                 Enlace.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
                 Enlace.FormattingEnabled = True
@@ -212,7 +214,6 @@ Public Class frmVRPXML
             ' Mono's bindings keep the old position through Clear and write the boxes into the
             ' rows being read; they are suspended until the file is read, then refreshed so the
             ' boxes show the first row read.
-            Dim Tablas As String() = {"Escenario", "Vehiculos", "Deposito", "Clientes"}
             For Each Tabla As String In Tablas : Me.BindingContext(Me.dsVRP_XML, Tabla).SuspendBinding() : Next
             Call dsVRP_XML.Clear()
             dsVRP_XML.ReadXml(StatusBar1.Items(0).Text)
