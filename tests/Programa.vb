@@ -34,6 +34,9 @@ Module Programa
         Calvavan.My.MyProject.Forms.Form1.Dispose()
         Calvavan.My.MyProject.Forms.Form1 = Nothing
         Reloj.Stop() : Reloj2.Stop()
+        ' Las fuentes que deja la prueba se liberan aquí, con el hilo principal parado: libgdiplus
+        ' corrompe a veces la memoria si el hilo finalizador las borra mientras este dibuja.
+        GC.Collect() : GC.WaitForPendingFinalizers()
     End Sub
 
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick, Reloj2.Tick
