@@ -181,6 +181,9 @@ Partial Public Class BellmanFord
                 RaiseEvent Fallo("El nodo destino no pertenece al grafo." + vbCrLf + "Consulte con el programador.")
                 Exit Sub
             End If
+        Else
+            RaiseEvent Fallo("Debe indicarse el nodo destino." + vbCrLf + "Consulte con el programador.")
+            Exit Sub
         End If
 
         'Guardar la hora de comienzo del proceso
@@ -315,7 +318,7 @@ Partial Public Class BellmanFord
             '/////////////////////////////////
             r = NodoFin
             Encontrado = False
-            Do
+            Do While r <> NodoInicio
                 Nodos(r).Estatus = cProcesado
 
                 'Barremos la matriz de arcos para encontrar el camino
@@ -349,7 +352,7 @@ Partial Public Class BellmanFord
                     DatosIncorrectos = True
                     Exit Do
                 End If
-            Loop Until r = NodoInicio
+            Loop
         End If
     End Sub
 
