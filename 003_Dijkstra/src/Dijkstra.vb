@@ -91,9 +91,9 @@ Public Class Dijkstra
         If NodoFin <> -1 Then
             'Marcamos como "SeleccionadosEnRuta" los Arco de salida de NodoFin hasta NodoInicio
             NodoF = NodoFin
-            Do
-                ' -1 means no arc ever reached this node. The start node also keeps -1, so NodoFin
-                ' equal to NodoInicio ends here with Fallo.
+            Do While NodoF <> NodoInicio
+                ' -1 means no arc ever reached this node. The start node also keeps -1, but the
+                ' loop stops before reaching it.
                 If Nodos(NodoF).EnArco = -1 Then
                     RaiseEvent Fallo("No existe un camino entre ese par de nodos.")
                     Exit Sub
@@ -102,7 +102,7 @@ Public Class Dijkstra
                 ' Walks backwards through Nd1 of each recorded arc until it reaches the start
                 ' node.
                 NodoF = Arcos(Nodos(NodoF).EnArco).Nd1
-            Loop While NodoF <> NodoInicio
+            Loop
         End If
         'Creamos un mensaje de respuesta que explica el resultado
         CosteTotal = 0
