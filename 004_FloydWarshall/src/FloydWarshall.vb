@@ -159,6 +159,10 @@ Public Class FloydWarshall
         ' Algoritmo overwrites Distancias in place, so another run needs MatrizArcos set again to
         ' start from the original costs.
         Call Algoritmo(maximo)
+        If Ciclo Then
+            RaiseEvent Fallo("El grafo contiene un ciclo que impide calcular los caminos.")
+            Exit Sub
+        End If
         ' Time is counted in whole seconds, so short runs report 0.
         lTiempo = DateDiff(DateInterval.Second, dInicio, Now)
 
@@ -304,5 +308,6 @@ Public Class FloydWarshall
             Next
             k = k + 1
         Loop
+        Ciclo = CicloNegativo
     End Sub
 End Class
