@@ -427,6 +427,7 @@ Public Class ClaseVRP
         Next
 
         ReDim ArcosR(0)
+        TotalArcosR = 0
         k = -1
         For i = 0 To TotalNodosR - 1
             For j = 0 To TotalNodosR - 1
@@ -1219,11 +1220,12 @@ Public Class ClaseVRP
             For i = 0 To TotalNodosR - 1
                 For j = 0 To TotalNodosR - 1
                     If i <> j Then
-                        ' Every ordered pair of distinct reduced nodes must have an ArcosR entry,
-                        ' because cont advances once per pair, not once per arc.
+                        ' A pair with no ArcosR entry has no x variables in the model, so it is
+                        ' skipped and cont advances once per arc.
                         For k = 0 To TotalArcosR - 1
                             If i = ArcosR(k).Nd1 And j = ArcosR(k).Nd2 Then Exit For
                         Next
+                        If k = TotalArcosR Then Continue For
                         For l = 0 To NumVehiculos - 1
                             cont = cont + 1
                             If SolucionModeloLP(cont) = 1 Then
