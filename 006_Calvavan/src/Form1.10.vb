@@ -325,7 +325,7 @@ Partial Public Class Form1
             sfich += "    <node id=""n" & itemp.ToString & """>" + vbCrLf
             ' A continuación se escriben los atributos del nodo -----------------------------
             ' Etiqueta
-            sfich += "    <data key=""nT"">" & Nodos(itemp).Texto & "</data>" + vbCrLf
+            sfich += "    <data key=""nT"">" & System.Security.SecurityElement.Escape(Nodos(itemp).Texto) & "</data>" + vbCrLf
             ' Posición X
             sfich += "    <data key=""nX"">" & Nodos(itemp).X & "</data>" + vbCrLf
             ' Posición Y
@@ -358,7 +358,7 @@ Partial Public Class Form1
             sfich += "    <edge id=""e" & itemp.ToString & """ source=""n" & Arcos(itemp).Nd1.ToString & """ target=""n" & Arcos(itemp).Nd2.ToString & """>" + vbCrLf
             ' A continuación se escriben los atributos del arco -----------------------------
             ' Etiqueta
-            sfich += "    <data key=""aT"">" & Arcos(itemp).Texto & "</data>" + vbCrLf
+            sfich += "    <data key=""aT"">" & System.Security.SecurityElement.Escape(Arcos(itemp).Texto) & "</data>" + vbCrLf
             ' valor  mínimo
             sfich += "    <data key=""aMin"">" & Arcos(itemp).Min & "</data>" + vbCrLf
             ' valor máximo
