@@ -48,6 +48,8 @@ Partial Public Class Form1
             For Nd1 = 0 To TotalNodos - 1
                 gx(Nd1) = 0
                 gy(Nd1) = 0
+            Next
+            For Nd1 = 0 To TotalNodos - 1
                 For Nd2 = 0 To TotalNodos - 1 'todos a todos
                     'los dos últimos solo si se quiere centrar el gráfico automáticamente
                     xc = xc + Nodos(Nd2).X
@@ -124,8 +126,8 @@ Partial Public Class Form1
                 Next
             Next
 
-            xc = xc / TotalNodos 'centro del gráfico
-            yc = yc / TotalNodos 'centro del gráfico
+            xc = xc / (TotalNodos * TotalNodos) 'centro del gráfico
+            yc = yc / (TotalNodos * TotalNodos) 'centro del gráfico
 
             For Nd1 = 0 To TotalNodos - 1
                 dx = Nodos(Nd1).X - xc
@@ -154,8 +156,8 @@ Partial Public Class Form1
                     ' Subtracting both radii measures the gap between circle edges. rx is how far
                     ' that gap exceeds the rest length c11, and a positive rx pulls Nd1 toward
                     ' Nd2.
-                    d = d - Nodos(Arcos(Nd3).Nd1).Radio - Nodos(Arcos(Nd3).Nd2).Radio
-                    rx = d - c11 'c11 siempre la longitud de muelle más corto
+                    ry = d - Nodos(Arcos(Nd3).Nd1).Radio - Nodos(Arcos(Nd3).Nd2).Radio
+                    rx = ry - c11 'c11 siempre la longitud de muelle más corto
                     rle = rle + Math.Abs(rx)
                     r = c4 * (dx / d) * (rx) / c11
                     ' When ExisteArcoReves returns True for the pair, each arc contributes half
@@ -214,14 +216,14 @@ Partial Public Class Form1
                             ry = Y4 - Y3
 
 
-                            ' Equal dx/dy ratios mean parallel segments, which are skipped.
-                            If (dx / dy) <> (rx / ry) Then
+                            ' A zero cross product means parallel segments, which are skipped.
+                            If (dx * ry - dy * rx) <> 0 Then
 
-                                'calculamos X e Y de la intersección de ambas
-                                B = (dy / dx - ry / rx) / (Y3 - Y1)
-                                B1 = Y1 + (B * dx / dy)
+                                'calculamos los parámetros de la intersección de ambas
+                                B = ((X3 - X1) * ry - (Y3 - Y1) * rx) / (dx * ry - dy * rx)
+                                B1 = ((X3 - X1) * dy - (Y3 - Y1) * dx) / (dx * ry - dy * rx)
 
-                                If (B >= X1 And B <= X2) AndAlso (B1 >= Y1 And B1 <= Y2) Then
+                                If (B >= 0 And B <= 1) AndAlso (B1 >= 0 And B1 <= 1) Then
 
                                     ' A detected crossing inflates the spring total by 20%, so
                                     ' crossings count toward the energy.
@@ -336,6 +338,8 @@ Partial Public Class Form1
         ' 0 To maxIterar runs 100001 iterations, with no early exit.
         For i = 0 To maxIterar
             iterador = iterador + 1
+            Array.Clear(forcex, 0, forcex.Length)
+            Array.Clear(forcey, 0, forcey.Length)
             'calculate nodes repulsion force
             For Nd1 = 0 To TotalNodos - 1 'todos a todos
                 For Nd2 = 0 To TotalNodos - 1 'todos a todos
