@@ -360,7 +360,7 @@ Partial Public Class Form1
         For i = 0 To (TotalNodos - 1)
             b = False
             For j = 0 To (TotalArcos - 1)
-                If Arcos(j).Nd1 = i Or Arcos(j).Nd2 = i And
+                If (Arcos(j).Nd1 = i Or Arcos(j).Nd2 = i) And
                    Not (Arcos(j).Nd1 = Arcos(j).Nd2) = True Then
                     b = True : Exit For
                 End If
@@ -517,11 +517,15 @@ Partial Public Class Form1
             Case 2
                 Grafico.Extension = ".grf"
                 LeeFicheroGRF(Grafico.Fichero)   'Llamamos a la función que lee el fichero GRF
-            ' With the all-files filter the file is parsed as GRF, while the extension used for
-            ' the next save becomes .graphML.
+            ' With the all-files filter a .graphml file is parsed as GraphML and any other file as
+            ' GRF, while the extension used for the next save becomes .graphML.
             Case Else
                 Grafico.Extension = ".graphML"
-                LeeFicheroGRF(Grafico.Fichero)   'Llamamos a la función que lee el fichero GRF
+                If String.Equals(System.IO.Path.GetExtension(Grafico.Fichero), ".graphml", StringComparison.OrdinalIgnoreCase) Then
+                    LeeFicheroGraphML(Grafico.Fichero)   'Llamamos a la función que lee el GraphML
+                Else
+                    LeeFicheroGRF(Grafico.Fichero)   'Llamamos a la función que lee el fichero GRF
+                End If
         End Select
         ' Options are read after the file is loaded, so the panel reflects the file's settings.
         CajaPropiedades.LeeOpciones()
