@@ -311,9 +311,8 @@ Partial Public Class Form1
         ' must come after every number has been appended.
         Rest = Rest.Replace(",", ".")
         tiempo = Now.Subtract(tact)
-        ' Takes only the milliseconds component of the TimeSpan (0–999). 1.25 s gives 250. TSP
-        ' stores whole seconds instead.
-        TiempoModelado = tiempo.Milliseconds
+        ' Takes the whole TimeSpan in seconds, the unit the report shows, rounded. 1.25 s gives 1.
+        TiempoModelado = tiempo.TotalSeconds
         EscribeFicheroTexto(CurDir() + "\CalvavanLP~.lp", "")
         EscribeFicheroTexto(CurDir() + "\CalvavanLP~.lp", Rest)
         ResuelveFichero_CalvavanLP(CurDir() + "\CalvavanLP~.lp", "PROBLEMA DEL TRANSBORDO")
