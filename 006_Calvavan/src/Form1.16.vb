@@ -238,7 +238,7 @@ Partial Public Class Form1
 
         'acotar cada arco entre 0 y 1
         For CuentaArcos = 0 To TotalArcos - 1
-            If Arcos(CuentaArcos).Nd1 <> 0 And Arcos(CuentaArcos).Nd2 <> 0 Then
+            If Arcos(CuentaArcos).Nd1 <> Arcos(CuentaArcos).Nd2 Then
                 Sent = Sent + 1
                 ModeloLP &= "r" & Sent.ToString & ": "
                 ModeloLP &= DaNombreArco(CuentaArcos)
@@ -247,7 +247,7 @@ Partial Public Class Form1
             End If
         Next
         For CuentaArcos = 0 To TotalArcos - 1
-            If Arcos(CuentaArcos).Nd1 <> 0 And Arcos(CuentaArcos).Nd2 <> 0 Then
+            If Arcos(CuentaArcos).Nd1 <> Arcos(CuentaArcos).Nd2 Then
                 Sent = Sent + 1
                 ModeloLP &= "r" & Sent.ToString & ": "
                 ModeloLP &= DaNombreArco(CuentaArcos)
