@@ -36,9 +36,9 @@ Partial Public Class Form1
 
 
             ' Files older than 1.2.7 lack the trailing fields. This flag hides a later read error
-            ' and gives every arc the standard arrow style. All three tests use And, so "1.2.6"
-            ' sets it but "0.3.0" does not.
-            If Vers0 <= 1 And Vers1 <= 2 And revis < 7 Then
+            ' and gives every arc the standard arrow style. The parts are compared in order, so
+            ' "1.2.6" and "0.3.0" both set it.
+            If Vers0 < 1 Or (Vers0 = 1 And (Vers1 < 2 Or (Vers1 = 2 And revis < 7))) Then
                 LeeFicheroGRFError = True
             End If
 
