@@ -14,6 +14,7 @@ Partial Public Class Form1
         Dim linea As String
         Dim Tmp1, Tmp2, Tmp3, Tmp4 As Integer
         Dim preEstilo As Boolean = False
+        Dim frm1, frm2, frm3 As Integer
         Try
             ' Input reads comma- or line-delimited fields, so after six reads linea holds the
             ' sixth field. The Finally closes file 1 even on the Exit Sub path.
@@ -27,6 +28,18 @@ Partial Public Class Form1
             Input(1, linea)
             Input(1, linea)
 
+            ' The sixth field must be at least 18 characters long: 14 are cut from the front and 4
+            ' from the end. A short field or fewer than three dot-separated parts throws, and the
+            ' load stops in the Catch below.
+            linea = linea.Substring(14, linea.Length - 14)
+            linea = linea.Substring(0, linea.Length - 4)
+            linea = Trim(linea)
+
+
+            Dim elem() As String = linea.Split(".")
+            frm1 = Val(elem(0))
+            frm2 = Val(elem(1))
+            frm3 = Val(elem(2))
         Catch ErrorDescriptor As Exception
             Cursor = Cursors.Default
             MsgBox("Ha fallado la operación de abrir fichero .graphml" & vbCrLf & ErrorDescriptor.Message,
@@ -41,22 +54,9 @@ Partial Public Class Form1
         Dim Font As Font
         Dim Estilo As Integer
 
-        ' The sixth field must be at least 18 characters long: 14 are cut from the front and 4
-        ' from the end. This code and the split below lie outside both Try blocks, so a short
-        ' field or fewer than three dot-separated parts throws here.
-        linea = linea.Substring(14, linea.Length - 14)
-        linea = linea.Substring(0, linea.Length - 4)
-        linea = Trim(linea)
-
-
-        Dim elem() As String = linea.Split(".")
-        Dim frm1 As Integer = Val(elem(0))
-        Dim frm2 As Integer = Val(elem(1))
-        Dim frm3 As Integer = Val(elem(2))
-
-        ' The check is made on each part separately, and Val turns non-numeric parts into 0.
-        ' "1.2.6" sets preEstilo, but "1.3.0" and "0.9.9" do not, because 3 > 2 and 9 >= 7.
-        If frm1 <= 1 And frm2 <= 2 And frm3 < 7 Then
+        ' The parts are compared in order, and Val turns non-numeric parts into 0.
+        ' "1.2.6" and "0.9.9" set preEstilo, but "1.3.0" and "1.2.7" do not.
+        If frm1 < 1 Or (frm1 = 1 And (frm2 < 2 Or (frm2 = 2 And frm3 < 7))) Then
             preEstilo = True
         End If
 
@@ -245,6 +245,7 @@ Partial Public Class Form1
                    "Calvavan - Excepción")
             Exit Sub
         Finally
+            reader.Close()
         End Try
     End Sub
 
