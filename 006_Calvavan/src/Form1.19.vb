@@ -534,7 +534,7 @@ Partial Public Class Form1
                         Nodos(i).Y = Round(Nodos(i).Y / Grafico.Rejilla) * Grafico.Rejilla
                     End If
                 Next
-                Guarda_Undo_Redo()
+                Movido_Undo_Redo = True
             End If
             DibujaGrafo()
         End If
