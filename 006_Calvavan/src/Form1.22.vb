@@ -145,7 +145,9 @@ Partial Public Class Form1
             viajantes = CLng(frmMTSPdlg.udNumViajantes.Value)
             M = CLng(frmMTSPdlg.udMaxClientes.Value)
             frmMTSPdlg.Visible = False
+            frmMTSPdlg.Dispose()
         Else
+            frmMTSPdlg.Dispose()
             Exit Sub
         End If
 
