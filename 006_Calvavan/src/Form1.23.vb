@@ -373,8 +373,10 @@ Partial Public Class Form1
                 If NuevoCVRP.rbSoloNecesarios.Checked Then OpcVehiculo = 2
 
                 NuevoCVRP.Visible = False
+                NuevoCVRP.Dispose()
 
             Else
+                NuevoCVRP.Dispose()
                 Exit Sub
             End If
 
