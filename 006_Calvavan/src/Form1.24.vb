@@ -502,6 +502,7 @@ Partial Public Class Form1
                 End Try
             End If
         Else
+            Try
             Select Case TabControlTabla.SelectedTab.Name
                 Case "TabValorNodos"
                     If e.FormattedValue.ToString = "" Then
@@ -541,6 +542,9 @@ Partial Public Class Form1
                         MatrizCostArco(columna - 1, fila) = CSng(e.FormattedValue.ToString)
                     End If
             End Select
+            Catch ex As Exception
+                e.Cancel = True
+            End Try
         End If
     End Sub
     Private Sub DGTabla_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGTabla.CellValueChanged
