@@ -62,7 +62,7 @@ Partial Public Class Form1
     End Sub
 
     Sub Deshacer()
-        If Actual_Undo > 0 Then  'si está undo_redo activado
+        If Actual_Undo > 1 Then  'si está undo_redo activado
             Actual_Undo -= 1
 
             ' Actual_Undo points one past the snapshot on screen, so after the decrement the entry
@@ -86,7 +86,7 @@ Partial Public Class Form1
     End Sub
 
     Sub Rehacer()
-        If Actual_Undo < 6 Then
+        If Actual_Undo < 6 AndAlso Actual_Undo < Grafo_Undo_Redo.Length Then
             Actual_Undo += 1
 
             With Grafo_Undo_Redo(Actual_Undo - 1)
@@ -139,7 +139,9 @@ Partial Public Class Form1
             End If
             Gr.Clear(Grafico.ColorTapiz)
             If Grafico.MostrarImagenTapiz = True And Grafico.ImagenTapiz <> "" Then
-                Gr.DrawImage(Image.FromFile(Grafico.ImagenTapiz), 0, 0, Grafico.TapizX * Grafico.Zoom, Grafico.TapizY * Grafico.Zoom)
+                Using ImgTapiz As Image = Image.FromFile(Grafico.ImagenTapiz)
+                    Gr.DrawImage(ImgTapiz, 0, 0, Grafico.TapizX * Grafico.Zoom, Grafico.TapizY * Grafico.Zoom)
+                End Using
             Else
                 Gr.Clear(Grafico.ColorTapiz)
             End If
@@ -297,6 +299,7 @@ Partial Public Class Form1
         ' Style 1 at width 1 is an open V made of two lines; every other case is filled and
         ' outlined.
         If estilo = 1 And trazo = 1 Then
+            pb.Dispose()
             pb = New Pen(relleno, 1)  'FUNCIONA
             gr.DrawLine(pb, P(0), P(2))
             gr.DrawLine(pb, P(0), P(7))
@@ -304,6 +307,8 @@ Partial Public Class Form1
             gr.FillPolygon(br, P)
             gr.DrawPolygon(pb, P)
         End If
+        pb.Dispose()
+        br.Dispose()
     End Sub
 
     Public Sub AmpliaPunto(ByRef p As Point, ByVal factor As Single)
@@ -373,6 +378,7 @@ Partial Public Class Form1
         pb = New Pen(ColArcoSel, 4 * Grafico.Zoom)
         pb.DashStyle = Drawing2D.DashStyle.Dot
         Gr.DrawLine(pb, X1, Y1, X2 - vx, Y2 - vy)
+        pb.Dispose()
         ' Any exception from the head is discarded so the dotted line and the rest of the redraw
         ' survive, for instance with zero vx and vy.
         Try
