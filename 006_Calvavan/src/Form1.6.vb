@@ -203,6 +203,7 @@ Partial Public Class Form1
             Catch
             End Try
         End If
+        MiPen.Dispose()
     End Sub
     Public Function PuntoConectorCirculo(ByVal R As Single, ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, _
                 ByVal d As Single) As Point
@@ -277,9 +278,11 @@ Partial Public Class Form1
                 ' The fill is always yellow at alpha 100 of 255, whatever ColNodoSel holds.
                 mibrocha.Color = Color.FromArgb(100, 255, 255, 0)
                 gr.FillRectangle(mibrocha, R1)
+                mibrocha.Dispose()
             End If
         End If
 
+        MiPen.Dispose()
     End Sub
     Public Sub DibujaRejilla(ByVal gr As Graphics)
         'Dibuja la rejilla
@@ -298,6 +301,7 @@ Partial Public Class Form1
                 Next
             Next
         End If
+        Pena.Dispose()
     End Sub
     Public Sub DibujaNodo(ByVal gr As Graphics, ByVal i As Integer)
 
@@ -382,7 +386,9 @@ Partial Public Class Form1
             gr.DrawRectangle(MiPen, R1)
         End If
 
-
+        Fuen.Dispose()
+        MiPen.Dispose()
+        mibrocha.Dispose()
     End Sub
     Public Sub DibujaTextoArco(ByVal gr As Graphics, ByVal x As Single, ByVal y As Single, _
         ByVal i As Integer)
@@ -411,6 +417,8 @@ Partial Public Class Form1
             gr.FillRectangle(MiBrush, R1)
         End If
         gr.DrawString(MiTexto, Fuen, Brushes.Black, x - MiGuif.Width / 2, y - MiGuif.Height / 2)
+        MiBrush.Dispose()
+        Fuen.Dispose()
 
 
     End Sub
