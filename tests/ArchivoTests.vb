@@ -315,10 +315,10 @@ Public Class ArchivoTests
             Programa.ContestaFichero(svg, 5)
             f.mnuArchivoExportarImg.PerformClick()
             Assert.Empty(Programa.Mensajes.Where(Function(m) m.StartsWith("Ha fallado")))
-            Dim x = Xml.Linq.XDocument.Load(svg)
-            Assert.Equal(3, x.Descendants("ellipse").Count())
-            Assert.Equal({"A", "1.5", "B", "2", "C", "0"}, x.Descendants("text").Select(Function(t) t.Value).Where(Function(t) "ABC".Contains(t.Substring(0, 1)) OrElse Char.IsDigit(t(0))).Take(6).ToArray())
-            Assert.Contains("rgb(255,0,0)", x.Descendants("ellipse").First().Attribute("style").Value)
+            Dim x = Xml.Linq.XDocument.Load(svg), ns As Xml.Linq.XNamespace = "http://www.w3.org/2000/svg"
+            Assert.Equal(3, x.Descendants(ns + "ellipse").Count())
+            Assert.Equal({"A", "1.5", "B", "2", "C", "0"}, x.Descendants(ns + "text").Select(Function(t) t.Value).Where(Function(t) "ABC".Contains(t.Substring(0, 1)) OrElse Char.IsDigit(t(0))).Take(6).ToArray())
+            Assert.Contains("rgb(255,0,0)", x.Descendants(ns + "ellipse").First().Attribute("style").Value)
             Assert.Contains("<EMBED SRC=""" & svg, File.ReadAllText(svg & ".htm"))
         Finally
             Programa.Cierra()

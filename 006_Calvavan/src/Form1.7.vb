@@ -11,13 +11,14 @@ Partial Public Class Form1
    Sub DibujaGrafoSVG(ByVal fichero As System.String)
       ' Elaborando un fichero de grafico vectorial Scalable Vector Graphics
       ' http://www.w3.org/TR/SVG11/index.html
+      Dim ff As frmFormato = Nothing
+      Dim mFont As Font = Nothing
+      Dim ObjGrafico As Graphics = Nothing
+      Dim culturaPrevia As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
       Try
          Dim DD As Integer
          Dim ix, I As Integer
-         Dim ff As frmFormato
-         Dim mFont As Font
 
-         Dim ObjGrafico As Graphics
          Dim ia As Long
          Dim s As String
          Dim L As SizeF
@@ -45,12 +46,13 @@ Partial Public Class Form1
 			TextoCabecera += "<!-- (cc) 2003..2010 - Carlos Martin Ortega -->" & vbCrLf
 			TextoCabecera += "<!-- Fecha: " & Now.ToShortDateString & "  -->" & vbCrLf
 			TextoCabecera += "<!-- Version: " & vers & "  -->" & vbCrLf
+			System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
 			TextoCabecera += vbCrLf
 			TextoCabecera += "<!-- Tamaño del objeto -->"
 			TextoCabecera += vbCrLf
 			' The size is two pixels larger than the zoomed canvas to leave room for the
 			' background rectangle, which is one pixel larger and has a grey stroke.
-			TextoCabecera += "<svg xml:space=""preserve"" width=""" & Grafico.TapizX * Grafico.Zoom + 2 & """ height=""" & Grafico.TapizY * Grafico.Zoom + 2 & """>"
+			TextoCabecera += "<svg xmlns=""http://www.w3.org/2000/svg"" xmlns:xlink=""http://www.w3.org/1999/xlink"" xml:space=""preserve"" width=""" & Grafico.TapizX * Grafico.Zoom + 2 & """ height=""" & Grafico.TapizY * Grafico.Zoom + 2 & """>"
          TextoCabecera += vbCrLf
          TextoCabecera += "<!-- Escala general 1:1 en pixeles -->"
          TextoCabecera += vbCrLf
@@ -112,7 +114,7 @@ Partial Public Class Form1
 			idt += "<!-- textos -->" : idt += "<g id=""3"">" : idt += vbCrLf : idt += vbCrLf
 			For ia = 0 To TotalArcos - 1
 				I = Arcos(ia).Col.R : DD = Arcos(ia).Col.G : ix = Arcos(ia).Col.B
-				s = ComponeEtiquetaArco(ia)
+				s = System.Security.SecurityElement.Escape(ComponeEtiquetaArco(ia))
 				If Arcos(ia).Nd1 = Arcos(ia).Nd2 Then
 					' arco reflexivo
 					radioArco = Nodos(Arcos(ia).Nd1).Radio * Grafico.Zoom : nx = Nodos(Arcos(ia).Nd1).X * Grafico.Zoom : ny = Nodos(Arcos(ia).Nd1).Y * Grafico.Zoom 'coordenadas del nodo
@@ -268,7 +270,7 @@ Partial Public Class Form1
 				End If
             If Grafico.textoNodo Then
                ' dibujar texto del nodo
-               s = Nodos(ia).Texto
+               s = System.Security.SecurityElement.Escape(Nodos(ia).Texto)
                L = ObjGrafico.MeasureString(s, mFont)
                ' SVG y is the text baseline; adding a quarter of the text height roughly centres
                ' it vertically.
@@ -366,7 +368,10 @@ Partial Public Class Form1
          Cursor = Cursors.Default
          MsgBox("Ha fallado el proceso de exportación gráfica a .svg" & vbCrLf & x.Message, MsgBoxStyle.Exclamation, "Calvavan - Excepción")
       Finally
-
+         System.Threading.Thread.CurrentThread.CurrentCulture = culturaPrevia
+         If ObjGrafico IsNot Nothing Then ObjGrafico.Dispose()
+         If mFont IsNot Nothing Then mFont.Dispose()
+         If ff IsNot Nothing Then ff.Dispose()
       End Try
    End Sub
 #End Region
