@@ -27,7 +27,7 @@ Partial Public Class Form1
         Dim Nodo As Long
         DstMin = 1.0E+18
         Nodo = -1
-        For i As Long = 0 To UBound(Form1.Nodos)
+        For i As Long = 0 To TotalNodos - 1
             Dst = Math.Sqrt((x - Nodos(i).X * Grafico.Zoom) ^ 2 + (y - Nodos(i).Y * Grafico.Zoom) ^ 2)
             If Dst <= DstMin And Dst <= Nodos(i).Radio * Grafico.Zoom Then
                 DstMin = Dst
@@ -313,6 +313,7 @@ Partial Public Class Form1
     End Sub
     Private Sub mnuBorrarNodo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBorrarNodo.Click
         BorraNodo(Nd2S)
+        If Nd1S > Nd2S Then Nd1S = Nd1S - 1
         ' The deleted node was the destination, so the destination selection and its status text
         ' are cleared.
         Nd2S = -1
@@ -499,7 +500,7 @@ Partial Public Class Form1
         PictureBox1.Top = 0
         PictureBox1.Left = 0
         PictureBox1.Width = Grafico.TapizX * Grafico.Zoom
-        PictureBox1.Height = Grafico.TapizX * Grafico.Zoom
+        PictureBox1.Height = Grafico.TapizY * Grafico.Zoom
         ' Como en DibujaTabla: en ColumnHeaderSelect, una columna seleccionada impide vaciar la tabla.
         DGTabla.SelectionMode = DataGridViewSelectionMode.CellSelect
         DGTabla.Columns.Clear()
@@ -545,7 +546,7 @@ Partial Public Class Form1
             Nodos(i).Radio = Grafico.RadioNodo
             Nodos(i).Grosor = Grafico.TrazoNodo
             Nodos(i).Valor = 0
-            pgbstatus.Visible = CBool(i / TotalNodos * 10)
+            pgbstatus.Value = CInt(i / TotalNodos * 10)
         Next
 
         'Creamos los arcos
@@ -576,7 +577,7 @@ Partial Public Class Form1
                         ReDim Preserve Arcos(0 To TotalArcos - 1)
                         Arcos(TotalArcos - 1).Texto = (i).ToString
                         Arcos(TotalArcos - 1).Col = Grafico.ColArco
-                        Arcos(TotalArcos - 1).Grosor = Grafico.TrazoNodo
+                        Arcos(TotalArcos - 1).Grosor = Grafico.TrazoArco
                         Arcos(TotalArcos - 1).EstiloFlechaArco = Grafico.EstiloFlechaArco
 
                         Arcos(TotalArcos - 1).Min = 0
