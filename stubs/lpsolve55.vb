@@ -334,16 +334,16 @@ Public Class lpsolve55
     ' ####### RESULTADOS.
     ' =====================================================================================================
 
-    ' Column j (1..Ncolumns) lands in var(j), which is where Module1 reads it; var(0) is left as it
-    ' is. (The C function fills var[0..Ncolumns-1].) var must hold at least Ncolumns + 1 elements.
+    ' Same layout as the C function: columns from index 0. var must hold Ncolumns elements.
     Public Shared Function get_variables(ByVal lp As IntPtr, ByVal var() As Double) As Boolean
-        Return CopiaDesdeUno(lp, var, get_Ncolumns(lp), True)
+        If var Is Nothing OrElse var.Length < get_Ncolumns(lp) Then Return False
+        Return native_get_variables(lp, var)
     End Function
 
-    ' Row i (1..Nrows) lands in constr(i), the same layout as get_variables; constr(0) is left as
-    ' it is. constr must hold at least Nrows + 1 elements.
+    ' Same layout as the C function: rows from index 0. constr must hold Nrows elements.
     Public Shared Function get_constraints(ByVal lp As IntPtr, ByVal constr() As Double) As Boolean
-        Return CopiaDesdeUno(lp, constr, get_Nrows(lp), False)
+        If constr Is Nothing OrElse constr.Length < get_Nrows(lp) Then Return False
+        Return native_get_constraints(lp, constr)
     End Function
 
     ' Same layout as the C function: duals(0) unused, rows at 1..Nrows, then columns. duals must hold
@@ -369,20 +369,6 @@ Public Class lpsolve55
         If objfrom Is Nothing OrElse objfrom.Length < Total Then Return False
         If objtill Is Nothing OrElse objtill.Length < Total Then Return False
         Return native_get_sensitivity_obj(lp, objfrom, objtill)
-    End Function
-
-    Private Shared Function CopiaDesdeUno(ByVal lp As IntPtr, ByVal Destino() As Double, ByVal Cuantos As Integer, ByVal EsVariables As Boolean) As Boolean
-        If Destino Is Nothing OrElse Destino.Length < Cuantos + 1 Then Return False
-        If Cuantos = 0 Then Return True
-        Dim Valores() As Double = New Double(Cuantos - 1) {}
-        Dim Correcto As Boolean
-        If EsVariables Then
-            Correcto = native_get_variables(lp, Valores)
-        Else
-            Correcto = native_get_constraints(lp, Valores)
-        End If
-        If Correcto Then Array.Copy(Valores, 0, Destino, 1, Cuantos)
-        Return Correcto
     End Function
 
     <DllImport(LIB_LPSOLVE, EntryPoint:="get_variables")>

@@ -299,7 +299,7 @@ Module Module1
                 lpsolve55.print_str(Form1.lp1_worker, ControlChars.Lf)
 
             Case -2
-                lpsolve55.print_str(Form1.lp1_worker, " SOLUCION HASTA FIN DEL TIEMPO LIMITE " & ControlChars.Lf)
+                lpsolve55.print_str(Form1.lp1_worker, " SIN MEMORIA SUFICIENTE " & ControlChars.Lf)
                 lpsolve55.print_str(Form1.lp1_worker, " lp_solve -> " & Form1.optimo_worker & ControlChars.Lf)
                 lpsolve55.print_str(Form1.lp1_worker, ControlChars.Lf)
 
@@ -309,7 +309,7 @@ Module Module1
                 lpsolve55.print_str(Form1.lp1_worker, ControlChars.Lf)
 
             Case 1
-                lpsolve55.print_str(Form1.lp1_worker, " ERROR EN BRANCH & BOUND " & ControlChars.Lf)
+                lpsolve55.print_str(Form1.lp1_worker, " SOLUCION SUBOPTIMA ENCONTRADA " & ControlChars.Lf)
                 lpsolve55.print_str(Form1.lp1_worker, " lp_solve -> " & Form1.optimo_worker & ControlChars.Lf)
                 lpsolve55.print_str(Form1.lp1_worker, ControlChars.Lf)
 
@@ -341,7 +341,7 @@ Module Module1
         ' Only indexes 1..Ncolumns are copied, so SolucionModeloLP(0) stays 0. With no columns the
         ' loop does not run.
         For iCol = 1 To lpsolve55.get_Ncolumns(Form1.lp1_worker)
-            SolucionModeloLP(CInt(iCol)) = values(CInt(iCol))
+            SolucionModeloLP(CInt(iCol)) = values(CInt(iCol) - 1)
         Next iCol
 
         constraints = New Double(lpsolve55.get_Nrows(Form1.lp1_worker)) {}
@@ -873,10 +873,11 @@ Module Module1
 
                         If Form1.Grafico.MostrarImagenTapiz Then
                             ' Si esta seleccionado exportar la imagen del fondo del SVG.
-                            Dim ImagenTapiz As Image = Image.FromFile(Form1.Grafico.ImagenTapiz)
+                            Using ImagenTapiz As Image = Image.FromFile(Form1.Grafico.ImagenTapiz)
                             ' The background is saved next to the SVG with ".png" appended to the
                             ' full name, so "grafo.svg" gives "grafo.svg.png".
                             ImagenTapiz.Save(filtro.FileName & ".png", Imaging.ImageFormat.Png)
+                            End Using
                         End If
 
                 End Select
