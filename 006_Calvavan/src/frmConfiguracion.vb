@@ -359,8 +359,8 @@ Public Class frmConfiguracion
 
         'Borrar la paleta de colores, si ya se ha creado
         If gPaleta.Controls.Count > 0 Then
-            For i = 0 To gPaleta.Controls.Count - 1
-                gPaleta.Controls.Remove(Me.Controls.Item(i))
+            For i = gPaleta.Controls.Count - 1 To 0 Step -1
+                gPaleta.Controls.Remove(gPaleta.Controls.Item(i))
             Next
         End If
 
