@@ -65,6 +65,7 @@ Public Class frmDistanciaArcos
         'Rellena en cada arco el coste según la distancia (Pitágoras)
 
         If Form1.TotalArcos < 1 Then Exit Sub
+        If chkEscala.Checked = True AndAlso Val(txtPXEscala.Text.Replace(",", ".")) = 0 Then Exit Sub
 
         btnAplicar.Enabled = False
         btnCancelar.Enabled = False
