@@ -111,10 +111,10 @@ Public Class frmExportarDatos
                 Case 2
                     Extension = ".csv"
                 Case Else
-                    ' With "all files" chosen, the extension is the last four characters of the
-                    ' name, e.g. "grafo.dat" gives ".dat". The Remove below then yields "grafo",
+                    ' With "all files" chosen, the extension is taken from the name, e.g.
+                    ' "grafo.dat" gives ".dat". The Remove below then yields "grafo",
                     ' and the outputs are named "grafo_nval.dat" and so on.
-                    Extension = ExportSaveFileDlg.FileName.Substring(ExportSaveFileDlg.FileName.Length - 4)
+                    Extension = System.IO.Path.GetExtension(ExportSaveFileDlg.FileName)
             End Select
         Else
             Exit Sub
@@ -123,7 +123,7 @@ Public Class frmExportarDatos
 
         Try
             NombreArchivoSinExt = ExportSaveFileDlg.FileName
-            NombreArchivoSinExt = NombreArchivoSinExt.Remove(NombreArchivoSinExt.Length - 4, 4)
+            NombreArchivoSinExt = NombreArchivoSinExt.Remove(NombreArchivoSinExt.Length - Extension.Length, Extension.Length)
 
             ' Options and buttons stay locked while files are written, so the settings cannot
             ' change mid-export. Both the Catch block and the normal exit unlock them again.
@@ -257,8 +257,8 @@ Public Class frmExportarDatos
                 Texto = ""
                 For Fila = 0 To Form1.TotalNodos - 1
                     Texto = Texto + MatrizNodosEtiqueta(Fila)
-                    Texto = Texto + SEPARADOR + CStr(MatrizNodosX(Fila))
-                    Texto = Texto + SEPARADOR + CStr(MatrizNodosY(Fila))
+                    Texto = Texto + SEPARADOR + CStr(MatrizNodosX(Fila)).Replace(",", ".")
+                    Texto = Texto + SEPARADOR + CStr(MatrizNodosY(Fila)).Replace(",", ".")
                     Texto = Texto + txtFL.Text + ControlChars.NewLine
                 Next
                 EscribeFicheroTexto(NombreArchivoSinExt + "_nxy" + Extension, Texto)
@@ -274,6 +274,7 @@ Public Class frmExportarDatos
             btnCancelar.Enabled = True
             gbOpciones.Enabled = True
             Form1.pgbstatus.Value = 0
+            Form1.pgbstatus.Visible = False
             Me.Cursor = Cursors.Default
 
             Exit Sub
