@@ -29,7 +29,9 @@ Public Class frmFormato
         x1 = 10 : y1 = 50 : x2 = 240 : y2 = 50
         ' The ends are inset by the stroke width so the thick pen stays inside the box. For stroke
         ' 8 the line runs from x 17 to 234; for stroke 1, from 10 to 241.
-        g.DrawLine(New Pen(lblColorArco.BackColor, udTrazoArco.Value), x1 + udTrazoArco.Value - 1, y1, x2 - udTrazoArco.Value + 2, y2)
+        Using lapizArco As New Pen(lblColorArco.BackColor, udTrazoArco.Value)
+            g.DrawLine(lapizArco, x1 + udTrazoArco.Value - 1, y1, x2 - udTrazoArco.Value + 2, y2)
+        End Using
 
         Dim peso As String
         peso = ""
@@ -94,6 +96,7 @@ Public Class frmFormato
             Catch ex As Exception
             End Try
         End If
+        f2.Dispose()
         g.Dispose()
     End Sub
 
@@ -159,6 +162,10 @@ Public Class frmFormato
         If rbEstiloNodoCirculo.Checked Then g.DrawEllipse(Pencil, rect)
         If rbEstiloNodoCuadrado.Checked Then g.DrawRectangle(Pencil, rect)
 
+        Pencil.Dispose()
+        sb.Dispose()
+        f2.Dispose()
+        g.Dispose()
     End Sub
 
 
@@ -250,6 +257,7 @@ Public Class frmFormato
                     ' Asignamos la imagen pequeñita
                     Dim originalimage As Image = Drawing.Image.FromFile(Form1.Grafico.ImagenTapiz)
                     lblColorTapiz.Image = originalimage.GetThumbnailImage(lblColorTapiz.Width, lblColorTapiz.Height, Nothing, Nothing)
+                    originalimage.Dispose()
                 Catch ex As Exception
                     Me.Cursor = Cursors.Default
                     MsgBox("No ha sido posible encontrar la imagen para el fondo tapiz:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & "Compruebe que dicho fichero existe y se encuentra en la trayectoria especificada." & vbCrLf, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Calvavan - Imagen no encontrada")
@@ -430,7 +438,13 @@ Public Class frmFormato
 
         ' A result of 1 is DialogResult.OK.
         If fichero.ShowDialog = 1 Then
-            Dim originalimage As Image = Drawing.Image.FromFile(fichero.FileName)
+            Dim originalimage As Image
+            Try
+                originalimage = Drawing.Image.FromFile(fichero.FileName)
+            Catch ex As Exception
+                MsgBox("No ha sido posible abrir la imagen para el fondo tapiz:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Calvavan")
+                Exit Sub
+            End Try
 
             'El método GetThumbnailImage muestra, calculando los píxeles que hay que saltarse o eliminar en función de la calidad obtenida, la imagen a partir de la fuente
             lblColorTapiz.Image = originalimage.GetThumbnailImage(lblColorTapiz.Width, lblColorTapiz.Height, Nothing, Nothing)
@@ -440,13 +454,14 @@ Public Class frmFormato
             ''''''''''' Chequeamos las dimensiones del tapiz '''''''''''''''''''''''
             Dim ancho As Long = originalimage.Width
             Dim alto As Long = originalimage.Height
+            originalimage.Dispose()
 
-            ' The user is asked only when a dimension differs and both fit within the 2000 px
-            ' maximum. A larger image, or a Cancel answer, keeps the image with the current canvas
-            ' size.
+            ' The user is asked only when a dimension differs and both fit within the canvas
+            ' limits. A larger or smaller image, or a Cancel answer, keeps the image with the
+            ' current canvas size.
             If ancho <> udTapizX.Value Or alto <> udTapizY.Value Then
 
-                If ancho <= udTapizX.Maximum And alto <= udTapizY.Maximum Then
+                If ancho <= udTapizX.Maximum And alto <= udTapizY.Maximum And ancho >= udTapizX.Minimum And alto >= udTapizY.Minimum Then
 
                     Dim respuesta As MsgBoxResult
                     respuesta = MsgBox("Esta imagen tiene unas dimesiones (" & ancho & " x " & alto & ") diferentes de las del tapiz." & vbCrLf & _
@@ -488,6 +503,7 @@ Public Class frmFormato
 
 
                 lblColorTapiz.Image = originalimage.GetThumbnailImage(lblColorTapiz.Width, lblColorTapiz.Height, Nothing, Nothing)
+                originalimage.Dispose()
 
             End If
         Else
