@@ -419,9 +419,9 @@ Public Class frmImportarDatos
                 Next
 
                 ' recuperamos los arcos que no han cambiado (su grafo existe tambien en el fichero)
-                ' solo con las opciones Valor, Etiqueta y EtiquetaValor
+                ' solo con las opciones Valor, Etiqueta, EtiquetaValor y EtiquetaCoordXY
                 If (opMatrizValor.Checked = True Or opMatrizEtiqueta.Checked = True _
-                    Or opMatrizEtiquetaValor.Checked = True) Then
+                    Or opMatrizEtiquetaValor.Checked = True Or opMatrizEtiquetaCoordXY.Checked = True) Then
                     ' Kept arcs are packed in their original order and keep their own Texto.
                     ' Example: going from 5 nodes to a 3-row file drops every arc that touches
                     ' node 3 or 4.
