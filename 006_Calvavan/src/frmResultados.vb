@@ -84,6 +84,8 @@ Public Class frmResultados
                 laypage, _
                 strfmt)
 
+        theBrush.Dispose()
+
         ' Update Start on how much we've already drawn.
         Start = Start + pcount
 
@@ -184,7 +186,8 @@ Public Class frmResultados
             If myDialog.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 EscribeFicheroTexto(myDialog.FileName, txtResultados.Text)
             End If
-        Catch
+        Catch Exc As Exception
+            MsgBox("No se han podido grabar los resultados." + vbCrLf + Exc.Message, MsgBoxStyle.Exclamation, "Calvavan - Excepción")
         End Try
     End Sub
 
