@@ -52,7 +52,7 @@ Partial Public Class Kruskal
 					ReDim Preserve Nodos(I) '------- Redimensiona la enumeración de Nodos.
 					Nodos(I).Texto = CType(Value(I), String)
 					' Every status goes back to 0 here, which is the state ArbolMinimo expects.
-					' ArbolMinimo never clears the statuses itself.
+					' ArbolMinimo also clears the statuses before each run.
 					Nodos(I).Estatus = cSinEstatus
 				Next
 			Else
@@ -172,6 +172,9 @@ Partial Public Class Kruskal
 			Ln(M) = -1 '---- Lista de Arcos a considerar vacía.
 			Arcos(M).Camino = False
 		Next M
+		For K = 0 To TotalNodos - 1
+			Nodos(K).Estatus = cSinEstatus '---- Ningún Nodo pertenece aún a una rama.
+		Next K
 		' Selection sort: each pass takes the cheapest arc not yet taken, or the dearest when
 		' maximo is set, so Ln lists arc indices in processing order. Because of <= and >=, the
 		' last of several equal costs is taken first.
