@@ -409,6 +409,7 @@ Public Class ArchivoTests
             f.mnuArchivoNuevo.PerformClick()
             Grafo3(f)
             G.Grafico.ColArco = Color.FromArgb(255, 10, 20, 30)
+            G.Nodos(0).Texto = "A&B" : G.Arcos(0).Texto = "a<b"
             Programa.ContestaFichero(ruta, 1)
             f.mnuArchivoGuardar.PerformClick()
             Assert.True(File.Exists(ruta))
@@ -420,9 +421,18 @@ Public Class ArchivoTests
             Programa.ContestaFichero(ruta, 1)
             f.mnuArchivoAbrir.PerformClick()
             Assert.Empty(Programa.Mensajes)
+            Assert.Equal({"A&B", "a<b"}, {G.Nodos(0).Texto, G.Arcos(0).Texto})
+            G.Nodos(0).Texto = "A" : G.Arcos(0).Texto = "ab"
             EsGrafo3()
             Assert.Equal(Color.FromArgb(255, 10, 20, 30), G.Grafico.ColArco)
             Assert.Equal(ruta, f.StatusBar.Items(8).Text)
+            ' Con el filtro "Todos los archivos" se lee también como GraphML.
+            f.mnuArchivoNuevo.PerformClick()
+            Programa.Mensajes.Clear()
+            Programa.ContestaFichero(ruta, 3)
+            f.mnuArchivoAbrir.PerformClick()
+            Assert.Empty(Programa.Mensajes)
+            Assert.Equal("A&B", G.Nodos(0).Texto)
             Assert.Equal(actual, Environment.CurrentDirectory)
         Finally
             Programa.Cierra()

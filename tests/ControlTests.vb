@@ -89,6 +89,8 @@ Public Class ControlTests
         Assert.Equal("01 12 23", Cells()) : Assert.Contains("Coste total = 6" & vbCrLf, Txt)
         Solve(k, G(4, NoArc, Tree4), True)
         Assert.Equal("02 03 13", Cells()) : Assert.Contains("Coste total = 15" & vbCrLf, Txt)
+        k.Inicio(False) ' again, without giving the nodes anew
+        Assert.Equal("01 12 23", Cells()) : Assert.Contains("Coste total = 6" & vbCrLf, Txt)
     End Sub
 
     <Fact> Sub Dijkstra_PathTreeAndCriticalPath()
@@ -99,6 +101,8 @@ Public Class ControlTests
         Assert.Equal("02 13 21 34", Cells()) : Assert.Contains("ÁRBOL MÍNIMO", Txt)
         Solve(d, G(5, -1, Paths5), 0, 4, True) ' longest A->E: A->B->E = 4+6
         Assert.Equal("01 14", Cells()) : Assert.Contains("Coste total = 10" & vbCrLf, Txt)
+        Solve(d, G(5, -1, Paths5), 2, 2, False) ' C to itself: no arc, cost 0
+        Assert.Equal("", Cells()) : Assert.Contains("Coste total = 0" & vbCrLf, Txt)
         Assert.Empty(Errs)
     End Sub
 
@@ -109,6 +113,9 @@ Public Class ControlTests
         Assert.Equal("02 13 21 34", Cells()) : Assert.Contains("Coste total = 3" & vbCrLf, Txt)
         Solve(b, G(5, -NoArc, arcs), 0, 4, True) ' A->B->E = 4+6
         Assert.Equal("01 14", Cells()) : Assert.Contains("Coste total = 10" & vbCrLf, Txt)
+        Solve(b, G(5, NoArc, arcs), 2, 2, False) ' C to itself: no arc, cost 0
+        Assert.Equal("", Cells()) : Assert.Contains("Coste total = 0" & vbCrLf, Txt)
+        Assert.Empty(Errs)
     End Sub
 
     <Fact> Sub FloydWarshall_AllPairsAndRoute()
@@ -167,6 +174,9 @@ Public Class ControlTests
             c.Inicio(0, 5, False)
             AssertFallo(c, "El nodo destino no pertenece al grafo.")
         Next
+        Dim b = Wire(New BellmanFord.BellmanFord)
+        Solve(b, G(3, NoArc, {0, 1, 1}), 0)
+        AssertFallo(b, "Debe indicarse el nodo destino.")
     End Sub
 
     <Fact> Sub Fallo_NoPath()
@@ -177,6 +187,10 @@ Public Class ControlTests
         AssertFallo(b, "No se encuentra solución.")
         Solve(b, G(3, NoArc, {0, 1, 1, 1, 0, -2, 1, 2, 1}), 0, 2, False) ' negative cycle A-B
         AssertFallo(b, "No se encuentra solución.")
+        Dim f = Wire(New FloydWarshall.FloydWarshall)
+        Solve(f, G(3, NoArc, {0, 1, 1, 1, 0, -2, 1, 2, 1}), False)
+        AssertFallo(f, "El grafo contiene un ciclo que impide calcular los caminos.")
+        Assert.Null(Txt)
     End Sub
 
     <Fact> Sub Fallo_DijkstraArcOnItself()

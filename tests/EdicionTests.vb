@@ -174,6 +174,12 @@ Public Class EdicionTests
             Assert.Equal("150,150", XY(0))
             f.btnRehacer.PerformClick()
             Assert.Equal(4L, Form1.TotalNodos) : Assert.False(f.btnRehacer.Enabled)
+            ' Deshacer y editar de nuevo: Rehacer ya no tiene nada que rehacer.
+            f.btnDeshacer.PerformClick()
+            Raton(f, "MouseDown", MouseButtons.Right, 520, 410)
+            f.mnuAñadirNodo.PerformClick()
+            f.btnRehacer.PerformClick()
+            Assert.Equal(4L, Form1.TotalNodos) : Assert.False(f.btnRehacer.Enabled)
         Finally
             Programa.Cierra()
         End Try
@@ -275,13 +281,13 @@ Public Class EdicionTests
             Pestaña(f, "TabValorNodos")
             Assert.Equal("B", Celda(f, 1, 0)) : Assert.Equal("20", Celda(f, 1, 1))
             ' Ediciones: valor de C = 7, nombre de B = "Q", coste C->A = 4, coste A->B borrado.
-            Edita(f, 2, 1, "7") : Edita(f, 1, 0, "Q")
+            Edita(f, 2, 1, "7") : Edita(f, 1, 0, "Q") : Edita(f, 1, 1, "x")
             Pestaña(f, "TabCosteArcos")
             Edita(f, 2, 1, "4") : Edita(f, 0, 2, "")
             f.mnuEdicionGrafica.PerformClick()
             Assert.True(f.PictureBox1.Visible)
             Assert.Equal({"A", "Q", "C"}, Form1.Nodos.Select(Function(n) n.Texto).ToArray())
-            Assert.Equal(7.0F, Form1.Nodos(2).Valor)
+            Assert.Equal(7.0F, Form1.Nodos(2).Valor) : Assert.Equal(20.0F, Form1.Nodos(1).Valor)
             ' A->B sigue (mínimo y máximo 0 siguen siendo valores); B->C 6; C->A 4.
             Dim arcos = Form1.Arcos.Take(CInt(Form1.TotalArcos)).Select(Function(a) a.Nd1 & ">" & a.Nd2 & ":" & a.Coste).OrderBy(Function(t) t)
             Assert.Equal({"0>1:0", "1>2:6", "2>0:4"}, arcos.ToArray())
