@@ -11,7 +11,6 @@ Partial Public Class Form1
    Sub DibujaGrafoSVG(ByVal fichero As System.String)
       ' Elaborando un fichero de grafico vectorial Scalable Vector Graphics
       ' http://www.w3.org/TR/SVG11/index.html
-      Dim ff As frmFormato = Nothing
       Dim mFont As Font = Nothing
       Dim ObjGrafico As Graphics = Nothing
       Dim culturaPrevia As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
@@ -80,7 +79,6 @@ Partial Public Class Form1
 			SVGImagen += vbCrLf
 
 			ObjGrafico = TomaObjetoGraphics(PictureBox1)
-         ff = New frmFormato()
          ' The font is sized in pixels and scaled by Zoom, so MeasureString heights match the
          ' zoomed coordinates and can be written as font-size.
          mFont = New Font(Grafico.Fuente.Name, Grafico.Fuente.Size * Grafico.Zoom, Grafico.Fuente.Style, GraphicsUnit.Pixel)
@@ -371,7 +369,6 @@ Partial Public Class Form1
          System.Threading.Thread.CurrentThread.CurrentCulture = culturaPrevia
          If ObjGrafico IsNot Nothing Then ObjGrafico.Dispose()
          If mFont IsNot Nothing Then mFont.Dispose()
-         If ff IsNot Nothing Then ff.Dispose()
       End Try
    End Sub
 #End Region

@@ -33,7 +33,6 @@ Partial Public Class Form1
     Public Sub DibujaArco(ByVal gr As Graphics, ByVal i As Integer)
         'Realiza el dibujo de un arco sobre el mapa del grafo
         Dim ArcosSim As Long
-        Dim frm As New frmFormato
         Dim radio As Single
         Dim DimX As Single
         Dim DimY As Single
