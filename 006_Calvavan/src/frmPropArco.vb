@@ -1,7 +1,7 @@
 Public Class frmPropArco
     Dim Narc As Long
 
-    Private Sub Form4_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPropArco_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The edge index is captured once at load, so Aceptar writes to the edge that was selected
         ' when the dialog opened.
         Narc = Form1.ArcoSel

@@ -4,7 +4,7 @@ Public Class frmPropNodo
     ''' Every field reads the node at Form1.Nodos(Form1.Nd2S), so Nd2S must point at that node
     ''' before the dialog loads.
     ''' </summary>
-    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPropNodo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         txtEtiquetaNodo.Text = Form1.Nodos(Form1.Nd2S).Texto
         txtCosteNodo.Text = Form1.Nodos(Form1.Nd2S).Valor
         ' Format "####.###" shows up to three decimals without a leading zero, so 12.5 gives
