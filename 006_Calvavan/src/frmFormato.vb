@@ -220,7 +220,7 @@ Public Class frmFormato
 
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFormato_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Options must be read into the controls before drawing, because both previews read only
         ' from the controls.
         LeeOpciones()
@@ -436,8 +436,7 @@ Public Class frmFormato
         fichero.Title = "Abrir Imagen para el fondo del tapiz"
         fichero.RestoreDirectory = True
 
-        ' A result of 1 is DialogResult.OK.
-        If fichero.ShowDialog = 1 Then
+        If fichero.ShowDialog = DialogResult.OK Then
             Dim originalimage As Image
             Try
                 originalimage = Drawing.Image.FromFile(fichero.FileName)
