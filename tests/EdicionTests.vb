@@ -1,7 +1,7 @@
 Imports Xunit
 Imports Calvavan
 
-' Issue 5: edición del grafo, formas, utilidades y modo tabla desde Form1 tal como arranca.
+' Edición del grafo, formas, utilidades y modo tabla desde Form1 tal como arranca.
 Public Class EdicionTests
 
     ' Grafo propio: A(100,100) B(300,100) C(200,300), radio 15; arcos A->B coste 2, B->C coste 6.

@@ -1,7 +1,7 @@
 Imports Xunit
 Imports Calvavan
 
-' Trabajos de rutas y MILP (issue 7): modelo LP escrito, resuelto por lp_solve, arcos de la
+' Trabajos de rutas y MILP: modelo LP escrito, resuelto por lp_solve, arcos de la
 ' solución y informe; y las comprobaciones de los manejadores.
 Public Class RutasTests
 
