@@ -299,8 +299,6 @@ Partial Public Class Form1
         ' Style 1 at width 1 is an open V made of two lines; every other case is filled and
         ' outlined.
         If estilo = 1 And trazo = 1 Then
-            pb.Dispose()
-            pb = New Pen(relleno, 1)  'FUNCIONA
             gr.DrawLine(pb, P(0), P(2))
             gr.DrawLine(pb, P(0), P(7))
         Else

@@ -360,7 +360,6 @@ Partial Public Class Form1
 			SVGObjeto += vbCrLf + "</BODY>"
          SVGObjeto += vbCrLf + "</HTML>"
 			EscribeFicheroTexto(fichero & ".htm", SVGObjeto)
-			ObjGrafico.Dispose()
       Catch x As Exception
          ' An error ends the export early, so the default cursor is restored here.
          Cursor = Cursors.Default

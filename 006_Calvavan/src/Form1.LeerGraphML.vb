@@ -227,7 +227,6 @@ Partial Public Class Form1
                         If reader.Name = "edge" Then arco = False
                 End Select
             End While
-            reader.Close()
             ' This is reached only when the whole file has been read without an exception.
             Grafico.Extension = ".graphML"
 
