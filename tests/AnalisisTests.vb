@@ -335,6 +335,10 @@ Public Class AnalisisTests
                             "ColorR=0" & vbLf & "ColorG=0" & vbLf & "ColorB=255", ini.Replace(vbCr, ""))
             f.btnAnDijkstraCM.PerformClick()
             Assert.Equal("AB BC CD", Marcados(Color.FromArgb(255, 0, 0, 255), 5))
+            ' Sin ColorA en el fichero, los colores son opacos.
+            File.WriteAllText(Path.Combine(carpeta, "config.ini"), "[Resultados_Caminos]" & vbCrLf & "ColorR=255" & vbCrLf)
+            f.btnAnalisisConfiguracion.PerformClick()
+            Assert.Equal({Caminos.ToArgb(), Color.Black.ToArgb()}, {c.lblColorCamino.BackColor.ToArgb(), Form1.CFGColorRutas(1).ToArgb()})
         Finally
             If c IsNot Nothing Then c.Dispose()
             Programa.Cierra()

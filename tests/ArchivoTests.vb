@@ -405,14 +405,17 @@ Public Class ArchivoTests
         Dim f = Programa.Principal()
         Dim ruta = Temporal("g.graphml")
         Dim actual = Environment.CurrentDirectory
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
         Try
             f.mnuArchivoNuevo.PerformClick()
             Grafo3(f)
             G.Grafico.ColArco = Color.FromArgb(255, 10, 20, 30)
             G.Nodos(0).Texto = "A&B" : G.Arcos(0).Texto = "a<b"
+            ' Con coma decimal en la cultura, el fichero lleva punto y se lee igual.
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
             Programa.ContestaFichero(ruta, 1)
             f.mnuArchivoGuardar.PerformClick()
-            Assert.True(File.Exists(ruta))
+            Assert.Contains("<data key=""nV"">1.5</data>", File.ReadAllText(ruta))
             Assert.Equal(ruta, G.Grafico.Fichero)
 
             f.mnuArchivoNuevo.PerformClick()
@@ -420,6 +423,7 @@ Public Class ArchivoTests
             Programa.Mensajes.Clear()
             Programa.ContestaFichero(ruta, 1)
             f.mnuArchivoAbrir.PerformClick()
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
             Assert.Empty(Programa.Mensajes)
             Assert.Equal({"A&B", "a<b"}, {G.Nodos(0).Texto, G.Arcos(0).Texto})
             G.Nodos(0).Texto = "A" : G.Arcos(0).Texto = "ab"
@@ -435,6 +439,7 @@ Public Class ArchivoTests
             Assert.Equal("A&B", G.Nodos(0).Texto)
             Assert.Equal(actual, Environment.CurrentDirectory)
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
             Programa.Cierra()
             Directory.Delete(Path.GetDirectoryName(ruta), True)
         End Try

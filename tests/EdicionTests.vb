@@ -520,6 +520,18 @@ Public Class EdicionTests
             f.btnFormaOrganico.PerformClick()
             Assert.True(Form1.Nodos.All(Function(n) n.X >= 0 And n.X <= 800 And n.Y >= 0 And n.Y <= 600))
             Assert.Equal(7, Programa.Mensajes.Count)
+            ' Cadena de 20 nodos: árbol de 20 niveles, de arriba abajo; flujo, de izquierda a derecha.
+            Form1.TotalNodos = 20 : ReDim Preserve Form1.Nodos(19)
+            Form1.TotalArcos = 19 : ReDim Form1.Arcos(18)
+            For i = 0 To 18
+                Form1.Nodos(i + 1) = Form1.Nodos(0) : Form1.Nodos(i + 1).Texto = CStr(i + 1)
+                Form1.Arcos(i) = New Form1.Arco With {.Nd1 = i, .Nd2 = i + 1, .Grosor = 1, .EstiloFlechaArco = 1}
+            Next
+            f.btnFormaArbol.PerformClick()
+            Assert.True(Enumerable.Range(1, 19).All(Function(i) Form1.Nodos(i - 1).Y < Form1.Nodos(i).Y))
+            f.btnFormaFlujo.PerformClick()
+            Assert.True(Enumerable.Range(1, 19).All(Function(i) Form1.Nodos(i - 1).X < Form1.Nodos(i).X))
+            f.btnFormaRadial.PerformClick()
         Finally
             Programa.Cierra()
         End Try

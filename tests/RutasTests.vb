@@ -226,10 +226,11 @@ Public Class RutasTests
     Public Sub DatosVRPXML_AbrirGuardarComoNuevoYEnlazar()
         Dim f = Programa.Principal()
         Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_datos.xml")
+        Dim bloqueado = IO.Path.Combine(IO.Path.GetTempPath(), "rutas_bloqueado.vrpxml")
         Try
             Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
-            Programa.Respuestas.Enqueue(DialogResult.OK)
             Dim x = AbreVRPXML(f, FicheroVRPXML({4D, 5D}, {2, 3}))
+            Assert.Empty(Programa.Mensajes)
             Assert.True(x.TabControl1.TabPages.Cast(Of TabPage).All(Function(t) t.Enabled))
             Assert.Equal({"2", "9", "1", "3"}, {x.lblTamFlota.Text, x.lblCapFlota.Text, x.lblNumClientes.Text, x.lblDemandaClientes.Text})
             Programa.ContestaFichero(ruta)
@@ -237,6 +238,13 @@ Public Class RutasTests
             Assert.Equal(ruta, x.StatusBar1.Items(0).Text)
             Dim xml = IO.File.ReadAllText(ruta)
             Assert.Contains("<Capacidad>5</Capacidad>", xml) : Assert.Contains("<EtiquetaNodo>C</EtiquetaNodo>", xml)
+            ' Grabar como sobre un fichero bloqueado: aviso de error y sigue el fichero anterior.
+            Using IO.File.Open(bloqueado, IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.None)
+                Programa.ContestaFichero(bloqueado)
+                x.btnGrabarComo.PerformClick()
+            End Using
+            Assert.StartsWith("Ha fallado la operación de guardar el fichero.", Programa.Mensajes.Last())
+            Assert.Equal(ruta, x.StatusBar1.Items(0).Text)
             Programa.Respuestas.Enqueue(DialogResult.OK)
             x.btnNuevo.PerformClick()
             Assert.Equal({0, 0}, {x.dsVRP_XML.Tables("Vehiculos").Rows.Count, x.dsVRP_XML.Tables("Clientes").Rows.Count})
@@ -244,9 +252,23 @@ Public Class RutasTests
             Grafo(f, A(0, 0, 0, 0), A(0, 1, 1))
             x.btnEnlazar.PerformClick()
             Assert.Equal("A,B,C,D", String.Join(",", x.cbNodosClientes.Items.Cast(Of String)))
+            ' Con un fichero abierto, Abrir avisa antes de perder los datos: Cancelar los deja.
+            AbreVRPXML(f, ruta)
+            Programa.Mensajes.Clear()
+            Programa.Respuestas.Enqueue(DialogResult.Cancel)
+            x.btnLeer.PerformClick()
+            Assert.Equal({"2", ruta}, {x.lblTamFlota.Text, x.StatusBar1.Items(0).Text})
+            ' Un fichero que no es XML: aviso de error y no queda como fichero en curso.
+            IO.File.WriteAllText(bloqueado, "<a><b>")
+            Programa.ContestaFichero(bloqueado)
+            x.btnLeer.PerformClick()
+            Assert.Equal("", x.StatusBar1.Items(0).Text)
+            Assert.Equal(3, Programa.Mensajes.Count)
+            Assert.StartsWith(" Si abre un fichero existente", Programa.Mensajes(0))
+            Assert.StartsWith("Ha fallado la operación de abrir el fichero.", Programa.Mensajes(2))
         Finally
             Programa.Cierra()
-            IO.File.Delete(ruta)
+            IO.File.Delete(ruta) : IO.File.Delete(bloqueado)
         End Try
     End Sub
 
@@ -256,7 +278,6 @@ Public Class RutasTests
         Dim f = Programa.Principal()
         Try
             Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 2, 1))
-            Programa.Respuestas.Enqueue(DialogResult.OK)
             Dim ruta = FicheroVRPXML({4D, 5D}, {1, 3}, {2, 2})
             Dim x = AbreVRPXML(f, ruta)
             x.TabControl1.SelectedIndex = 1 : x.lbVehiculos.SelectedIndex = 1
@@ -276,7 +297,6 @@ Public Class RutasTests
         Try
             ' Depósito A; B y C piden 3; con capacidad 4 cada uno va en su vehículo: A→B→A (2) + A→C→A (4) = 6.
             Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2), A(1, 2, 1), A(2, 1, 1))
-            Programa.Respuestas.Enqueue(DialogResult.OK)
             AbreVRPXML(f, FicheroVRPXML({4D, 4D}, {1, 3}, {2, 3}))
             Programa.AlDialogo = Sub(d)
                                      Dim c = DirectCast(d, frmCVRP)
@@ -302,7 +322,6 @@ Public Class RutasTests
             ' CF+CV*distancia: 1 solo 10+1*4 = 14 (óptimo); 2 y 3: 2+3*6 = 20.
             ' Toda la flota sin el camión 3: ambos salen; CF+CV: 1→A, 2→B: 10+4 + 1+3*2 = 21 (1→B, 2→A: 25).
             Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2), A(1, 2, 1), A(2, 1, 1))
-            Programa.Respuestas.Enqueue(DialogResult.OK)
             Dim x = AbreVRPXML(f, FicheroVRPXML({6D, 3D, 3D}, {1, 3}, {2, 3}))
             Dim flota = x.dsVRP_XML.Tables("Vehiculos").Rows, dep = x.dsVRP_XML.Tables("Deposito").Rows(0), cli = x.dsVRP_XML.Tables("Clientes").Rows(1)
             dep("IdNodo") = 2 : dep("EtiquetaNodo") = "C" : cli("IdNodo") = 0 : cli("EtiquetaNodo") = "A"
@@ -330,7 +349,7 @@ Public Class RutasTests
                 Assert.Contains("RUTA " & rutas(n) & " ::", r) : Assert.DoesNotContain("RUTA " & rutas(n) + 1 & " ::", r)
                 Assert.Equal(2, Text.RegularExpressions.Regex.Matches(r, "\(3\) cliente \d > ").Count)
             Next
-            Assert.Single(Programa.Mensajes)
+            Assert.Empty(Programa.Mensajes)
         Finally
             Programa.Cierra()
         End Try
@@ -342,11 +361,10 @@ Public Class RutasTests
         Try
             Grafo(f, A(0, 0, 0), A(0, 1, 1), A(1, 0, 1), A(0, 2, 2), A(2, 0, 2))
             f.btnAnRutasCVRP.PerformClick()
-            Programa.Respuestas.Enqueue(DialogResult.OK)
             AbreVRPXML(f, FicheroVRPXML({4D}, {1, 3}, {2, 3}))
             f.btnAnRutasCVRP.PerformClick()
             Assert.StartsWith("Debe existir una estructura de datos VRP-XML.", Programa.Mensajes(0))
-            Assert.StartsWith("La capacidad total de los vehículos = 4 de la estructura de datos VRP-XML es insuficiente para atender la demanda total = 6", Programa.Mensajes(2))
+            Assert.StartsWith("La capacidad total de los vehículos = 4 de la estructura de datos VRP-XML es insuficiente para atender la demanda total = 6", Programa.Mensajes(1))
         Finally
             Programa.Cierra()
         End Try

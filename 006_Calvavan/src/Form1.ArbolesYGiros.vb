@@ -157,7 +157,7 @@ Partial Public Class Form1
         Dim i As Long
         Dim j As Long
         Dim ni As Long
-        Dim g() As Long
+        Dim g() As Double
         Dim f() As Integer
         Dim k As Long
         Dim np As Long
@@ -175,7 +175,7 @@ Partial Public Class Form1
         Dim pc() As Long ' almacena profundidad
         Dim ns As Long ' suma profundidad
         Dim h As Long ' nodos con grados positivos
-        Dim m As Long
+        Dim m As Double
 
 
         ReDim v(TotalNodos - 1)
@@ -269,8 +269,9 @@ Partial Public Class Form1
                             ' runs across the whole level, so sorting keys on the next level keeps
                             ' children grouped in their parents' order. For example, root 1 has
                             ' children 10 and 11, and a child of 11 found third on the next level
-                            ' gets 112. The key grows tenfold per level, so Long holds it for
-                            ' about 18 levels.
+                            ' gets 112. The key grows tenfold per level, so it is a Double: past
+                            ' about 15 levels the counter no longer changes it, and ties keep node
+                            ' order.
                             g(Arcos(i).Nd2) = g(Arcos(i).Nd1) * 10 + np
                             np += 1
                             sn = True
@@ -317,7 +318,7 @@ Partial Public Class Form1
                 sn = False
                 For j = 0 To TotalNodos - 1
                     If f(j) = i AndAlso Not v(j) Then
-                        If g(j) < m Then
+                        If g(j) < m OrElse ncol = -1 Then
                             ncol = j
                             m = g(j)
                             sn = True
@@ -378,7 +379,7 @@ Partial Public Class Form1
         Dim i As Long
         Dim j As Long
         Dim ni As Long
-        Dim g() As Long
+        Dim g() As Double
         Dim f() As Integer
         Dim k As Long
         Dim np As Integer
@@ -396,7 +397,7 @@ Partial Public Class Form1
         Dim pc() As Long ' almacena profundidad
         Dim np2 As Single ' suma profundidad
         Dim h As Long ' nodos con grados positivos
-        Dim m As Long
+        Dim m As Double
 
 
         ReDim v(TotalNodos - 1)
@@ -514,7 +515,7 @@ Partial Public Class Form1
                 sn = False
                 For j = 0 To TotalNodos - 1
                     If f(j) = i AndAlso Not v(j) Then
-                        If g(j) < m Then
+                        If g(j) < m OrElse ncol = -1 Then
                             ncol = j
                             m = g(j)
                             sn = True
@@ -610,7 +611,7 @@ Partial Public Class Form1
         Dim i As Long
         Dim j As Long
         Dim ni As Long
-        Dim g() As Long
+        Dim g() As Double
         Dim f() As Integer
         Dim k As Long
         Dim np As Integer
@@ -626,7 +627,7 @@ Partial Public Class Form1
         Dim pc() As Long ' almacena profundidad
         Dim np2 As Single ' suma profundidad
         Dim h As Long ' nodos con grados positivos
-        Dim m As Long
+        Dim m As Double
 
         ReDim v(TotalNodos - 1)
         ReDim f(TotalNodos - 1)
@@ -739,7 +740,7 @@ Partial Public Class Form1
                 sn = False
                 For j = 0 To TotalNodos - 1
                     If f(j) = i AndAlso Not v(j) Then
-                        If g(j) < m Then
+                        If g(j) < m OrElse ncol = -1 Then
                             ncol = j
                             m = g(j)
                             sn = True

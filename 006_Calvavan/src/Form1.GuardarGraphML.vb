@@ -25,6 +25,7 @@ Partial Public Class Form1
         Dim itemp As Long
         Dim sfich As String
         Dim version As String
+        Dim culturaPrevia As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         ' Cuerpo del procedimiento ------------------------------------------------------------------------
         ' Obtención del número de versión -----------------------------------------------------------------
         version = Diagnostics.FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetExecutingAssembly.Location).FileMajorPart
@@ -43,6 +44,8 @@ Partial Public Class Form1
         ' machine that saves the file.
         sfich += "<!-- Fecha: " + Now.ToShortDateString + " -->" + vbCrLf
         sfich += "<!-- Version: " + version + "  -->" + vbCrLf
+        ' GraphML float values take a dot as decimal separator, whatever the culture.
+        System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
         sfich += "<graphml xmlns=""http://graphml.graphdrawing.org/xmlns""  " + vbCrLf
         sfich += "            xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" " + vbCrLf
         sfich += "            xsi:schemaLocation=""http://graphml.graphdrawing.org/xmlns " + vbCrLf
@@ -385,6 +388,7 @@ Partial Public Class Form1
         ' until every node and arc has been formatted.
         sfich += "</graphml>"
         ' Guardado del fichero con la información (sfich) ------------------------------------------------
+        System.Threading.Thread.CurrentThread.CurrentCulture = culturaPrevia
         EscribeFicheroTexto(fichero, sfich)
     End Sub
     ' Procedimientos de exportación de la imagen del grafo

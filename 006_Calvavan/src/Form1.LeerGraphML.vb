@@ -70,8 +70,11 @@ Partial Public Class Form1
         Dim datosGr As Boolean = True
         Dim ventana As String = ""
         Dim atrKey As String = ""
+        Dim culturaPrevia As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
 
         Try
+            ' Float values are written with a dot as decimal separator, whatever the culture.
+            System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
             ' Parse the file and read each of the nodes.
             While reader.Read()
                 Select Case reader.NodeType
@@ -244,6 +247,7 @@ Partial Public Class Form1
                    "Calvavan - Excepción")
             Exit Sub
         Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = culturaPrevia
             reader.Close()
         End Try
     End Sub

@@ -73,7 +73,7 @@ Public Class frmConfiguracion
         Form1.CFGTrazoCaminos = CInt(udTrazoCamino.Value)       'Actualizar valor en el formulario de Calvavan
 
         'Componentes Alpha, Red, Green y Blue del color 
-        ColorA = 0 : ColorR = 0 : ColorG = 0 : ColorB = 0
+        ColorA = 255 : ColorR = 0 : ColorG = 0 : ColorB = 0
         mClave = "ColorA"
         mValor = mINI.IniGet(mPath, mSeccion, mClave, "")
         If mValor <> "" Then ColorA = Val(mValor)
@@ -90,9 +90,9 @@ Public Class frmConfiguracion
         mValor = mINI.IniGet(mPath, mSeccion, mClave, "")
         If mValor <> "" Then ColorB = Val(mValor)
 
-        ' Components missing from the INI stay at 0 after the reset above, so a section without
-        ' ColorA gives a fully transparent colour, for example R=255 G=0 B=0 with no ColorA
-        ' becomes FromArgb(0,255,0,0). Each component must be within 0..255, or FromArgb throws.
+        ' Components missing from the INI keep the values set above, opaque black, so R=255 G=0
+        ' B=0 with no ColorA becomes FromArgb(255,255,0,0). Each component must be within 0..255,
+        ' or FromArgb throws.
         lblColorCamino.BackColor = Color.FromArgb(ColorA, ColorR, ColorG, ColorB)
 
         'Color en el formulario de Calvavan
@@ -106,7 +106,7 @@ Public Class frmConfiguracion
         Form1.CFGTrazoArboles = CInt(udTrazoArboles.Value)      'Actualizar valor en el formulario de Calvavan
 
         'Componentes Alpha, Red, Green y Blue del color 
-        ColorA = 0 : ColorR = 0 : ColorG = 0 : ColorB = 0
+        ColorA = 255 : ColorR = 0 : ColorG = 0 : ColorB = 0
         mClave = "ColorA"
         mValor = mINI.IniGet(mPath, mSeccion, mClave, "")
         If mValor <> "" Then ColorA = Val(mValor)
@@ -137,7 +137,7 @@ Public Class frmConfiguracion
         Form1.CFGTrazoFlujosNoSat = CInt(udTrazoFlujosNoSat.Value)       'Actualizar valor en el formulario de Calvavan
 
         'Componentes Alpha, Red, Green y Blue del color 
-        ColorA = 0 : ColorR = 0 : ColorG = 0 : ColorB = 0
+        ColorA = 255 : ColorR = 0 : ColorG = 0 : ColorB = 0
         mClave = "ColorA"
         mValor = mINI.IniGet(mPath, mSeccion, mClave, "")
         If mValor <> "" Then ColorA = Val(mValor)
@@ -167,7 +167,7 @@ Public Class frmConfiguracion
         Form1.CFGTrazoFlujos = CInt(udTrazoFlujos.Value)       'Actualizar valor en el formulario de Calvavan
 
         'Componentes Alpha, Red, Green y Blue del color 
-        ColorA = 0 : ColorR = 0 : ColorG = 0 : ColorB = 0
+        ColorA = 255 : ColorR = 0 : ColorG = 0 : ColorB = 0
         mClave = "ColorA"
         mValor = mINI.IniGet(mPath, mSeccion, mClave, "")
         If mValor <> "" Then ColorA = Val(mValor)
@@ -200,7 +200,7 @@ Public Class frmConfiguracion
         'Leer los colores que se le asignan a cada ruta (1..25)
         For Indice = 1 To 25
             'Componentes Alpha, Red, Green y Blue del color 
-            ColorA = 0 : ColorR = 0 : ColorG = 0 : ColorB = 0
+            ColorA = 255 : ColorR = 0 : ColorG = 0 : ColorB = 0
             mClave = "Ruta" & Indice & "ColorA"
             mValor = mINI.IniGet(mPath, mSeccion, mClave, "")
             If mValor <> "" Then ColorA = Val(mValor)

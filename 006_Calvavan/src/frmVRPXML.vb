@@ -18,6 +18,7 @@ Public Class frmVRPXML
         SaveFileDialog1.FilterIndex = 1
         SaveFileDialog1.Title = "Guardar Archivo VRP-XML"
         SaveFileDialog1.RestoreDirectory = True
+        Dim RutaPrevia As String = Me.StatusBar1.Items(0).Text
         Try
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 ' The path is stored before saving because GuardaVRPXML reads it back from the
@@ -25,7 +26,10 @@ Public Class frmVRPXML
                 Me.StatusBar1.Items(0).Text = SaveFileDialog1.FileName
                 Call GuardaVRPXML()
             End If
-        Catch
+        Catch ex As Exception
+            ' A failed write leaves the previous path as the current file.
+            Me.StatusBar1.Items(0).Text = RutaPrevia
+            MsgBox("Ha fallado la operación de guardar el fichero." & ControlChars.NewLine & ex.Message, MsgBoxStyle.Exclamation, "Calvavan - Excepción")
         End Try
     End Sub
 
@@ -198,7 +202,7 @@ Public Class frmVRPXML
     Private Sub btnLeer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeer.Click
         Dim resp As MsgBoxResult
         Dim OpenFileDialog1 As OpenFileDialog
-        If CStr(StatusBar1.Items(0).Text) = "" Then
+        If CStr(StatusBar1.Items(0).Text) <> "" Then
             resp = MsgBox(" Si abre un fichero existente sin haber guardado los datos existentes, perderá los datos actuales." + ControlChars.CrLf + "¿Desea realmente abrir un fichero existente?", MsgBoxStyle.OkCancel, "Calvavan")
             If resp = MsgBoxResult.Cancel Then Exit Sub
         End If
@@ -216,7 +220,13 @@ Public Class frmVRPXML
             ' boxes show the first row read.
             For Each Tabla As String In Tablas : Me.BindingContext(Me.dsVRP_XML, Tabla).SuspendBinding() : Next
             Call dsVRP_XML.Clear()
-            dsVRP_XML.ReadXml(StatusBar1.Items(0).Text)
+            Try
+                dsVRP_XML.ReadXml(StatusBar1.Items(0).Text)
+            Catch ex As Exception
+                ' The data set is already cleared; the unread file does not stay as the current path.
+                StatusBar1.Items(0).Text = ""
+                MsgBox("Ha fallado la operación de abrir el fichero." & ControlChars.NewLine & ex.Message, MsgBoxStyle.Exclamation, "Calvavan - Excepción")
+            End Try
             For Each Tabla As String In Tablas
                 Me.BindingContext(Me.dsVRP_XML, Tabla).ResumeBinding()
                 CType(Me.BindingContext(Me.dsVRP_XML, Tabla), CurrencyManager).Refresh()
