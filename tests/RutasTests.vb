@@ -245,6 +245,13 @@ Public Class RutasTests
             End Using
             Assert.StartsWith("Ha fallado la operación de guardar el fichero.", Programa.Mensajes.Last())
             Assert.Equal(ruta, x.StatusBar1.Items(0).Text)
+            ' Grabar sobre el fichero en curso bloqueado: el mismo aviso; desbloqueado, se graba.
+            Programa.Mensajes.Clear()
+            Using IO.File.Open(ruta, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+                x.btnGrabar.PerformClick()
+            End Using
+            Assert.StartsWith("Ha fallado la operación de guardar el fichero.", Programa.Mensajes.Single())
+            x.btnGrabar.PerformClick()
             Programa.Respuestas.Enqueue(DialogResult.OK)
             x.btnNuevo.PerformClick()
             Assert.Equal({0, 0}, {x.dsVRP_XML.Tables("Vehiculos").Rows.Count, x.dsVRP_XML.Tables("Clientes").Rows.Count})

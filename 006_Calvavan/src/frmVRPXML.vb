@@ -258,7 +258,11 @@ Public Class frmVRPXML
         If StatusBar1.Items(0).Text = "" Then
             Call Dialogo_GuardaVRPXML()
         Else
-            Call GuardaVRPXML()
+            Try
+                Call GuardaVRPXML()
+            Catch ex As Exception
+                MsgBox("Ha fallado la operación de guardar el fichero." & ControlChars.NewLine & ex.Message, MsgBoxStyle.Exclamation, "Calvavan - Excepción")
+            End Try
         End If
     End Sub
 
